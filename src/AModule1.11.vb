@@ -298,12 +298,12 @@ ExitSavePrint:
         ' The sheet and workbook are released before Quit so that no COM references keep Excel
         ' running.
         XLWB.Close()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(XLWS)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(XLWB)
+        If System.Runtime.InteropServices.Marshal.IsComObject(XLWS) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(XLWS)
+        If System.Runtime.InteropServices.Marshal.IsComObject(XLWB) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(XLWB)
         XLWS = Nothing            'Get rid of Report Worksheet
         XLWB = Nothing            'Get rid of Report Workbook
         XLAPP.Quit()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(XLAPP)
+        If System.Runtime.InteropServices.Marshal.IsComObject(XLAPP) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(XLAPP)
         XLAPP = Nothing           'Get rid of Spreadsheet Application
         ExcelFileOpen = 0
 

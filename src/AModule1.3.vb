@@ -1091,7 +1091,7 @@ Partial Module AModule1
             ' Quit and ReleaseComObject end the probe's Excel instance. Without them, a hidden
             ' Excel process would outlive this check.
             XLAPP.Quit()
-            Marshal.ReleaseComObject(XLAPP)
+            If Marshal.IsComObject(XLAPP) Then Marshal.ReleaseComObject(XLAPP)
             XLAPP = Nothing
         Catch ex As Exception
             N = MsgBox("An error has occcurred: Microsoft Excel is not available")

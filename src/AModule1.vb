@@ -69,6 +69,8 @@ Partial Module AModule1
     Public ChosenCostCentre As String
     Public ChosenJobCode As String
     Public Clearwater As Short
+    Public Lorlaro As Short
+    Public Printers As New Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.PrinterCollection
     Public CompanyFileName As String
     Public CompanyFileNumber As String
     Public CompanyFileVersion As String
@@ -402,9 +404,6 @@ Partial Module AModule1
     Public OnlyFromNeeded As Short
     Public OnlyToNeeded As Short
     Public OpenWordFile As Short
-    Public OutputFilePath As String
-    Public OutputFileName As String
-    Public OutputFileType As String
     Public OutputFileExtension As String
     Public OutputPath As String
     Public Okay As Boolean
@@ -853,18 +852,13 @@ Partial Module AModule1
     Public APIKey As String
     Public APISecret As String
     Public APIRedirectURL As String
-    Public APIUserID As String
-    Public APIPassword As String
-    Public APIRemote As String
     Public APIConfigText As String
-    Public APILocation As String
     Public APIAccessToken As String
     Public APICloud As Boolean
     Public APIClientID As String
     Public APICLientSecret As String
     Public APIRefreshToken As String
     Public APIScope As String
-    Public APIServerName As String
     Public APITokenURL As String
     Public APIUserURL As String
     Public APIWebAddress As String
@@ -875,7 +869,6 @@ Partial Module AModule1
     Public APIConfig As ApiConfiguration
     Public APIDataFile As Contracts.CompanyFile
     Public APIFile As Contracts.CompanyFile
-    Public APIFileUID As String
 
     ''' <summary>
     ''' On a two-dimensional array, ReDim Preserve may change only the last dimension. The dimension

@@ -241,7 +241,7 @@ Public Class FormMBCards
                         If NextExcelColumn = 1 Then sX1 = "A"
                         If NextExcelColumn = 2 Then sX1 = "G"
                         sX2 = NextExcelRow
-                        XLWS.Paste(XLWS(sX1 & sX2))
+                        XLWS.Paste(XLWS.Range(sX1 & sX2))
                         NextExcelColumn = NextExcelColumn + 1
                         If NextExcelColumn = 3 Then NextExcelColumn = 1 : NextExcelRow = NextExcelRow + 12
                         SomethingPrinted = True

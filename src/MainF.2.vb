@@ -145,7 +145,7 @@ Partial Friend Class MainF
         ' RptNames entries are fixed-width: characters 1-8 hold the report code, 9-10 the number,
         ' and 13 onward the name; 11-12 are skipped. For "INV     01  Invoices", RptNo is "INV",
         ' RptNbr is "01" and RptName is "Invoices".
-        RptNo = RTrim(Left(RptNames(X), 8))
+        RptNo = RTrim(Strings.Left(RptNames(X), 8))
         RptNbr = Mid(RptNames(X), 9, 2)
         RptName = RTrim(Mid(RptNames(X), 13))
 

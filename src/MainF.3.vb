@@ -52,7 +52,7 @@ Partial Friend Class MainF
 		End If
 		
 		' EVTMNT is exempt so it can still run when no groups exist.
-		If Left(RptNo, 3) = "EVT" And RptNo <> "EVTMNT" Then
+		If Strings.Left(RptNo, 3) = "EVT" And RptNo <> "EVTMNT" Then
             ReadGroups(TotGroups, MaxGroups)
             If TotGroups = 0 Then
                 sX = "There are no existing Groups" & vbCrLf
@@ -72,7 +72,7 @@ Partial Friend Class MainF
             End If
         End If
 		
-		If Left(RptNo, 3) = "EVT" Then
+		If Strings.Left(RptNo, 3) = "EVT" Then
 			' With a central system file, the presence of GroupsInUse.Txt means another user holds
 			' the group functions. Every EVT option is refused until that file is gone.
 			If SystemFileCentral And FileExist(SystemFilePath & "\GroupsInUse.Txt", GotError) Then
@@ -91,7 +91,7 @@ Partial Friend Class MainF
 			If RptNo = "EVTTYPES" Then GroupTypes.ShowDialog()
         End If
 		
-		If Left(RptNo, 2) = "DB" Then
+		If Strings.Left(RptNo, 2) = "DB" Then
 			' DataBaseInUse.Txt acts as the same kind of lock for all DB options.
 			If SystemFileCentral And FileExist(SystemFilePath & "\DataBaseInUse.Txt", GotError) Then
 				sTxt = "Someone else is using the DataBase feature in the software" & vbCrLf
@@ -158,7 +158,7 @@ Partial Friend Class MainF
         ' GroupOptions entries are fixed-width: characters 1-8 hold the option code
         ' (right-trimmed), 9-10 the number, and 13 onward the display name. For example "RPTLST
         ' 05  Member list" gives RptNo "RPTLST", RptNbr "05" and RptName "Member list".
-        RptNo = RTrim(Left(GroupOptions(N), 8))
+        RptNo = RTrim(Strings.Left(GroupOptions(N), 8))
         RptNbr = Mid(GroupOptions(N), 9, 2)
         RptName = RTrim(Mid(GroupOptions(N), 13))
         CallReport()
@@ -167,7 +167,7 @@ Partial Friend Class MainF
 	
 	Private Sub CmdGroupNotes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdGroupNotes.Click
         N = DGGroups.CurrentRow.Index
-        RptNo = RTrim(Left(GroupOptions(N), 8))
+        RptNo = RTrim(Strings.Left(GroupOptions(N), 8))
         RptNbr = Mid(GroupOptions(N), 9, 2)
         AssignHelpID()
         HelpContextID = HelpContextID
@@ -220,7 +220,7 @@ NoHelpThen:
                     APICompanyFileService = New CompanyFileService(CType(APIConfig, IApiConfiguration), Nothing, CType(APITokens, IOAuthKeyService))
 
                 Catch ex As Exception
-                    MsgBox(sTxt & " " & InterpretMYOBException(ex), MsgBoxStyle.Critical, "Error")
+                    MsgBox(sTxt & " " & SelreliaExceptionInterpreter.InterpretMYOBException(ex), MsgBoxStyle.Critical, "Error")
                     Exit Sub
                 End Try
             Else  'SET CLOUD API CONFIG COMPONENTS
@@ -260,7 +260,7 @@ NoHelpThen:
                 If APILocation = "C" Then sX1 = "Online"
                 sTxt = sX & "Unable to read any " & sX1 & " data files."
                 If APILocation = "C" Then sTxt = sTxt & vbCrLf & "Please check your internet connection and try again later"
-                MsgBox(sTxt & " " & InterpretMYOBException(ex), MsgBoxStyle.Critical, "Error")
+                MsgBox(sTxt & " " & SelreliaExceptionInterpreter.InterpretMYOBException(ex), MsgBoxStyle.Critical, "Error")
                 Exit Sub
             End Try
             If DebugMode = "ON" Then N = MsgBox("Step 4 ")
@@ -287,7 +287,7 @@ NoHelpThen:
                 Try
                     DataSource.MakeAPIConnection(GotCompanyInfo)
                 Catch ex As Exception
-                    MsgBox("Connecting to previous file: " & InterpretMYOBException(ex), MsgBoxStyle.Critical, "Error")
+                    MsgBox("Connecting to previous file: " & SelreliaExceptionInterpreter.InterpretMYOBException(ex), MsgBoxStyle.Critical, "Error")
                     Exit Sub
                 End Try
                 If Not GotCompanyInfo Then

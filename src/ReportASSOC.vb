@@ -10,6 +10,7 @@ Module ReportASSOC
     Private AssocCol As String
     Private CrtFlag As Short
     Private ParentSub As Short
+    Private sCntctPhone, sCrtCustom1, sCrtCustom2, ErrorCode As String
     Private sAssociateName As String
     Private sLevel As String
     Private sPrimaryName As String
@@ -388,7 +389,7 @@ LoopBack:
             ' Cancelling the print dialog inside the heading routine stops the report here.
             If PrtCancelled = True Then Exit For
 
-            If sRunMode = "Demo" And TotLines > 20 And Clearwater = False Then
+            If sRunMode = "Demo" And TotLines > 20 And Lorlaro = False Then
                 XLRow = XLRow + 1
                 XLWS.Cells(XLRow, "A").Value = sCeasePrinting
                 Exit For

@@ -190,7 +190,7 @@ ListLoop2:
             NbrChanged += 1
         Catch ex As Exception
             ExitOkay = False
-            MsgBox(InterpretMYOBException(ex))
+            MsgBox(SelreliaExceptionInterpreter.InterpretMYOBException(ex))
         End Try
 
     End Sub

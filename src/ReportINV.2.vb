@@ -627,7 +627,7 @@ Partial Module ReportINV
             If AModule1.InvoiceMethod = "I" Then
                 For ItemSub = 1 To AModule1.TotItemSub
                     If AModule1.AryTBItemSelected(ItemSub) Then
-                        If AModule1.AryItemSellPrice(ItemSub) = 0 Then
+                        If DataTransfer.AryItemSellPrice(ItemSub) = 0 Then
                             If AllowZeroMessage = 0 Then
                                 GetItemDetails(sXItemCode, sXItemName, CrtItemSub)
                                 sX = "A zero priced Item has been found ('" & sXItemName & "')" & vbCrLf
@@ -1230,7 +1230,7 @@ Part5:
                     If AModule1.AryTBCustSelected(CrtSub) Then
                         ListCount = 0
                         For ItemSub = 1 To AModule1.TotItemSub
-                            sCrtUID = AModule1.AryItemStrUID(ItemSub)
+                            sCrtUID = DataTransfer.AryItemStrUID(ItemSub)
                             For MBSub = 1 To AModule1.TotMBSub
                                 If (AModule1.AryItmCardUID(MBSub) = CrdCardStrUID(CrtSub)) And (AModule1.AryItmItemUID(MBSub) = AModule1.sCrtUID) Then
                                     ListCount = ListCount + 1
@@ -1258,7 +1258,7 @@ Part5:
                                 If CrtSub2 > 0 Then
                                     ListCount = 0
                                     For ItemSub = 1 To AModule1.TotItemSub
-                                        sCrtUID = AModule1.AryItemStrUID(ItemSub)
+                                        sCrtUID = DataTransfer.AryItemStrUID(ItemSub)
                                         For MBSub = 1 To AModule1.TotMBSub
                                             If (AModule1.AryItmCardUID(MBSub) = CrdCardStrUID(CrtSub2)) And (AModule1.AryItmItemUID(MBSub) = AModule1.sCrtUID) _
                                             Then ListCount = ListCount + 1
