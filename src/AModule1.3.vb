@@ -245,7 +245,7 @@ Partial Module AModule1
             PrintLine(1, "IncludeAddress=False")
             PrintLine(1, "IncludeAssociates=False")
             PrintLine(1, "IncludeContactName=False")
-            PrintLine(1, "IncludeEmail=")
+            PrintLine(1, "IncludeEmail=False")
             PrintLine(1, "IncludeList1=")
             PrintLine(1, "IncludeList2=")
             PrintLine(1, "IncludeList3=")

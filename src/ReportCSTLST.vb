@@ -9,7 +9,7 @@ Module ReportCSTLST
     ''' Flags held in Short take -1 for True, so they are tested with "&lt;&gt; 0" rather than "=
     ''' True".
     ''' </summary>
-    Dim Crt2ndNbr, CrtNbr, GroupByIdent, GroupByList, IDFSub, IDSub, IDF2ndSub, LoadingCards As Short
+    Dim Crt2ndNbr, CrtNbr, IDFSub, IDSub, IDF2ndSub, LoadingCards As Short
     Dim LongestAddrLen, LongestFirstNameLen, LongestLastNameLen, LongestListEntry, NeedGap As Short
     Dim NextCol, SortListNbr As Short
     Dim sCrt2nd, sCrt2ndLevel, sCrtAlpha, sCrtID, sCrtIDFValue, sCrtListName, sCrtList2Name, sCrtSalut As String

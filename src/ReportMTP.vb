@@ -916,8 +916,7 @@ GetNextPage:
             XCardRecord = InvoiceList.GetRange(APIDataFile, sX, APICredentials)
 
             ' An empty page marks the end of the invoices in the range.
-            If XCardRecord.Count = 0 Then GoTo EndofInvoiceFile
-            If XCardRecord.Count Is Nothing Then GoTo EndofInvoiceFile
+            If XCardRecord.Items.Length = 0 Then GoTo EndofInvoiceFile
 
             For Each Xinvoice In XCardRecord.Items
                 InvoiceDetails.Add(Xinvoice)

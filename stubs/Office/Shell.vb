@@ -11,7 +11,7 @@ Namespace Scripting
     Public Class FileSystemObject
 
         Public Function FolderExists(FolderSpec As String) As Boolean
-            Return Directory.Exists(FolderSpec)
+            Return Directory.Exists(FolderSpec.Replace("\"c, "/"c))
         End Function
 
     End Class

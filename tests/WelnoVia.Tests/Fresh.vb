@@ -1,6 +1,8 @@
+Imports System.Windows.Forms
+
 ''' <summary>
 ''' A fresh working folder for a test: the program's "C:\ProgramData\MembershipManager2" lies below it,
-''' and the company library and output folders of the stand-ins are set to folders inside it.
+''' and the stand-ins' company library is a copy of the sample inside it.
 ''' </summary>
 Public Module Fresh
     Public Root As String
@@ -8,8 +10,38 @@ Public Module Fresh
     ''' <summary>Makes the folder, changes into it and returns the program's data folder inside it.</summary>
     Public Function Folder() As String
         Root = Path.Combine(Path.GetTempPath(), "welnovia-test-" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Directory.CreateDirectory(Root)
+        Dim library = Path.Combine(Root, "Library")
+        Directory.CreateDirectory(library)
+        Dim sample = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Library")
+        For Each f In Directory.GetFiles(sample)
+            File.Copy(f, Path.Combine(library, Path.GetFileName(f)))
+        Next
+        Environment.SetEnvironmentVariable("MYOB_LIBRARY_PATH", library)
         Environment.CurrentDirectory = Root
+        WelnoVia.AModule1.GotCompanyInfo = False
         Return Path.Combine(Root, "C:", "ProgramData", "MembershipManager2")
     End Function
+
+    ''' <summary>The MYOB Connection window answered: the sample file chosen, tested with the password, closed.</summary>
+    Public Function Connect(Optional password As String = "") As Ui.Answer
+        Return Ui.OnForm("DataSource", Sub(f)
+                                           Dim files = Ui.Find(Of ListBox)(f, "LstFiles")
+                                           files.SelectedIndex = 0
+                                           Ui.Find(Of TextBox)(f, "APIUserPW").Text = password
+                                           Ui.Press(f, "CmdTest")
+                                           Ui.Press(f, "Exit_Renamed")
+                                       End Sub)
+    End Function
+
+    ''' <summary>Starts the program on a fresh folder and connects the sample company file.</summary>
+    Public Function StartConnected() As String
+        Dim data = Folder()
+        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Show(), formAnswers:={Connect()})
+        Return data
+    End Function
+
+    ''' <summary>Closes the program as File › Exit does (the settings files are written).</summary>
+    Public Sub Quit()
+        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Close())
+    End Sub
 End Module

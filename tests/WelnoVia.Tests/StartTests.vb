@@ -1,5 +1,4 @@
 Imports System.Windows.Forms
-Imports WelnoVia
 
 ''' <summary>The program's own start: MainF's Load runs Startup, which writes the settings files.</summary>
 Public Class StartTests
@@ -8,11 +7,10 @@ Public Class StartTests
         Dim data = Fresh.Folder()
         Dim shown As String = ""
         Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Show(),
-               formAnswers:={Function(f As Form)
-                                 shown = f.Text
-                                 f.Close()
-                                 Return True
-                             End Function})
+               formAnswers:={Ui.OnForm("DataSource", Sub(f)
+                                                         shown = f.Text
+                                                         f.Close()
+                                                     End Sub)})
         Assert.Equal("MYOB Connection", shown)
         Dim mbx = File.ReadAllLines(Path.Combine(data, "WelnoVia.MBX"))
         Assert.Contains("SystemFileUsePath=ProgramData", mbx)

@@ -19,6 +19,8 @@ Public Module Ui
     Private Answers As New List(Of Answer)
     Private MsgResult As DialogResult
     Private WithEvents Tick As System.Windows.Forms.Timer
+    Private ReadOnly Busy As New HashSet(Of Form)
+    Private ReadOnly Running As New HashSet(Of Answer)
 
     Private Sub EnsureStarted()
         If UiThread IsNot Nothing Then Exit Sub
@@ -39,9 +41,9 @@ Public Module Ui
 
     ''' <summary>
     ''' Runs action on the UI thread; message boxes are answered with msgAnswer and recorded,
-    ''' other modal forms go to the answers given, in order.
+    ''' other modal forms go to the first of the answers that takes them.
     ''' </summary>
-    Public Sub Run(action As Action, Optional msgAnswer As DialogResult = DialogResult.OK, Optional formAnswers As IEnumerable(Of Answer) = Nothing, Optional seconds As Integer = 120)
+    Public Sub Run(action As Action, Optional msgAnswer As DialogResult = DialogResult.OK, Optional formAnswers As IEnumerable(Of Answer) = Nothing, Optional seconds As Integer = 60)
         EnsureStarted()
         Messages = New List(Of String)
         Answers = If(formAnswers Is Nothing, New List(Of Answer), New List(Of Answer)(formAnswers))
@@ -56,25 +58,55 @@ Public Module Ui
                                                End Try
                                                finished.Set()
                                            End Sub))
-        If Not finished.WaitOne(seconds * 1000) Then Throw New TimeoutException("UI action did not finish; messages: " & String.Join(" | ", Messages))
-        If failure IsNot Nothing Then Throw New Exception("UI action failed: " & failure.ToString(), failure)
+        If Not finished.WaitOne(seconds * 1000) Then Throw New TimeoutException("UI action did not finish; messages: " & String.Join(" | ", Messages) & "; open forms at " & LastSeen)
+        If failure IsNot Nothing Then Throw New Exception("UI action failed: " & failure.ToString() & " messages: " & String.Join(" | ", Messages), failure)
     End Sub
 
+    Private LastSeen As String = ""
+
     Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
+        LastSeen = Date.Now.ToString("HH:mm:ss ") & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(x) x.Name & "/" & x.GetType().Name & If(x.Visible, "+v", "") & If(x.Modal, "+m", "")))
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If Not f.Visible OrElse Not f.Modal OrElse Busy.Contains(f) Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(f.Text & ": " & MessageText(f))
-                f.DialogResult = If(HasButton(f, MsgResult), MsgResult, DialogResult.OK)
+                f.DialogResult = MsgResult
                 f.Close()
-            ElseIf Answers.Count > 0 Then
-                If Answers(0)(f) Then Answers.RemoveAt(0)
-            Else
+                Continue For
+            End If
+            ' The answer runs outside the timer's handler, so the timer goes on answering the
+            ' message boxes that the answer's button presses open.
+            Busy.Add(f)
+            Dim form = f
+            Host.BeginInvoke(New MethodInvoker(Sub() AnswerForm(form)))
+        Next
+    End Sub
+
+    Private Sub AnswerForm(f As Form)
+        Try
+            Dim handled = False
+            For Each a In Answers.Where(Function(x) Not Running.Contains(x)).ToList()
+                Running.Add(a)
+                Try
+                    handled = a(f)
+                Finally
+                    Running.Remove(a)
+                End Try
+                If handled Then
+                    Answers.Remove(a)
+                    Exit For
+                End If
+            Next
+            If Not handled AndAlso f.Visible Then
                 Messages.Add("unanswered form: " & f.Name)
                 f.DialogResult = DialogResult.Cancel
                 f.Close()
             End If
-        Next
+        Catch ex As Exception
+            Messages.Add("answer failed: " & ex.ToString())
+        Finally
+            Busy.Remove(f)
+        End Try
     End Sub
 
     Private Function MessageText(f As Form) As String
@@ -82,14 +114,24 @@ Public Module Ui
         Return If(fld Is Nothing, "", CStr(fld.GetValue(f)))
     End Function
 
-    Private Function HasButton(f As Form, r As DialogResult) As Boolean
-        Return f.Controls.OfType(Of Button)().Any(Function(b) b.DialogResult = r) OrElse r = DialogResult.OK
+    ''' <summary>An answer for the form of that name: act fills it in and presses its buttons.</summary>
+    Public Function OnForm(name As String, act As Action(Of Form)) As Answer
+        Return Function(f As Form)
+                   If f.Name <> name Then Return False
+                   act(f)
+                   Return True
+               End Function
     End Function
 
     ''' <summary>Finds a control by name anywhere on a form.</summary>
     Public Function Find(Of T As Control)(f As Control, name As String) As T
         Return CType(f.Controls.Find(name, True).First(), T)
     End Function
+
+    ''' <summary>Presses the named button of a form.</summary>
+    Public Sub Press(f As Form, buttonName As String)
+        Find(Of Button)(f, buttonName).PerformClick()
+    End Sub
 
     ''' <summary>True when one of the recorded messages holds the text.</summary>
     Public Function Said(text As String) As Boolean
