@@ -361,11 +361,11 @@ L2:
             Exit Sub
         End If
         RefAPGeneral = MainF.CdlSave.FileName
-        ' If no backslash is found, the loop ends with iNbr at 0 and the whole selection is taken
+        ' If no backslash (or, under Mono, slash) is found, the loop ends with iNbr at 0 and the whole selection is taken
         ' as the name.
         For iNbr = Len(RefAPGeneral) To 1 Step -1
             sX = Mid(RefAPGeneral, iNbr, 1)
-            If sX = "\" Then Exit For
+            If sX = "\" Or sX = "/" Then Exit For
         Next
         If iNbr Then
             NewOutPath = Left(RefAPGeneral, iNbr)

@@ -40,6 +40,43 @@ Public Module Fresh
         Return data
     End Function
 
+    ''' <summary>
+    ''' Starts the program connected to the sample file and sets Setup › Linked Items as a user does:
+    ''' the member type is the customer custom list 1 ("Member Type"). Returns the data folder.
+    ''' </summary>
+    Public Function StartLinked() As String
+        Dim data = StartConnected()
+        Menu("MnuLinks", Ui.OnForm("LinkedItems", Sub(f)
+                                                        Ui.Find(Of ComboBox)(f, "CmbDefine1").SelectedIndex = 0
+                                                        Ui.Press(f, "CmdOkay")
+                                                    End Sub))
+        Return data
+    End Function
+
+    ''' <summary>Clicks a menu item of MainF (by its name) with the answers given for the windows it opens.</summary>
+    Public Sub Menu(name As String, ParamArray answers() As Ui.Answer)
+        Ui.Run(Sub()
+                   Dim main = WelnoVia.My.MyProject.Forms.MainF
+                   CType(CallByName(main, name, CallType.Get), ToolStripMenuItem).PerformClick()
+               End Sub, formAnswers:=answers)
+    End Sub
+
+    ''' <summary>A data file of the program's own, in its data folder (e.g. "MBGroups" gives MBGroups-&lt;ID&gt;.Txt).</summary>
+    Public Function DataFile(data As String, prefix As String) As String
+        Return Directory.GetFiles(data, prefix & "-*").First()
+    End Function
+
+    ''' <summary>Answers a file dialog of MainF (CdlSave unless named) with the path given, on the program's own thread.</summary>
+    Public Function SaveAs(fileName As String, Optional dialogName As String = "CdlSave") As Ui.Answer
+        Return Function(f As Form)
+                   If f.GetType().FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return False
+                   CType(CallByName(WelnoVia.My.MyProject.Forms.MainF, dialogName, CallType.Get), FileDialog).FileName = fileName
+                   f.DialogResult = DialogResult.OK
+                   f.Close()
+                   Return True
+               End Function
+    End Function
+
     ''' <summary>Closes the program as File › Exit does (the settings files are written).</summary>
     Public Sub Quit()
         Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Close())

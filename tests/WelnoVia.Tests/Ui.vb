@@ -98,7 +98,7 @@ Public Module Ui
                 End If
             Next
             If Not handled AndAlso f.Visible Then
-                Messages.Add("unanswered form: " & f.Name)
+                Messages.Add("unanswered form: " & f.Name & " (" & f.GetType().FullName & ")")
                 f.DialogResult = DialogResult.Cancel
                 f.Close()
             End If
