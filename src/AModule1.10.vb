@@ -47,7 +47,7 @@ Partial Module AModule1
         ' name an existing folder.
         FileOpen(1, ProgramDataFolder & "\WelnoVia.Ini", OpenMode.Output)
         ' Key names are what the file is read back by, and several differ from their variables
-        ' (DateFromKeys, FirstMonthIndex, InvoiceODBC, RunMode, SubscrCodes). Renaming a variable
+        ' (DateFromKeys, InvoiceODBC, RunMode, SubscrCodes). Renaming a variable
         ' must not change its key.
         PrintLine(1, "APILocation=" & APILocation)
         PrintLine(1, "APIFileUID=" & APIFileUID)
@@ -89,7 +89,7 @@ Partial Module AModule1
         PrintLine(1, "FirstMonth=" & CStr(FirstMonth))
         ' Str puts a leading space before non-negative numbers, and LTrim strips it. For example,
         ' 3 becomes " 3" and then "3".
-        PrintLine(1, "FirstMonthIndex=" & LTrim(Str(FirstMthIndex)))
+        PrintLine(1, "FirstMthIndex=" & LTrim(Str(FirstMthIndex)))
         PrintLine(1, "HeadingFont=" & CStr(HeadingFont))
         PrintLine(1, "IncludeAddress=" & CStr(IncludeAddress))
         PrintLine(1, "IncludeAssociates=" & CStr(IncludeAssociates))

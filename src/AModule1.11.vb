@@ -34,6 +34,8 @@ Partial Module AModule1
                                         TotCredTypeSub,
                                         MaxCredTypeSub)
         End If
+        ' The CS settings are held by the FilterCRSET form; unless it is open, they are read from the file first.
+        If Not FilterCRSET.Visible Then ReadCredentialSettings()
 
         ' With no file name nothing is written. Output mode replaces any existing file.
         If DataSetFileName <> "" Then

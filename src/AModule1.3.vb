@@ -1027,14 +1027,17 @@ Partial Module AModule1
         ' After startup the interface is always API, whatever MYOBInterface the INI held.
         AllowAPI = True
         MYOBInterface = "API"
-        ' An empty location means local. Any value other than "L" is treated as cloud and
-        ' normalised to "C", so later code only ever sees "L" or "C".
+        ' An empty location means local. A network library needs the server name from Preferences.
+        ' Any other value is treated as cloud and normalised to "C".
         If APILocation = "" Then
             APILocation = "L"
         End If
         If APILocation = "L" Then
             ' The local choice talks to the AccountRight API on this machine at port 8080.
             APIConfig = New MYOB.AccountRight.SDK.ApiConfiguration("http://localhost:8080/accountright")
+        ElseIf APILocation = "N" And APIServerName <> "" Then
+            APIConfigText = "http://" + APIServerName + ":8080/accountright"
+            APIConfig = New MYOB.AccountRight.SDK.ApiConfiguration(APIConfigText)
         Else
             APILocation = "C"
             DataSource.DS_SetupCloudAPIConfig()

@@ -262,6 +262,7 @@ Partial Module CommonRoutines
 
                         If F = 2 Then
                             I = -1
+                            Cust.Saluation2 = ""
                             Dim Adres As Address = Nothing
                             For Each Adres In oCustomer.Addresses
                                 I += 1

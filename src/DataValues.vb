@@ -76,8 +76,8 @@ Class DataValues
 
         ' The marker is removed only after the write, so the database reads as in use until saving
         ' has finished.
-        If FileExist(ProgramDataFolder & "\DataBaseInUse.Txt", GotError) Then
-            Kill(ProgramDataFolder & "\DataBaseInUse.Txt")
+        If FileExist(SystemFilePath & "\DataBaseInUse.Txt", GotError) Then
+            Kill(SystemFilePath & "\DataBaseInUse.Txt")
         End If
 
         Me.Close()
@@ -91,8 +91,8 @@ Class DataValues
             If N = vbNo Then Exit Sub
         End If
 
-        If FileExist(ProgramDataFolder & "\DataBaseInUse.Txt", GotError) Then
-            Kill(ProgramDataFolder & "\DataBaseInUse.Txt")
+        If FileExist(SystemFilePath & "\DataBaseInUse.Txt", GotError) Then
+            Kill(SystemFilePath & "\DataBaseInUse.Txt")
         End If
 
         ' Tells the caller nothing was saved.
@@ -104,7 +104,7 @@ Class DataValues
         ExitOkay = False
 
         ' Created on open and deleted by OK or Cancel.
-        FileOpen(9, ProgramDataFolder & "\DataBaseInUse.Txt", OpenMode.Output)
+        FileOpen(9, SystemFilePath & "\DataBaseInUse.Txt", OpenMode.Output)
         PrintLine(9, "DataBase in Use")
         FileClose(9)
 

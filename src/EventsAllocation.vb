@@ -328,7 +328,7 @@ Friend Class EventsAllocation
                 sGrpMemberName = ""
                 sGrpNotes = EventNotes(EventSub)
                 sCardUID = ""
-                sQualify = ""
+                sQualify = EventQualify(EventSub)
                 CalendarFrequency = EventCalendarFrequency(EventSub)
                 CalendarPeriod = EventCalendarPeriod(EventSub)
                 WriteGroupLine(sGrpRecName, sGrpRecType, sGrpTypeID, sGrpTypeName, sGrpMemberUID, sGrpMemberName, sGrpDate, sGrpNotes, sQualify)
@@ -396,6 +396,9 @@ Friend Class EventsAllocation
             End If
         End If
         Rename(SystemFilePath & "\MBGroups1.Txt", SystemFilePath & "\" & GroupsFileName)
+        ' The file is now in name order, so the group numbers are read again for the next pass.
+        ReadGroups(TotGroups, MaxGroups)
+        DisplayEventList(TotGroups)
 
         ' Ticks are cleared after each pass so the next click starts from no selection.
         For CardSubx = 0 To List1.Items.Count - 1

@@ -86,7 +86,7 @@ Friend Class EventsCopy
                     ' appended again under the new name, after all the original lines.
                     If (RptNo = "EVTCOPY") Then
                         FileOpen(1, SystemFilePath & "\" & GroupsFileName, OpenMode.Input)
-                        NbrFormatItems = 6
+                        NbrFormatItems = 8
                         Do Until EOF(1)
                             sTxt = LineInput(1)
                             ParseTabs(sTxt, DataItems, NbrFormatItems, sFileAbbr)

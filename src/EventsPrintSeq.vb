@@ -83,7 +83,7 @@ Friend Class EventsPrintSeq
                 sGrpMemberName = ""
                 sGrpNotes = TxtEventNote.Text
                 sCardUID = CStr(0)
-                sQualify = ""
+                sQualify = DataItems(6)
                 ' The header's seventh field must be numeric, or CShort throws before anything of
                 ' this group is written.
                 CalendarFrequency = CShort(DataItems(7))
@@ -172,11 +172,12 @@ Friend Class EventsPrintSeq
         ' An empty first name means no groups were read, and the boxes stay as they are.
         If EventName(1) <> "" Then
             CurrentGroup = EventName(1)
-            CmbEvent.Text = CurrentGroup
             TxtEventNote.Text = EventNotes(1)
 
             TxtDate.Text = EventDates(1)
             TxtEventSequence.Text = EventSequence(1)
+            ' The selection change saves the boxes to this group, so they are filled first.
+            CmbEvent.Text = CurrentGroup
         End If
         ReadThisGroupMembers(CurrentGroup, TotEventMembers, MaxEventMembers)
 

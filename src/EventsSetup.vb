@@ -235,6 +235,7 @@ Friend Class EventsSetup
             Call SaveThisEvent()
         End If
         '@ Get the new event name
+        Call ReadGroups(TotGroups, MaxGroups)
         sX = InputBox("Please enter a Group name", "Group Name")
         '@ Return if cancelled
         If sX = "" Then
@@ -255,7 +256,11 @@ Friend Class EventsSetup
                 CurrentGroup = sX
                 sOldEvent = CurrentGroup
                 CmbEvent.Items.Add(sX)
+                ' The selection change must not save the members still shown under the new name.
+                LoadingForm = True
                 CmbEvent.Text = sX
+                LoadingForm = False
+                EventSub = 0
                 List2.Items.Clear()
                 TxtDate.Text = ""
                 TxtEventNote.Text = ""

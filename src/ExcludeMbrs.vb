@@ -40,6 +40,9 @@ Friend Class ExcludeMbrs
 		IncludeExcludedMembers = 0
 		ResetCustomLists()
 		SetupCustomLists()
+		' The members are read again by the next report, without the excluded types.
+		CustomersHaveBeenRead = False
+		CustomersExtraRead = False
 		ExitOkay = True
 		Me.Close()
 	End Sub

@@ -248,6 +248,8 @@ Friend Class FilterTextFile
             I = sItem.ItemID
             If TxtFileDlmtr(I) = "C" Then
                 OptComma.Checked = True
+            ElseIf TxtFileDlmtr(I) = "T" Then
+                OptTab.Checked = True
             Else
                 OptExcel.Checked = True
             End If

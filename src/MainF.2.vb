@@ -138,9 +138,9 @@ Partial Friend Class MainF
 
     Private Sub CmdSelect_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSelect.Click
         Dim X As Short
-        ' The grid row index is used directly as the RptNames index, so the grid rows must stay in
-        ' the same order as RptNames.
-        X = DGReports.CurrentRow.Index
+        ' RptSub maps the grid row (1-based) to its RptNames index, so the favourites view picks
+        ' the report shown on the row.
+        X = RptSub(DGReports.CurrentRow.Index + 1)
 
         ' RptNames entries are fixed-width: characters 1-8 hold the report code, 9-10 the number,
         ' and 13 onward the name; 11-12 are skipped. For "INV     01  Invoices", RptNo is "INV",

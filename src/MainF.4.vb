@@ -89,14 +89,14 @@ Partial Friend Class MainF
         CdlSave.ShowDialog()
 
         ' Only the folder part of the chosen name is used. The loop scans back to the last
-        ' backslash and keeps everything up to and including it, so any file name left in the box
+        ' backslash (or, under Mono, slash) and keeps everything up to and including it, so any file name left in the box
         ' is dropped. If the name holds no backslash, sFile stays empty and each copy target is a
         ' bare file name.
         sX = CdlSave.FileName
         I = Len(sX)
         Do While I >= 1
             sDir = Mid(sX, I, 1)
-            If sDir = "\" Then
+            If sDir = "\" Or sDir = "/" Then
                 sFile = Microsoft.VisualBasic.Left(sX, I)
                 Exit Do
             End If

@@ -100,7 +100,7 @@ Partial Friend Class MainF
 
         Else
 
-			iRptNbr = DGReports.CurrentRow.Index + 1
+			iRptNbr = RptSub(DGReports.CurrentRow.Index + 1) + 1
 
 			If iRptNbr <= 25 Then
 					N = iRptNbr
@@ -209,7 +209,7 @@ Partial Friend Class MainF
 	Private Sub Sample_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Sample.Click
         Dim SampleContextID As Short
 		
-		N = DGReports.CurrentRow.Index
+		N = RptSub(DGReports.CurrentRow.Index + 1)
         ' Only the first 7 characters form the code here. Notes uses 8, so codes such as RPTNOTE
         ' must fit in 7 to match.
         RptNo = RTrim(Strings.Left(RptNames(N), 7))
@@ -220,9 +220,8 @@ Partial Friend Class MainF
 		Else
 			' The error handler is set only on this path, for a missing or unopenable help file.
 			On Error GoTo L0
-			HelpFileName = FixPath((My.Application.Info.DirectoryPath)) & "MBMReports.CHM"
-			
-			HtmlHelp(0, HelpFileName, 15, SampleContextID)
+			' The reports manual is opened without changing HelpFileName, which the other help calls use.
+			HtmlHelp(0, FixPath((My.Application.Info.DirectoryPath)) & "MBMReports.CHM", 15, SampleContextID)
 		End If
 		Exit Sub
 		
@@ -271,7 +270,7 @@ L0:
 
 	
 	Public Sub Notes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Notes.Click
-        N = DGReports.CurrentRow.Index
+        N = RptSub(DGReports.CurrentRow.Index + 1)
 
         RptNo = RTrim(Strings.Left(RptNames(N), 8))
 		AssignHelpID()

@@ -9,6 +9,7 @@ Module ReportCHGLIST
         '================================
         NbrChanged = 0
         InitialisePublicVariables()
+        ExitOkay = False
         ChangeLists.ShowDialog()
         ChangeLists.Dispose()
 
@@ -60,8 +61,6 @@ ListLoop:
 
         For I = 0 To FilterTickBoxes.LstGroup.Items.Count - 1
             FilterTickBoxes.LstGroup.SetItemChecked(I, True)
-            ' -1 is True in VB, so every entry starts out included.
-            AryTBCustSelected(I + 1) = -1   'include this item
         Next
 
         FilterTickBoxes.CurrentArray = "CHLIST"

@@ -134,6 +134,18 @@ Module ReportCRED
     ''' confirmation ends the run.
     ''' </summary>
     Public Sub Credentials(ByRef RptNo As String)
+        If RptNo = "RPTCRED" Then
+            If Mid(UserKey, 2, 1) <> "C" Then
+                'User not licenced
+                iMsgR = MsgBox("Your licence does not include the Credentials option", MsgBoxStyle.OkOnly, "Credentials Licence")
+                Exit Sub
+            End If
+        End If
+        CredentialsReport(RptNo)
+    End Sub
+
+    ''' <summary>The report itself, run by Credentials once the licence check has passed.</summary>
+    Public Sub CredentialsReport(ByRef RptNo As String)
         On Error GoTo L0
 
         Dim SortLine(500) As String
@@ -156,14 +168,6 @@ Module ReportCRED
         ReDim DataTransfer.MBEventSub(lEventSub)
         ReDim DataTransfer.MBEventCardUID(lEventSub)
         ReDim DataTransfer.MBEventCardNote(lEventSub)
-
-        If RptNo = "RPTCRED" Then
-            If Mid(UserKey, 2, 1) <> "C" Then
-                'User not licenced
-                iMsgR = MsgBox("Your licence does not include the Credentials option", MsgBoxStyle.OkOnly, "Credentials Licence")
-                Exit Sub
-            End If
-        End If
 
         OnlyToNeeded = -1
         DateRange.ShowDialog()
@@ -513,19 +517,19 @@ Module ReportCRED
                                         CardGroupVote24Mths(CrtSub) = CardGroupVote24Mths(CrtSub) + 1
                                         CardGroupMonths(CrtSub, 2, MM) = CardGroupMonths(CrtSub, 2, MM) + 1
                                     End If
+                                End If
                                     If sFlippedGroupDate > DateStandLess12Flpd And sFlippedGroupDate <= DateStandFlipped Then
                                         If CardGroupMonths(CrtSub, 3, MM) < MeetingsPerMonth Then
                                             CardGroupStand12Mths(CrtSub) = CardGroupStand12Mths(CrtSub) + 1
                                             CardGroupMonths(CrtSub, 3, MM) = CardGroupMonths(CrtSub, 3, MM) + 1
                                         End If
+                                    End If
                                         If sFlippedGroupDate > DateStandLess24Flpd And sFlippedGroupDate <= DateStandFlipped Then
                                             If CardGroupMonths(CrtSub, 4, MM) < MeetingsPerMonth Then
                                                 CardGroupStand24Mths(CrtSub) = CardGroupStand24Mths(CrtSub) + 1
                                                 CardGroupMonths(CrtSub, 4, MM) = CardGroupMonths(CrtSub, 4, MM) + 1
                                             End If
                                         End If
-                                    End If
-                                End If
                             End If
                         End If
                     Next z
@@ -578,7 +582,7 @@ Module ReportCRED
                 End If
 
                 If Okay Then
-                    FilterTickBoxes.LstGroup.Items.Add(New DataTransfer.CLstItem(CrdName(CardSub), 0))
+                    FilterTickBoxes.LstGroup.Items.Add(New DataTransfer.CLstItem(CrdName(CardSub), CardSub))
                 End If
             Next
             FilterTickBoxes.CurrentArray = "RPTCRED"
@@ -833,6 +837,8 @@ Module ReportCRED
         End If
         If PrintToFile Then
             If OutputFileType = "EXCEL" Then
+                GetOutputFileName(ExitOkay, OutputFileType)
+                If Not ExitOkay Then Exit Sub
                 ' The worksheet is opened only for Excel file output, and every later XLWS write
                 ' depends on it.
                 OpenExcelFile(XLAPP, XLWB, XLWS)

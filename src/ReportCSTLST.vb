@@ -676,7 +676,7 @@ GotoNextCard:
 
             If Not SplitNameAndAddress Then
                 If sCrtFirstName <> "" Then
-                    sX = sCrtLastName & ", " & sCrtFirstName & sCrtAddr1
+                    sX = sCrtLastName & ", " & sCrtFirstName & ", " & sCrtAddr1
                 Else
                     sX = sCrtLastName & ", " & sCrtAddr1
                 End If
@@ -770,6 +770,7 @@ PrintError:
         TotLines = 0
         NoDateStamp = 0
         If ExcelFile Then MergeCols = "BC"
+        HdgText = "Member List"
 
         Call ReportHeading(ShowPrtDialog, NeedHdg, NewPageFlag, HdgText, HdgTabs, XLWS, MergeCols, NoDateStamp, TotLines, XLRow, PrnCopies, PrtCancelled)
 

@@ -813,8 +813,11 @@ L1:
             If BadDate Then
                 Exit Sub
             End If
-            ' DateDiff by month counts month boundaries crossed and ignores the day of month.
+            ' DateDiff by month counts month boundaries crossed and ignores the day of month, so a
+            ' month not yet completed by BaseDate's day is taken off again.
             NbrMonths = CShort(DateDiff(DateInterval.Month, CDate(sCrtField), CDate(BaseDate)))
+            If NbrMonths > 0 And CDate(BaseDate).Day < CDate(sCrtField).Day Then NbrMonths -= 1
+            If NbrMonths < 0 And CDate(BaseDate).Day > CDate(sCrtField).Day Then NbrMonths += 1
             If NbrMonths < 0 Then
                 IsNegative = True
             Else
@@ -824,8 +827,7 @@ L1:
             ' or "-03" when negative.
             I = Math.Abs(NbrMonths)
             N = I \ 12
-            J = (I Mod 12) - 1
-            If J < 0 Then J = 0
+            J = I Mod 12
             sX1 = CStr(N)
             If Len(sX1) = 1 Then sX1 = "0" & sX1
             sX2 = CStr(J)

@@ -1618,27 +1618,6 @@ LinksProcessed:
 
                         If InvoiceInclusive = "Y" Then APIOrdRec.IsTaxInclusive = True Else APIOrdRec.IsTaxInclusive = False
 
-                        If InvoiceDelivery = "C" Then
-
-                            APIInvRec.InvoiceDeliveryStatus = MYOB.AccountRight.SDK.Contracts.Version2.Sale.DocumentAction.Print
-
-                            ' Get email address from customer record
-
-                            If CrdDeliveryID(CrtSub) = "E" And CrdEmail(CrtSub) <> "" Then
-                                APIInvRec.InvoiceDeliveryStatus = MYOB.AccountRight.SDK.Contracts.Version2.Sale.DocumentAction.Email
-                            End If
-                            If CrdDeliveryID(CrtSub) = "B" And CrdEmail(CrtSub) <> "" Then
-                                APIInvRec.InvoiceDeliveryStatus = MYOB.AccountRight.SDK.Contracts.Version2.Sale.DocumentAction.PrintAndEmail
-                            End If
-                        Else
-                            If InvoiceDelivery = "P" Then APIInvRec.InvoiceDeliveryStatus = MYOB.AccountRight.SDK.Contracts.Version2.Sale.DocumentAction.Print
-                            If InvoiceDelivery = "E" And CrdEmail(CrtSub) <> "" Then
-                                APIInvRec.InvoiceDeliveryStatus = MYOB.AccountRight.SDK.Contracts.Version2.Sale.DocumentAction.Email
-                            End If
-                            If InvoiceDelivery = "B" Then APIInvRec.InvoiceDeliveryStatus = MYOB.AccountRight.SDK.Contracts.Version2.Sale.DocumentAction.PrintAndEmail
-                            If InvoiceDelivery = "N" Then APIInvRec.InvoiceDeliveryStatus = MYOB.AccountRight.SDK.Contracts.Version2.Sale.DocumentAction.[Nothing]
-                        End If
-
                         APIOrdRec.Comment = UserComment
                         ' Use this routine with the name of the member as the LastName or CompanyName
 

@@ -73,6 +73,7 @@ Module ReportSTG
         Call CommonRoutines.SetupIdentifiers(IDFValue)
         Dim LastCnt(TotCardSub) As Decimal
         If RptNo = "RPTSTG" Then Call CommonRoutines.ReadContactLogs(CLCardRecUID, CLDate, CLNotes, LogTotal, ArrayLen)
+        If CustomersExtraRead = False Then Call ReadMoreCustomerDetails(MaxCardSub, TotCardSub)
         For I = 1 To TotCardSub
             LastLen = Len(CrdLastName(I))
             If LastLen > MaxLastNameLen Then MaxLastNameLen = LastLen

@@ -221,7 +221,8 @@ TryAgain:
                             End If
 
                             ' If the list ID does not match what we are looking for - next record
-                            If ReqdListID(I) <> ListID Then GoTo MainLineNext
+                            ' (an ID of 0 is " All entries" of that list)
+                            If ReqdListID(I) <> 0 And ReqdListID(I) <> ListID Then GoTo MainLineNext
                         End If
                     Next I
 

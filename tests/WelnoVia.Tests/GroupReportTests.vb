@@ -1,0 +1,147 @@
+Imports System.Globalization
+Imports System.Windows.Forms
+Imports WelnoVia
+
+''' <summary>The group reports (jobs 24-28) from MainF's menu, on groups made through Maintain Groups.</summary>
+Public Class GroupReportTests
+    ''' <summary>The InputBox the program asks a new group's name with.</summary>
+    Private Shared Function NamedInput(text As String) As Ui.Answer
+        Return Function(f As Form)
+                   If f.Name <> "" OrElse f.Controls.OfType(Of TextBox)().Count <> 1 Then Return False
+                   f.Controls.OfType(Of TextBox)().First().Text = text
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Groups › Maintain Groups: a new group with its date, members and calendar repeat, saved by OK.</summary>
+    Friend Shared Sub AddGroup(name As String, dated As String, members As String(), every As String, period As String)
+        ' A default instance shown modally over an earlier test's MainF is disposed with it under Mono (see report).
+        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.EventsSetup = Nothing)
+        Fresh.Menu("EventMaint", Ui.OnForm("EventsSetup", Sub(f)
+                                                              Ui.Press(f, "CmdNew")
+                                                              Dim left = Ui.Find(Of CheckedListBox)(f, "List1")
+                                                              For i = 0 To left.Items.Count - 1
+                                                                  If members.Contains(left.Items(i).ToString()) Then left.SetItemChecked(i, True)
+                                                              Next
+                                                              Ui.Press(f, "CmdRight")
+                                                              Ui.Find(Of TextBox)(f, "TxtDate").Text = dated
+                                                              Ui.Find(Of TextBox)(f, "TxtEventNote").Text = name & " note"
+                                                              Ui.Find(Of CheckBox)(f, "ChkCalendar").Checked = True
+                                                              Ui.Find(Of TextBox)(f, "TxtFreq").Text = every
+                                                              Ui.Find(Of ComboBox)(f, "CmbDayMonths").Text = period
+                                                              Ui.Press(f, "Exit_Renamed")
+                                                          End Sub), NamedInput(name))
+    End Sub
+
+    ''' <summary>Two groups: Choir (monthly from 5 Jan 2027) and Working Bee (fortnightly from 20 Dec 2026).</summary>
+    Private Shared Function StartWithGroups() As String
+        Dim data = Fresh.StartLinked()
+        AddGroup("Choir", "05/01/2027", {"Smith, John", "Nguyen, Thanh", "Kelly, Siobhan"}, "1", "Months")
+        AddGroup("Working Bee", "20/12/2026", {"Smith, John", "O'Brien, Patrick"}, "2", "Weeks")
+        Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", Path.Combine(Fresh.Root, "Print"))
+        Return data
+    End Function
+
+    Friend Shared Function Output(choice As String) As Ui.Answer
+        Return Ui.OnForm("PrintOptions", Sub(f)
+                                             Ui.Find(Of RadioButton)(f, choice).Checked = True
+                                             Ui.Press(f, "Exit_Renamed")
+                                         End Sub)
+    End Function
+
+    ''' <summary>Fresh.Menu for the menu items MainF declares Friend (late binding reaches only Public ones).</summary>
+    Friend Shared Sub FriendMenu(name As String, ParamArray answers() As Ui.Answer)
+        Ui.Run(Sub()
+                   Dim main = WelnoVia.My.MyProject.Forms.MainF
+                   CType(main.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(main), ToolStripMenuItem).PerformClick()
+               End Sub, formAnswers:=answers)
+    End Sub
+
+    ''' <summary>The rows of the one file a report printed into the print folder.</summary>
+    Friend Shared Function Printed() As String()
+        Return File.ReadAllLines(Directory.GetFiles(Path.Combine(Fresh.Root, "Print")).Single())
+    End Function
+
+    <Fact>
+    Public Sub GroupListPrintsEachGroupWithItsDateAndNote()
+        StartWithGroups()
+        Fresh.Menu("RptEventList", Output("OptPrinter"))
+        Dim rows = Printed()
+        Assert.Contains("05/01/2027" & vbTab & "Choir" & vbTab & "Not Allocated" & vbTab & "Choir note", rows)
+        Assert.Contains("20/12/2026" & vbTab & "Working Bee" & vbTab & "Not Allocated" & vbTab & "Working Bee note", rows)
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub GroupMembersListsTheChosenGroupsMembersInAnExcelFile()
+        StartWithGroups()
+        Dim target = Path.Combine(Fresh.Root, "Choir.xlsx")
+        Fresh.Menu("RptEventParts", Ui.OnForm("FilterEvents", Sub(f)
+                                                                 Ui.Find(Of ComboBox)(f, "CmbEvent").Text = "Choir"
+                                                                 Ui.Find(Of CheckBox)(f, "ChkPhone").Checked = True
+                                                                 Ui.Press(f, "Exit_Renamed")
+                                                             End Sub), Output("OptExcel"), Fresh.SaveAs(target))
+        Assert.True(Ui.Said("An Excel file has been created"), String.Join(" | ", Ui.Messages))
+        Dim rows = File.ReadAllLines(Path.Combine(Fresh.Root, "Choir.XLSX"))
+        Dim members = rows.SkipWhile(Function(r) Not r.StartsWith("Last Name")).Skip(1).Where(Function(r) r <> "").ToArray()
+        Assert.Equal({"Kelly" & vbTab & "Siobhan" & vbTab & "02 9607 4410", "Nguyen" & vbTab & "Thanh" & vbTab & "02 9822 7781", "Smith" & vbTab & "John" & vbTab & "02 9601 2345"}, members)
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub MemberGroupsGivesEachMembersGroupsInAPdfFile()
+        StartWithGroups()
+        Ui.Run(Sub() AModule1.LeaveExcelClosed = True) ' Preferences' "leave Excel closed": no PDF viewer here (see report)
+        Dim target = Path.Combine(Fresh.Root, "groups.pdf")
+        Fresh.Menu("RptMBEvents", Ui.OnForm("FilterMBEvents", Sub(f) Ui.Press(f, "Exit_Renamed")), Output("OptPDF"), Fresh.SaveAs(target),
+                   Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")), Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        Assert.True(Ui.Said("A PDF file has been created"), String.Join(" | ", Ui.Messages))
+        Dim rows = File.ReadAllLines(Path.Combine(Fresh.Root, "groups.PDF"))
+        Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("Member" & vbTab)).Skip(1).Where(Function(r) r <> "").ToArray()
+        Assert.Equal({"Kelly,  Siobhan" & vbTab & "'05/01/2027" & vbTab & "Choir" & vbTab & "Choir note",
+                      "Nguyen,  Thanh" & vbTab & "'05/01/2027" & vbTab & "Choir" & vbTab & "Choir note",
+                      "O'Brien,  Patrick" & vbTab & "'20/12/2026" & vbTab & "Working Bee" & vbTab & "Working Bee note",
+                      "Smith,  John" & vbTab & "'20/12/2026" & vbTab & "Working Bee" & vbTab & "Working Bee note",
+                      vbTab & "'05/01/2027" & vbTab & "Choir" & vbTab & "Choir note"}, body)
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub EventCalendarPreviewsEachRepeatWithinTheMonthsChosen()
+        StartWithGroups()
+        Dim before As CultureInfo = Nothing
+        ' The program requires (and its locale check, through the kernel32 stand-in, reports) a
+        ' dd/MM/yyyy short date; Mono's own en-AU culture says d/MM/yyyy (see report).
+        Ui.Run(Sub()
+                   before = Threading.Thread.CurrentThread.CurrentCulture
+                   Dim c = CType(before.Clone(), CultureInfo)
+                   c.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+                   Threading.Thread.CurrentThread.CurrentCulture = c
+               End Sub)
+        Try
+            FriendMenu("RptCalendar", Ui.OnForm("FilterCalendar", Sub(f)
+                                                                     Ui.Find(Of TextBox)(f, "TxtMonths").Text = "3"
+                                                                     Ui.Press(f, "Exit_Renamed")
+                                                                 End Sub), Output("OptPreview"))
+        Finally
+            Ui.Run(Sub() Threading.Thread.CurrentThread.CurrentCulture = before)
+        End Try
+        Dim events = Printed().Where(Function(r) r.Contains(vbTab & "Choir" & vbTab) Or r.Contains(vbTab & "Working Bee" & vbTab)).Select(Function(r) r.Split(vbTab(0))(0) & " " & r.Split(vbTab(0))(1)).ToArray()
+        Assert.Equal({"'20/12/2026 Working Bee", "'03/01/2027 Working Bee", "'05/01/2027 Choir", "'17/01/2027 Working Bee", "'31/01/2027 Working Bee",
+                      "'05/02/2027 Choir", "'14/02/2027 Working Bee", "'28/02/2027 Working Bee", "'05/03/2027 Choir"}, events)
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub MemberParticipationIsRefusedByItsLicenceLetterEvenBehindTheMenusCheck()
+        StartWithGroups()
+        Fresh.Menu("RptMBPartn")
+        Assert.True(Ui.Said("does not include the Credentials option"), String.Join(" | ", Ui.Messages))
+        ' Behind CallReport's check: what it calls next checks again and refuses, showing no form.
+        Ui.Run(Sub() ReportGROUPS.PrintGroups("RPTMPT"))
+        Assert.Equal({"Credentials Licence: Your current software registration does not include the Credentials option"}, Ui.Messages)
+        Assert.False(Directory.Exists(Path.Combine(Fresh.Root, "Print")))
+        Fresh.Quit()
+    End Sub
+End Class
