@@ -77,7 +77,7 @@ Module ReportCARDS
             If FolderDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
                 TargetPath = FolderDlg.SelectedPath
                 TargetFile = ""
-                OutputFilePath = TargetPath & "\"
+                OutputFilePath = TargetPath & IO.Path.DirectorySeparatorChar
                 ExitOkay = True
             Else
                 TargetPath = ""

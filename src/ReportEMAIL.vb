@@ -27,6 +27,8 @@ Module ReportEMAIL
         If CustomersExtraRead = False Then Call ReadMoreCustomerDetails(MaxCardSub, TotCardSub)
 
         ReDim AryTBItemSelected(TotCardSub)
+        ' The member list starts unfiltered, not with the custom list chosen in another report.
+        SelectedListNbr = 0 : SelectedListID = 0
         FilterEmail.ShowDialog()
         FilterEmail.Dispose()
         ' Cancelling either form ends the run before any email is sent.

@@ -37,6 +37,8 @@ Module ReportLabels
         ReDim MemAssocUID(TotCardSub, MaxAssocSub)
 
         ReadAssocFile()
+        ' The member list starts unfiltered, not with the custom list chosen in another report.
+        SelectedListNbr = 0 : SelectedListID = 0
 
         ' Each dialog sets ExitOkay, and a cancel ends the run through MainWrapup.
         FilterLBLFilter.ShowDialog()

@@ -39,10 +39,10 @@ struct locale_entry {
     const char *short_date; /* Windows short date pattern */
 };
 
-/* The locales known here. Anything else (C, POSIX, unset or not listed) is the invariant locale, as Mono's
+/* The locales known here, with the short dates of Mono's own cultures for them. Anything else (C, POSIX, unset or not listed) is the invariant locale, as Mono's
  * own CultureInfo takes it. */
 static const struct locale_entry locales[] = {
-    { "en_AU", 0x0C09, "dd/MM/yyyy" },
+    { "en_AU", 0x0C09, "d/MM/yyyy" },
     { "en_GB", 0x0809, "dd/MM/yyyy" },
     { "en_NZ", 0x1409, "d/MM/yyyy" },
     { "en_US", 0x0409, "M/d/yyyy" },

@@ -57,7 +57,8 @@ Public Module Fresh
     Public Sub Menu(name As String, ParamArray answers() As Ui.Answer)
         Ui.Run(Sub()
                    Dim main = WelnoVia.My.MyProject.Forms.MainF
-                   CType(CallByName(main, name, CallType.Get), ToolStripMenuItem).PerformClick()
+                   Dim item = main.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+                   CType(item.GetValue(main), ToolStripMenuItem).PerformClick()
                End Sub, formAnswers:=answers)
     End Sub
 
@@ -79,6 +80,14 @@ Public Module Fresh
 
     ''' <summary>Closes the program as File › Exit does (the settings files are written).</summary>
     Public Sub Quit()
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Close())
+        Ui.Run(Sub()
+                   WelnoVia.My.MyProject.Forms.MainF.Close()
+                   ' As at a new start of the program, every form's default instance is made anew.
+                   Dim forms = WelnoVia.My.MyProject.Forms
+                   For Each p In forms.GetType().GetProperties().Where(Function(x) GetType(Form).IsAssignableFrom(x.PropertyType))
+                       Dim f = forms.GetType().GetField("m_" & p.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+                       If f IsNot Nothing AndAlso f.GetValue(forms) IsNot Nothing Then p.SetValue(forms, Nothing)
+                   Next
+               End Sub)
     End Sub
 End Module

@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.Windows.Forms
 Imports WelnoVia
 
@@ -16,8 +15,6 @@ Public Class GroupReportTests
 
     ''' <summary>Groups › Maintain Groups: a new group with its date, members and calendar repeat, saved by OK.</summary>
     Friend Shared Sub AddGroup(name As String, dated As String, members As String(), every As String, period As String)
-        ' A default instance shown modally over an earlier test's MainF is disposed with it under Mono (see report).
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.EventsSetup = Nothing)
         Fresh.Menu("EventMaint", Ui.OnForm("EventsSetup", Sub(f)
                                                               Ui.Press(f, "CmdNew")
                                                               Dim left = Ui.Find(Of CheckedListBox)(f, "List1")
@@ -49,14 +46,6 @@ Public Class GroupReportTests
                                              Ui.Press(f, "Exit_Renamed")
                                          End Sub)
     End Function
-
-    ''' <summary>Fresh.Menu for the menu items MainF declares Friend (late binding reaches only Public ones).</summary>
-    Friend Shared Sub FriendMenu(name As String, ParamArray answers() As Ui.Answer)
-        Ui.Run(Sub()
-                   Dim main = WelnoVia.My.MyProject.Forms.MainF
-                   CType(main.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(main), ToolStripMenuItem).PerformClick()
-               End Sub, formAnswers:=answers)
-    End Sub
 
     ''' <summary>The rows of the one file a report printed into the print folder.</summary>
     Friend Shared Function Printed() As String()
@@ -110,23 +99,10 @@ Public Class GroupReportTests
     <Fact>
     Public Sub EventCalendarPreviewsEachRepeatWithinTheMonthsChosen()
         StartWithGroups()
-        Dim before As CultureInfo = Nothing
-        ' The program requires (and its locale check, through the kernel32 stand-in, reports) a
-        ' dd/MM/yyyy short date; Mono's own en-AU culture says d/MM/yyyy (see report).
-        Ui.Run(Sub()
-                   before = Threading.Thread.CurrentThread.CurrentCulture
-                   Dim c = CType(before.Clone(), CultureInfo)
-                   c.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
-                   Threading.Thread.CurrentThread.CurrentCulture = c
-               End Sub)
-        Try
-            FriendMenu("RptCalendar", Ui.OnForm("FilterCalendar", Sub(f)
-                                                                     Ui.Find(Of TextBox)(f, "TxtMonths").Text = "3"
-                                                                     Ui.Press(f, "Exit_Renamed")
-                                                                 End Sub), Output("OptPreview"))
-        Finally
-            Ui.Run(Sub() Threading.Thread.CurrentThread.CurrentCulture = before)
-        End Try
+        Fresh.Menu("RptCalendar", Ui.OnForm("FilterCalendar", Sub(f)
+                                                                 Ui.Find(Of TextBox)(f, "TxtMonths").Text = "3"
+                                                                 Ui.Press(f, "Exit_Renamed")
+                                                             End Sub), Output("OptPreview"))
         Dim events = Printed().Where(Function(r) r.Contains(vbTab & "Choir" & vbTab) Or r.Contains(vbTab & "Working Bee" & vbTab)).Select(Function(r) r.Split(vbTab(0))(0) & " " & r.Split(vbTab(0))(1)).ToArray()
         Assert.Equal({"'20/12/2026 Working Bee", "'03/01/2027 Working Bee", "'05/01/2027 Choir", "'17/01/2027 Working Bee", "'31/01/2027 Working Bee",
                       "'05/02/2027 Choir", "'14/02/2027 Working Bee", "'28/02/2027 Working Bee", "'05/03/2027 Choir"}, events)

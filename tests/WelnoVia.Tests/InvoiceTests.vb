@@ -18,18 +18,20 @@ Public Class InvoiceTests
     ''' <summary>The sales of the kind ("ItemInvoices"/"ItemOrders") dated 10/12/2026, by customer Card ID.</summary>
     Private Shared Function Posted(kind As String) As Dictionary(Of String, JObject)
         Dim c = Company()
-        Dim ids = c("Customers").ToDictionary(Function(x) CStr(x("UID")), Function(x) CStr(x("DisplayID")))
-        Return c(kind).Cast(Of JObject).Where(Function(s) CStr(s("Date")).StartsWith("2026-12-10")).ToDictionary(Function(s) ids(CStr(s("Customer")("UID"))), Function(s) s)
+        Dim ids = c("Customers").Cast(Of JToken)().ToDictionary(Function(x) CStr(x("UID")), Function(x) CStr(x("DisplayID")))
+        Return c(kind).Cast(Of JObject).Where(Function(s) CDate(s("Date")) = New Date(2026, 12, 10)).ToDictionary(Function(s) ids(CStr(s("Customer")("UID"))), Function(s) s)
     End Function
 
     Private Shared Function ItemNumber(line As JToken) As String
-        Return CStr(Company()("Items").First(Function(i) CStr(i("UID")) = CStr(line("Item")("UID")))("Number"))
+        Dim uid = line.SelectToken("Item.UID").ToString()
+        Return Company().SelectToken("Items[?(@.UID == '" & uid & "')].Number").ToString()
     End Function
 
     ''' <summary>FilterINV answered: Invoices or Orders, a method, member types ticked, item quantities.</summary>
     Private Shared Function Options(orders As Boolean, method As String, types As String(), Optional quantities As Dictionary(Of String, String) = Nothing, Optional more As Action(Of Form) = Nothing) As Ui.Answer
         Return Ui.OnForm("FilterINV", Sub(f)
                                           Ui.Find(Of RadioButton)(f, If(orders, "OptORD", "OptINV")).Checked = True
+                                          Ui.Find(Of RadioButton)(f, "OptSelectMem").Checked = True
                                           Ui.Find(Of RadioButton)(f, method).Checked = True
                                           Dim lst = Ui.Find(Of CheckedListBox)(f, "LstMembers")
                                           For i = 0 To lst.Items.Count - 1
@@ -105,7 +107,7 @@ Public Class InvoiceTests
             Assert.Equal(50D, CDec(line("UnitPrice")))
             Assert.Equal(100D, CDec(line("Total")))
             Assert.Equal("FRE", CStr(line("TaxCode")("Code")))
-            Assert.Equal(CStr(Company()("Jobs").First(Function(j) CStr(j("Number")) = "200")("UID")), CStr(line("Job")("UID")))
+            Assert.Equal(Company().SelectToken("Jobs[?(@.Number == '200')].UID").ToString(), line.SelectToken("Job.UID").ToString())
         Next
 
         ' The Invoice Summary the run offered, written through Excel to the file the user chose.

@@ -14,13 +14,13 @@ Public Class ListReportTests
         Return File.ReadAllLines(files(0)).Select(Function(l) String.Join("|", l.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
     End Function
 
-    ''' <summary>
-    ''' Clicks a Reports menu item that MainF holds as a Friend field (Fresh.Menu finds Public ones
-    ''' only), found by its name in MainF's menu strip.
-    ''' </summary>
+    ''' <summary>Clicks a menu item that MainF holds as a Friend field (Fresh.Menu finds Public ones only).</summary>
     Private Shared Sub FriendMenu(name As String, ParamArray answers() As Ui.Answer)
-        Ui.Run(Sub() CType(WelnoVia.My.MyProject.Forms.MainF.MainMenu1.Items.Find(name, True).Single(), ToolStripMenuItem).PerformClick(),
-               formAnswers:=answers)
+        Ui.Run(Sub()
+                   Dim main = WelnoVia.My.MyProject.Forms.MainF
+                   Dim item = main.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                   CType(item.GetValue(main), ToolStripMenuItem).PerformClick()
+               End Sub, formAnswers:=answers)
     End Sub
 
     ''' <summary>A fresh print folder under Fresh.Root, named for the stand-in.</summary>
@@ -148,10 +148,13 @@ Public Class ListReportTests
         Dim folder = PrintFolder()
         Fresh.Menu("MnuRptRec", Preview(), Tick("Smith, John"))
         Dim rows = Printed(folder)
-        Dim text = String.Join(" / ", rows)
-        Dim msgs = String.Join(" | ", Ui.Messages)
         Fresh.Quit()
-        Assert.True(False, text & " msgs: " & msgs)
+        Assert.Contains("|Member Record: Smith, John", rows)
+        Assert.Contains("Card ID|'SMI-01", rows)
+        Assert.Contains("Email|john.smith@example.com.au", rows)
+        Assert.Contains("Member Type|Full Member", rows)
+        Assert.Contains("Renewal Date|'01/07/2026", rows)
+        Assert.Contains("|No Participation events", rows)
     End Sub
 
     ''' <summary>Job 44: members by the renewal date custom field.</summary>
@@ -168,10 +171,14 @@ Public Class ListReportTests
                                             End Sub),
                    Preview())
         Dim rows = Printed(folder)
-        Dim text = String.Join(" / ", rows)
-        Dim msgs = String.Join(" | ", Ui.Messages)
         Fresh.Quit()
-        Assert.True(False, text & " msgs: " & msgs)
+        Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("Member ID")).ToList()
+        Assert.Equal({"Member ID|LastName|FirstName|Member Type|Month", "",
+                      "BAK-01|BANKSIA BAKERY PTY LTD||Corporate|July",
+                      "HRE-01|HARBOUR REAL ESTATE PTY LTD||Corporate|September",
+                      "KEL-01|KELLY|Siobhan|Full Member|July"}, body.Take(5))
+        Assert.Contains("OBR-01|O'BRIEN|Patrick|Life Member", body)
+        Assert.Contains("SMI-02|SMITH|Margaret|Associate|July", body)
     End Sub
 
     ''' <summary>Job 39: labels laid out three to a row, as Preferences and Label Details set them.</summary>
@@ -181,6 +188,7 @@ Public Class ListReportTests
         Dim folder = PrintFolder()
         Fresh.Menu("MnuPrefs",
                    Ui.OnForm("Preferences", Sub(f)
+                                                Ui.Find(Of TabControl)(f, "TabControl1").SelectedTab = Ui.Find(Of TabPage)(f, "TabPage4")
                                                 Ui.Find(Of TextBox)(f, "TxtLblsRow").Text = "3"
                                                 Ui.Press(f, "CmdLabel")
                                                 Ui.Press(f, "Exit_Renamed")
@@ -189,7 +197,6 @@ Public Class ListReportTests
                                                Ui.Find(Of TextBox)(f, "TxtLines").Text = "5"
                                                Ui.Press(f, "Exit_Renamed")
                                            End Sub))
-        Dim prefMsgs = String.Join(" | ", Ui.Messages)
         FriendMenu("RptMBLabels",
                    Ui.OnForm("FilterLBLFilter", Sub(f)
                                                     Dim list = Ui.Find(Of CheckedListBox)(f, "List1")
@@ -205,10 +212,12 @@ Public Class ListReportTests
                                                     Ui.Press(f, "Exit_Renamed")
                                                 End Sub))
         Dim rows = Printed(folder)
-        Dim text = String.Join(" / ", rows)
-        Dim msgs = String.Join(" | ", Ui.Messages)
         Fresh.Quit()
-        Assert.True(False, prefMsgs & " // " & text & " msgs: " & msgs)
+        ' Three labels across, the next row of labels five lines down (Smith's second address salutation leads).
+        Assert.Equal("Mr Smith John Smith||Thanh Nguyen||Margaret Smith", rows(0))
+        Assert.Equal("14 Wattle Road||Unit 4||14 Wattle Road", rows(1))
+        Assert.StartsWith("Linh Nguyen||Minh Nguyen", rows(5))
+        Assert.Equal(11, rows.Count)
     End Sub
 
     ''' <summary>Job 42: the on-screen grid of members with their custom lists and fields.</summary>
@@ -223,8 +232,139 @@ Public Class ListReportTests
                                                Next
                                                Ui.Press(f, "CmdOkay")
                                            End Sub))
-        Dim msgs = String.Join(" | ", Ui.Messages)
         Fresh.Quit()
-        Assert.True(False, String.Join(" / ", shown) & " msgs: " & msgs)
+        ' The ten active cards (Williams is inactive), with their lists and fields.
+        Assert.Equal(10, shown.Count)
+        Assert.Contains("SMI-01|Smith|John|Full Member|Current|North|15/03/2012|01/07/2026|14/05/1961", shown)
+        Assert.Contains("PAT-01|Patel|Priya|Applicant||Central|||11/11/1990", shown)
+    End Sub
+
+    ''' <summary>
+    ''' Job 37: with no data field the program says so; a field made in DataSpecs and a value
+    ''' given in DataValues then show in the Member Raw Data report.
+    ''' </summary>
+    <Fact>
+    Public Sub RawDataShowsTheValuesOfTheDataFields()
+        Fresh.StartLinked()
+        Dim folder = PrintFolder()
+        Fresh.Menu("MnuRAW")
+        Assert.True(Ui.Said("No Data fields exist yet"))
+        Fresh.Menu("MnuSpecs", Ui.OnForm("DataSpecs", Sub(f)
+                                                           Ui.Press(f, "CmdAdd")
+                                                           Ui.Find(Of TextBox)(f, "TxtFld").Text = "Locker"
+                                                           Dim types = Ui.Find(Of ComboBox)(f, "CmbTypes")
+                                                           types.SelectedIndex = types.FindStringExact("Text")
+                                                           Ui.Press(f, "CmdUpdate")
+                                                           Ui.Press(f, "Exit_Renamed")
+                                                       End Sub))
+        Fresh.Menu("MnuDBValues", Ui.OnForm("DataValues", Sub(f)
+                                                              Dim grid = Ui.Find(Of DataGridView)(f, "DG")
+                                                              Dim column = grid.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.HeaderText = "Locker")
+                                                              Dim row = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("M").Value) = "Smith, John")
+                                                              row.Cells(column.Index).Value = "L12"
+                                                              Ui.Press(f, "Exit_Renamed")
+                                                          End Sub))
+        Fresh.Menu("MnuRAW", Ui.OnForm("FilterRAW", Sub(f)
+                                                        Ui.Find(Of RadioButton)(f, "Opt3").Checked = True
+                                                        Dim branches = Ui.Find(Of ComboBox)(f, "CmbList3")
+                                                        branches.SelectedIndex = branches.FindStringExact("North")
+                                                        Ui.Press(f, "Exit_Renamed")
+                                                    End Sub), Preview(), Tick("Locker"))
+        Dim rows = Printed(folder)
+        Fresh.Quit()
+        Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("Card ID")).Take(5).ToList()
+        Assert.Equal({"Card ID|Last Name|First Name|Member Status|Locker",
+                      "HRE-01|HARBOUR REAL ESTATE PTY LTD||Corporate",
+                      "KEL-01|KELLY|Siobhan|Full Member",
+                      "SMI-01|SMITH|John|Full Member|L12",
+                      "SMI-02|SMITH|Margaret|Associate"}, body)
+    End Sub
+
+    ''' <summary>
+    ''' Job 38 and FilterEmailTxt: one mail with the subject, text and attachment for each chosen
+    ''' member with an address; the member without one gets the program's message.
+    ''' </summary>
+    <Fact>
+    Public Sub MemberEmailsSendOneMailToEachChosenMember()
+        Fresh.StartLinked()
+        Dim outbox = Path.Combine(Fresh.Root, "Outbox")
+        Environment.SetEnvironmentVariable("WELNOVIA_OUTBOX_FOLDER", outbox)
+        Dim notice = Path.Combine(Fresh.Root, "Notice.txt")
+        File.WriteAllText(notice, "AGM on 1 February")
+        Dim chosen = {"Smith, John", "Kelly, Siobhan", "O'Brien, Patrick"}
+        FriendMenu("ReportMBEmails",
+                   Ui.OnForm("FilterEmail", Sub(f)
+                                                Dim list = Ui.Find(Of CheckedListBox)(f, "List1")
+                                                For i = 0 To list.Items.Count - 1
+                                                    list.SetItemChecked(i, chosen.Contains(list.Items(i).ToString()))
+                                                Next
+                                                Ui.Press(f, "Exit_Renamed")
+                                            End Sub),
+                   Ui.OnForm("FilterEmailTxt", Sub(f)
+                                                   Ui.Find(Of TextBox)(f, "TxtSubject").Text = "Annual General Meeting"
+                                                   Ui.Find(Of TextBox)(f, "TxtBody").Text = "Please come to the AGM."
+                                                   Ui.Find(Of CheckBox)(f, "ChkAttach").Checked = True
+                                                   Ui.Find(Of TextBox)(f, "TxtAttach").Text = notice
+                                                   Ui.Find(Of CheckBox)(f, "ChkAll").Checked = True
+                                                   Ui.Press(f, "Exit_Renamed")
+                                               End Sub))
+        Dim messages = Ui.Messages.ToList()
+        Fresh.Quit()
+        Dim mails = Directory.GetFiles(outbox).Select(Function(m) File.ReadAllLines(m)).ToList()
+        Assert.Equal({"To: john.smith@example.com.au", "To: s.kelly@example.com.au"}, mails.Select(Function(m) m(1)).OrderBy(Function(t) t))
+        For Each mail In mails
+            Assert.Equal("Subject: Annual General Meeting", mail(2))
+            Assert.Equal("Attachment: Notice.txt (" & notice & ")", mail(4))
+            Assert.Equal("Please come to the AGM.", mail.Last())
+        Next
+        Assert.Equal({"No Email Address: There is no Email Address for Member O'Brien, Patrick",
+                      "Emails sent: Total Emails sent this time = 2"}, messages)
+    End Sub
+
+    ''' <summary>
+    ''' Job 41 and FilterMBNoteFile: the notes of a notes workbook (written here by the Excel
+    ''' stand-in itself) that fall in the chosen months, with each member's name.
+    ''' </summary>
+    <Fact>
+    Public Sub MemberNotesListTheNotesOfTheWorkbookInTheDateRange()
+        Fresh.StartLinked()
+        Dim folder = PrintFolder()
+        Dim notes = Path.Combine(Fresh.Root, "Notes.xlsx")
+        Dim excel As New Microsoft.Office.Interop.Excel.Application()
+        Dim book = excel.Workbooks.Add()
+        Dim sheet = book.Worksheets(1)
+        Dim lines = {({"Date", "Member ID", "Member Name", "Note Type", "Note"}),
+                     ({"15/08/2026", "SMI-01", "Smith, John", "Phone", "Asked about renewal"}),
+                     ({"20/11/2026", "KEL-01", "Kelly, Siobhan", "Visit", "Paid her fees"}),
+                     ({"03/03/2020", "NGU-01", "Nguyen, Thanh", "Phone", "Too early"})}
+        For r = 0 To lines.Length - 1
+            For c = 0 To 4
+                sheet.Cells(r + 1, c + 1).Value = lines(r)(c)
+            Next
+        Next
+        book.SaveAs(notes)
+        book.Close()
+        FriendMenu("RptMBNotes",
+                   Ui.OnForm("DateRangeMth", Sub(f)
+                                                 Dim years = Ui.Find(Of ComboBox)(f, "CmbFinYear")
+                                                 years.SelectedIndex = years.FindStringExact("Year ending June 2027")
+                                                 Ui.Find(Of ComboBox)(f, "FromMth").Text = "July"
+                                                 Ui.Find(Of ComboBox)(f, "ToMth").Text = "June"
+                                                 Ui.Press(f, "CmdOkay")
+                                             End Sub),
+                   Ui.OnForm("FilterMBNoteFile", Sub(f)
+                                                     Ui.Find(Of TextBox)(f, "TxtNoteFile").Text = notes
+                                                     Ui.Press(f, "Exit_Renamed")
+                                                 End Sub),
+                   Ui.OnForm("FilterMBNotes", Sub(f) Ui.Press(f, "Exit_Renamed")),
+                   Preview())
+        Dim rows = Printed(folder)
+        Fresh.Quit()
+        ' The 2020 note lies outside July 2026 - June 2027; the rows go by member ID.
+        Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("Date|")).ToList()
+        Assert.Equal({"Date|MemberID|Member Name|Member Type|Note Type|Notes", "",
+                      "'20/11/2026|'KEL-01|Kelly, Siobhan|Full Member|Visit|Paid her fees", "",
+                      "'15/08/2026|'SMI-01|Smith, John|Full Member|Phone|Asked about renewal",
+                      "Note Type:|All Note Types", "Sorted by:|Member ID"}, body)
     End Sub
 End Class

@@ -14,7 +14,7 @@ Public Class LocaleTests
             Assert.Equal("DD/MM/YYYY", MYOBODBC.GetLocaleString(MYOBODBC.LOCALE_SSHORTDATE))
             Assert.Equal("DMY", AModule1.WinDateFormat)
         Finally
-            Environment.SetEnvironmentVariable("LANG", "en_AU.UTF-8")
+            Environment.SetEnvironmentVariable("LANG", "en_GB.UTF-8")
             Fresh.Quit()
         End Try
     End Sub

@@ -49,7 +49,7 @@ Public Class MemberReportTests
     <Fact>
     Public Sub MemberAnniversariesGivesTheNextBirthdayAndMarriageWithTheirNumbers()
         Fresh.StartLinked()
-        GroupReportTests.FriendMenu("RptMBAnnouncements", Ok("FilterAnnounce"), GroupReportTests.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "ann.xlsx")))
+        Fresh.Menu("RptMBAnnouncements", Ok("FilterAnnounce"), GroupReportTests.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "ann.xlsx")))
         Dim rows = Body("ann.XLSX", "DisplayID")
         Dim i = Array.IndexOf(rows, "OBR-01" & vbTab & "O'Brien" & vbTab & "Patrick" & vbTab & "Life Member")
         Assert.True(i >= 0, String.Join(vbLf, rows))
