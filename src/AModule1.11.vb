@@ -166,14 +166,19 @@ Partial Module AModule1
             ' or less means the card was not found and the value row is dropped.
             CardSub = BinarySearch(CrdCardStrUID, sCardUID, TotCardSub)
             XFieldID = DataMemberFieldID(Membersub)
-            ' Rows are skipped when the card is missing, the field ID is 0 or less, or the data is
+            ' J is the value's field; it stays 0 when the field has been deleted.
+            J = 0
+            For K = 1 To TotDataFieldSub
+                If XFieldID > 0 And DataFieldID(K) = XFieldID Then J = K
+            Next
+            ' Rows are skipped when the card is missing, the field is gone, or the data is
             ' empty.
-            If CardSub > 0 And XFieldID > 0 And DataMemberData(Membersub) <> "" Then
+            If CardSub > 0 And J > 0 And DataMemberData(Membersub) <> "" Then
                 sX = DataMemberData(Membersub)
                 Okay = True
-                If DataFieldType(Membersub) = "D" Then
+                If DataFieldType(J) = "D" Then
                 End If
-                If DataFieldType(Membersub) = "N" Then
+                If DataFieldType(J) = "N" Then
                     If Not IsNumeric(sX) Then
                         Okay = False
                     End If

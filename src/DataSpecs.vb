@@ -17,7 +17,7 @@ Friend Class DataSpecs
         ExitOkay = False
         ' This marker file exists while the window is open. It is removed on OK and in
         ' Form_Unload.
-        FileOpen(9, ProgramDataFolder & "\DataBaseInUse.Txt", OpenMode.Output)
+        FileOpen(9, SystemFilePath & "\DataBaseInUse.Txt", OpenMode.Output)
         PrintLine(9, "DataBase in Use")
         FileClose(9)
 
@@ -88,17 +88,17 @@ Friend Class DataSpecs
 
     Private Sub Exit_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Exit_Renamed.Click
         ExitOkay = True
-        If FileExist(ProgramDataFolder & "\DataBaseInUse.Txt", GotError) Then
-            Kill(ProgramDataFolder & "\DataBaseInUse.Txt")
+        If FileExist(SystemFilePath & "\DataBaseInUse.Txt", GotError) Then
+            Kill(SystemFilePath & "\DataBaseInUse.Txt")
         End If
         WriteDataBaseFile()
         Me.Close()
     End Sub
 
-    Private Sub Form_Unload(ByVal Cancel As Integer)
+    Private Sub Form_Unload() Handles MyBase.FormClosed
 
-        If FileExist(ProgramDataFolder & "\DataBaseInUse.Txt", GotError) Then
-            Kill(ProgramDataFolder & "\DataBaseInUse.Txt")
+        If FileExist(SystemFilePath & "\DataBaseInUse.Txt", GotError) Then
+            Kill(SystemFilePath & "\DataBaseInUse.Txt")
         End If
 
     End Sub

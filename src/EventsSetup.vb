@@ -610,6 +610,7 @@ Friend Class EventsSetup
         For I = 1 To TotGroups
             CmbEvent.Items.Add(New CLstItem(EventName(I), I))
         Next I
+        EventSub = 0
         If TotGroups > 0 Then
             If EventName(1) <> "" Then
                 CurrentGroup = EventName(1)
@@ -653,14 +654,12 @@ Friend Class EventsSetup
         N = EventType(EventSub) 'event has stored its own type
         ' J stays 0 when the stored type ID has no match, so GroupTypeName(0) is shown. EventSub
         ' is 0 when there are no groups.
-        If N <= TotGroupTypeSub Then
             For I = 0 To TotGroupTypeSub
                 If GroupTypeID(I) = N Then
                     J = I
                     Exit For
                 End If
             Next I
-        End If
         CmbTypes.Text = GroupTypeName(J)
         If TotGroupTypeSub > 0 Then
             sCrtGroupType = GroupTypeName(J)

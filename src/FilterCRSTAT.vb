@@ -48,6 +48,8 @@ Friend Class FilterCRSTAT
             If N = 7 Then Exit Sub
         End If
 
+        ' The moves have changed the credential types in memory; the saved ones are read back.
+        ReadCredentialMbrTypes(CredentialTypeID, TotCredTypeSub, MaxCredTypeSub)
         ExitOkay = False
         Me.Close()
 
@@ -181,6 +183,7 @@ Friend Class FilterCRSTAT
         ' With nothing checked, both lists and the arrays stay as they were.
         If iCount = 0 Then N = MsgBox("Please select one or more Member Types", vbOKOnly, "No Member Types selected")
         If iCount = 0 Then Exit Sub
+        ChangesMade = True
 
         If Direction = "R" Then
             For CIndex = 0 To List1.Items.Count - 1

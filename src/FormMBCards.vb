@@ -105,6 +105,7 @@ Public Class FormMBCards
                 If AryTBItemSelected(CardSub) = 0 Then Continue For
 
                 sX = RTrim(CrdSalutation2(CardSub))
+                If sX <> "" Then sX &= " "
                 ' A primary member whose salutation contains both "Mr " and "Mrs " is shown as
                 ' salutation plus last name. The first name is left out.
                 If CrdIsPrimary(CardSub) And sX.Contains("Mr ") And sX.Contains("Mrs ") Then

@@ -82,7 +82,7 @@ Friend Class ItemListSetup
             End If
 
             If Okay Then _
-            LstMembers.Items.Add(CrdName(CardSub))
+            LstMembers.Items.Add(New CLstItem(CrdName(CardSub), CardSub))
         Next CardSub
 
     End Sub
@@ -106,7 +106,7 @@ Friend Class ItemListSetup
         For I = 0 To LstMembers.Items.Count - 1
             If LstMembers.GetItemChecked(I) Then
                 MBSSub = MBSSub + 1
-                sCardUID = LstMembers.Items(I)
+                sCardUID = CrdCardStrUID(LstMembers.Items(I).ItemID)
             End If
         Next I
         If MBSSub = 0 Then N = MsgBox("Please select one Member", MsgBoxStyle.OkOnly, "No Member selected")
@@ -140,7 +140,7 @@ Friend Class ItemListSetup
             For Sub1 = 0 To List1.Items.Count - 1
                 If List1.GetItemChecked(Sub1) Then
                     Okay = True
-                    sCrtUID = List1.Items(Sub1)
+                    sCrtUID = AryItemStrUID(List1.Items(Sub1).ItemID)
                     ' Items with a renewal frequency above 0 are refused here and must be set up
                     ' through the renewal option.
                     ItemSub = BinarySearch(AryItemStrUID, sCrtUID, TotItemSub)
@@ -166,7 +166,7 @@ Friend Class ItemListSetup
             'Move items from Past Items List 2 to Available Items List 1
             For Sub2 = 0 To List2.Items.Count - 1
                 If List2.GetItemChecked(Sub2) Then
-                    sItemUID = List2.Items(Sub2)
+                    sItemUID = AryItemStrUID(List2.Items(Sub2).ItemID)
                     ' Removal blanks the matching pairs in place, so TotMBSub never shrinks.
                     DeductItemArray(sCardUID, sItemUID, AryItmCardUID, AryItmItemUID, TotMBSub, MaxMBSub)
                 End If
@@ -252,16 +252,16 @@ Friend Class ItemListSetup
     ''' Refills List2 with the names of this member's items. Pairs whose item UID is not found by
     ''' BinarySearch (result 0 or less) are skipped.
     ''' </summary>
-    Private Sub DisplayMembersList(ByRef sCardUID As Integer, ByRef TotMBSub As Short)
+    Private Sub DisplayMembersList(ByRef sCardUID As String, ByRef TotMBSub As Short)
 
         List2.Items.Clear()
         iSub = 0
         For MBSub = 1 To TotMBSub
-            If CDbl(AryItmCardUID(MBSub)) = sCardUID Then
+            If AryItmCardUID(MBSub) = sCardUID Then
                 sCrtUID = AryItmItemUID(MBSub)
                 ItemSub = BinarySearch(AryItemStrUID, sCrtUID, TotItemSub)
                 If ItemSub > 0 Then
-                    List2.Items.Add(AryItemName(ItemSub))
+                    List2.Items.Add(New CLstItem(AryItemName(ItemSub), ItemSub))
                 End If
             End If
         Next MBSub
@@ -305,7 +305,7 @@ Friend Class ItemListSetup
                     sTxt = sCardUID
                     N = 0
                     For J = 1 To TotMBSub
-                        If AryItmCardUID(J) = sCardUID And CDbl(AryItmItemUID(J)) > 0 Then
+                        If AryItmCardUID(J) = sCardUID And AryItmItemUID(J) <> "0" Then
                             If Good(J) = 0 Then
                                 sTxt = sTxt & vbTab & AryItmItemUID(J)
                                 Good(J) = True
@@ -378,9 +378,9 @@ SkipMB:
                     sTxt = LineInput(1)
                     ParseTabs(sTxt, DataItems, MaxItemsPerMB, sFileAbbr)
                     CardSub = 0
-                    sCardUID = Val(DataItems(1))
+                    sCardUID = DataItems(1)
                     For I = 2 To MaxItemsPerMB
-                        sItemUID = Val(DataItems(I))
+                        sItemUID = DataItems(I)
                         If sItemUID <> "" Then
                             MBSub = 0
                             For J = 1 To TotMBSub
@@ -404,7 +404,7 @@ SkipMB:
 
         LstMembers.Items.Clear()
         For I = 1 To TotCardSub
-            LstMembers.Items.Add(CrdName(I))
+            LstMembers.Items.Add(New CLstItem(CrdName(I), I))
         Next I
 
     End Sub
@@ -509,7 +509,7 @@ SkipMB:
         MemberListIndex = LstMembers.SelectedIndex
 
         If MemberListIndex >= 0 AndAlso LstMembers.GetItemChecked(MemberListIndex) Then
-            sCardUID = LstMembers.Items(MemberListIndex)
+            sCardUID = CrdCardStrUID(LstMembers.Items(MemberListIndex).ItemID)
             ' Uncheck other items
             For I = 0 To LstMembers.Items.Count - 1
                 If LstMembers.GetItemChecked(I) = True And I <> MemberListIndex Then _

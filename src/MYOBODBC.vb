@@ -316,6 +316,7 @@ Module MYOBODBC
         CategoriesHaveBeenRead = False
         CustomersHaveBeenRead = False
         CustomersExtraRead = False
+        CredentialsinMemory = False
         InvoiceListHasBeenRead = False
         ItemshaveBeenRead = False
         JobsHaveBeenRead = False

@@ -207,8 +207,9 @@ LoopBack:
 
         For CrtSub = 1 To TotCardSub
 
-            ' Cards still at 0 are left out of this pass.
-            If Associate(CrtSub) > 0 Then
+            ' The families were added above from the primary/associate flags, so this pass adds
+            ' only the cards flagged 3 or 4 (adding 1 and 2 again listed each family twice).
+            If Associate(CrtSub) > 2 Then
                 CrtFlag = Associate(CrtSub)
                 If Associate(CrtSub) = 1 Then
                     CrtFlag = 1

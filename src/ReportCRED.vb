@@ -450,13 +450,8 @@ Module ReportCRED
             End If
             DateStandLess24Flpd = sX & Mid(DateStandFlipped, 3)
 
-            'Build monthly count table
+            'Build monthly count table (the ReDim above has zeroed CardGroupMonths)
             SortSub = 0
-            For I = 1 To 4
-                For J = 1 To 12
-                    CardGroupMonths(CrtSub, I, J) = 0
-                Next
-            Next
 
             For GroupSub = 1 To TotGroups
                 If AryTBGroupSelected(GroupSub) Then

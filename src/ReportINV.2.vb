@@ -86,8 +86,8 @@ Partial Module ReportINV
         Dim FlippedDate As String = ""
         Dim sLastYMD As String = ""
 
-        Dim SrtCardUID() As Integer
-        Dim SrtItemUID() As Integer
+        Dim SrtCardUID() As String
+        Dim SrtItemUID() As String
         Dim SrtFreqID() As Integer
         Dim SrtDateID() As String
         Dim sSortFlag() As String
@@ -850,6 +850,7 @@ Part5:
             ReDim RenDateID(0)
 
             ReDim AryTBMemberTypeSelected(AModule1.TotListSub)
+            ReDim AryTBItemSelected(AModule1.TotItemSub) : ReDim ItemInvoiceQty(AModule1.TotItemSub)
             ' Frequencies are months between renewals: 1 is "Monthly", 2 to 11 read as "N
             ' Monthly", and 12 is "Annual". Index 0 is not used.
             AryFrequency(1) = "Monthly"
@@ -927,7 +928,7 @@ Part5:
             AModule1.N = CShort(AModule1.RenewalDaysPrior)
             ' DateSerial accepts a day below 1 and rolls back into earlier months. For example,
             ' day 5 less 10 days prior gives a date in the previous month rather than failing.
-            sCreateDate = DateSerial(AModule1.YY, AModule1.MM, AModule1.DD - AModule1.N)
+            sCreateDate = DateSerial(AModule1.YY, AModule1.MM, AModule1.DD - AModule1.N) : sInvoiceDate = sCreateDate
 
             'ReDim sort array
             ReDim SrtCardUID(AModule1.TotRNSub)

@@ -109,6 +109,8 @@ Partial Module ReportINV
                         GetItemDetails(sXItemCode,
                                        sXItemName,
                                        CrtItemSub)
+                        ' Quantity 1, marked selected, and the sale's tax basis from the item's price.
+                        ItemInvoiceQty(CrtItemSub) = 1 : AryTBItemSelected(CrtItemSub) = -1 : InvoiceInclusive = AryItemPriceInclusive(CrtItemSub)
                         ItemsFound += 1
                         AddToSortArray(TotSortSub,
                                        MaxSortSub,
@@ -154,16 +156,18 @@ Partial Module ReportINV
             Next ItemSub
         End If
         If InvoiceMethod = "L" Then
-            ' Uses the module-level ItemSub, so the caller must have set it to the item being
-            ' tested.
+            ' Each item on this card's member item list gets a line of quantity 1, marked selected
+            ' so the line builder includes it (as a subscription item is when chosen).
+            For ItemSub = 1 To TotItemSub
             CrtItemSub = ItemSub
             sCrtUID = AryItemStrUID(CrtItemSub)
             'is this Item UID with this card ID in Item Link Table
             For MBSub = 1 To TotMBSub
-                If AryItmCardUID(MBSub) = XCardUID And AryItmItemUID(MBSub) = sCrtUID Then
+                If AryItmCardUID(MBSub) = CrtCardRecUID And AryItmItemUID(MBSub) = sCrtUID Then
                     GetItemDetails(sXItemCode,
                                    sXItemName,
                                    CrtItemSub)
+                    ItemInvoiceQty(CrtItemSub) = 1 : AryTBItemSelected(CrtItemSub) = -1
                     ItemsFound = ItemsFound + 1
                     AddToSortArray(TotSortSub,
                                    MaxSortSub,
@@ -179,6 +183,7 @@ Partial Module ReportINV
                     Exit For
                 End If
             Next MBSub
+            Next ItemSub
         End If
         'search items
         If InvoiceMethod = "S" Then

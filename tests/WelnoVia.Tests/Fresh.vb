@@ -9,6 +9,7 @@ Public Module Fresh
 
     ''' <summary>Makes the folder, changes into it and returns the program's data folder inside it.</summary>
     Public Function Folder() As String
+        Quit()
         Root = Path.Combine(Path.GetTempPath(), "welnovia-test-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Dim library = Path.Combine(Root, "Library")
         Directory.CreateDirectory(library)
@@ -81,7 +82,11 @@ Public Module Fresh
     ''' <summary>Closes the program as File › Exit does (the settings files are written).</summary>
     Public Sub Quit()
         Ui.Run(Sub()
-                   WelnoVia.My.MyProject.Forms.MainF.Close()
+                   ' What a test left open (after a failure) is closed too, so the next test starts anew.
+                   For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                       f.DialogResult = DialogResult.Cancel
+                       f.Close()
+                   Next
                    ' As at a new start of the program, every form's default instance is made anew.
                    Dim forms = WelnoVia.My.MyProject.Forms
                    For Each p In forms.GetType().GetProperties().Where(Function(x) GetType(Form).IsAssignableFrom(x.PropertyType))

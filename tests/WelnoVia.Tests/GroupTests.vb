@@ -113,6 +113,23 @@ Public Class GroupTests
     End Sub
 
     <Fact>
+    Public Sub MaintainGroupsKeepsATypeWhoseNumberIsAboveTheCountOfTypes()
+        ' Music (1) was deleted, so Outdoor keeps number 2 while only one type is left.
+        Dim data = StartWithGroups()
+        Dim groups = Fresh.DataFile(data, "MBGroups")
+        File.WriteAllLines(groups, File.ReadAllLines(groups).Select(Function(l) l.Replace("Working Bee" & vbTab & "H" & vbTab & "01/05/2026" & vbTab & "0", "Working Bee" & vbTab & "H" & vbTab & "01/05/2026" & vbTab & "2")).
+                                   Concat({"GroupType" & vbTab & "T" & vbTab & "2" & vbTab & "Outdoor"}))
+        Dim shown As String = Nothing
+        Fresh.Menu("EventMaint", Ui.OnForm("EventsSetup", Sub(f)
+                                                              shown = Ui.Find(Of ComboBox)(f, "CmbTypes").Text
+                                                              Ui.Press(f, "Exit_Renamed")
+                                                          End Sub))
+        Assert.Equal("Outdoor", shown)
+        Assert.Equal("2", Lines(data, "Working Bee", "H").Single().Split(vbTab(0))(3))
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
     Public Sub AllocateTwiceAddsEachMemberToTheGroupTickedAndKeepsQualifying()
         ' The first pass rewrites the file in name order; the second must still find the groups ticked.
         Dim data = StartWithGroups()

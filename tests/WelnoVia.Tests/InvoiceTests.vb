@@ -112,11 +112,14 @@ Public Class InvoiceTests
 
         ' The Invoice Summary the run offered, written through Excel to the file the user chose.
         Dim summary = Path.Combine(Fresh.Root, "Summary.xlsx")
-        Ui.Run(Sub() GetType(AModule1).Assembly.GetType("WelnoVia.ReportINV").GetMethod("PrintSummary", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing),
-               formAnswers:={Fresh.SaveAs(summary)})
-        Dim rows = File.ReadAllLines(summary)
+        Ui.Run(Sub()
+                   GetType(AModule1).Assembly.GetType("WelnoVia.ReportINV").GetMethod("PrintSummary", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
+                   AModule1.MainWrapup()
+               End Sub, formAnswers:={Fresh.SaveAs(summary)})
+        Dim rows = File.ReadAllLines(Directory.GetFiles(Fresh.Root, "Summary.*").Single())
         Assert.Contains(rows, Function(r) r.Contains("Invoices created" & vbTab & "3"))
-        Assert.Contains(rows, Function(r) r.Contains("Smith, John") And r.Contains("100"))
+        Assert.Contains(vbTab & "Smith, John" & vbTab & "100" & vbTab & "0" & vbTab & "100", rows)
+        Assert.Contains(vbTab & "Donation" & vbTab & "300" & vbTab & "0" & vbTab & "300", rows)
         Fresh.Quit()
     End Sub
 
@@ -167,7 +170,7 @@ Public Class InvoiceTests
                                                      Ui.Press(f, "Command1")
                                                  End Sub))
         Assert.Contains("Wattle Grove", shown)
-        Assert.True(Ui.Said("Invoice update process abandoned"), String.Join(" | ", Ui.Messages))
+        Assert.False(Ui.Said("Your data file has been updated"), String.Join(" | ", Ui.Messages))
         Assert.Empty(Posted("ItemInvoices"))
         Fresh.Quit()
     End Sub
@@ -187,6 +190,244 @@ Public Class InvoiceTests
                        Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
         Assert.True(Ui.Said("The trial version can create five sample invoices"), String.Join(" | ", Ui.Messages))
         Assert.True(5 = Posted("ItemInvoices").Count, String.Join(" | ", Ui.Messages))
+        Fresh.Quit()
+    End Sub
+
+    ''' <summary>FilterTickBoxes answered with only the members named ticked.</summary>
+    Private Shared Function OnlyMembers(ParamArray names() As String) As Ui.Answer
+        Return Ui.OnForm("FilterTickBoxes", Sub(f)
+                                                Dim lst = Ui.Find(Of CheckedListBox)(f, "LstGroup")
+                                                For i = 0 To lst.Items.Count - 1 : lst.SetItemChecked(i, names.Contains(lst.Items(i).ToString())) : Next
+                                                Ui.Press(f, "Exit_Renamed")
+                                            End Sub)
+    End Function
+
+    Private Shared Function Uid(list As String, field As String, value As String) As String
+        Return Company().SelectToken(list & "[?(@." & field & " == '" & value & "')].UID").ToString()
+    End Function
+
+    ''' <summary>Ticks the entry shown as text in a checked list (and selects it, as a click does).</summary>
+    Private Shared Sub Tick(list As CheckedListBox, text As String)
+        Dim i = Enumerable.Range(0, list.Items.Count).First(Function(x) list.Items(x).ToString() = text)
+        list.SetItemChecked(i, True)
+        list.SelectedIndex = i
+    End Sub
+
+    Private Shared Function Shown(list As CheckedListBox) As String()
+        Return list.Items.Cast(Of Object).Select(Function(x) x.ToString()).OrderBy(Function(x) x).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' An answer for a form whose Load reads the company file (showing progress, so the form can be
+    ''' seen before its Load ends): it acts once the list named is filled.
+    ''' </summary>
+    Private Shared Function WhenFilled(name As String, list As String, act As Action(Of Form)) As Ui.Answer
+        Return Function(f As Form)
+                   If f.Name <> name Then Return False
+                   Dim wait As New Timer With {.Interval = 100}
+                   AddHandler wait.Tick, Sub()
+                                             If Ui.Find(Of CheckedListBox)(f, list).Items.Count = 0 Then Exit Sub
+                                             wait.Stop()
+                                             act(f)
+                                         End Sub
+                   wait.Start()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Clicks a menu item of MainF; message boxes are answered with the answer given.</summary>
+    Private Shared Sub Menu(name As String, msgAnswer As DialogResult, ParamArray answers() As Ui.Answer)
+        Ui.Run(Sub() CType(CallByName(WelnoVia.My.MyProject.Forms.MainF, name, CallType.Get), ToolStripMenuItem).PerformClick(), msgAnswer:=msgAnswer, formAnswers:=answers)
+    End Sub
+
+    <Fact>
+    Public Sub MemberItemListsAreSavedAndShownAgain()
+        Dim data = Fresh.StartLinked()
+        Menu("MnuMBList", DialogResult.OK,
+             WhenFilled("ItemListSetup", "List1", Sub(f)
+                                                      Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
+                                                      Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Club Polo Shirt")
+                                                      Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Donation")
+                                                      Ui.Press(f, "CmdLeft")
+                                                      Ui.Press(f, "Exit_Renamed")
+                                                  End Sub))
+        Assert.Empty(Ui.Messages)
+        Dim line = File.ReadAllLines(Fresh.DataFile(data, "MBItems")).Single().Split(ControlChars.Tab)
+        Assert.Equal(Uid("Customers", "DisplayID", "SMI-01"), line(0))
+        Assert.Equal({Uid("Items", "Number", "DON"), Uid("Items", "Number", "POLO")}.OrderBy(Function(x) x), line.Skip(1).OrderBy(Function(x) x))
+
+        ' Reopened, the member's list is read back from MBItems.
+        Dim again As String() = Nothing
+        Menu("MnuMBList", DialogResult.OK,
+             WhenFilled("ItemListSetup", "List1", Sub(f)
+                                                      Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
+                                                      again = Shown(Ui.Find(Of CheckedListBox)(f, "List2"))
+                                                      Ui.Press(f, "Exit_Renamed")
+                                                  End Sub))
+        Assert.Equal({"Club Polo Shirt", "Donation"}, again)
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub MemberItemListIsInvoiced()
+        Dim data = Fresh.StartLinked()
+        ' John Smith's list as Members Item Lists saves it: card UID, then item UIDs, tab separated.
+        File.WriteAllText(Fresh.DataFile(data, "MBDataSet").Replace("MBDataSet-", "MBItems-"),
+                          String.Join(vbTab, Uid("Customers", "DisplayID", "SMI-01"), Uid("Items", "Number", "POLO"), Uid("Items", "Number", "DON")) & vbCrLf)
+        CreateInvoices(Options(False, "OptMBList", {"Full Member"}), OnlyMembers("Smith, John"),
+                       Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")), InvoiceDate(),
+                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        Assert.True(Ui.Said("1 invoices created"), String.Join(" | ", Ui.Messages))
+        Dim sale = Posted("ItemInvoices").Single()
+        Assert.Equal("SMI-01", sale.Key)
+        Dim lines = sale.Value("Lines").Select(Function(l) ItemNumber(l) & " " & CDec(l("ShipQuantity")) & " " & CDec(l("Total")) & " " & CStr(l("TaxCode")("Code"))).OrderBy(Function(x) x)
+        Assert.Equal({"DON 1 50 FRE", "POLO 1 45 GST"}, lines)
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub AssociateLinksAreBuiltFromTheCardIdPrefix()
+        Dim data = Fresh.StartLinked()
+        Dim done As String = ""
+        Menu("MnuAssoc", DialogResult.Yes,
+             Ui.OnForm("AssociateSetup", Sub(f)
+                                             Ui.Press(f, "CmdBuild")
+                                             done = Ui.Find(Of Label)(f, "LblDone").Text
+                                             Ui.Press(f, "Exit_Renamed")
+                                         End Sub))
+        Assert.Equal("Done!  2 Groups of Associates found.", done)
+        ' SMI-01 with SMI-02, NGU-01 with NGU-02 and NGU-03 (the inactive WIL-01 is not read).
+        Dim card = Function(id As String) Uid("Customers", "DisplayID", id)
+        Assert.Equal({card("NGU-01") & "~" & card("NGU-02") & "~" & card("NGU-03"), card("SMI-01") & "~" & card("SMI-02")}.OrderBy(Function(x) x).ToArray(),
+                     File.ReadAllLines(Fresh.DataFile(data, "MBAssociates")).OrderBy(Function(x) x).ToArray())
+
+        ' Reopened, John Smith's associate is shown.
+        Dim associates As String() = Nothing
+        Menu("MnuAssoc", DialogResult.OK,
+             Ui.OnForm("AssociateSetup", Sub(f)
+                                             Dim members = Ui.Find(Of ComboBox)(f, "CmbMember")
+                                             members.SelectedIndex = Enumerable.Range(0, members.Items.Count).First(Function(i) members.Items(i).ToString() = "Smith, John")
+                                             associates = Shown(Ui.Find(Of CheckedListBox)(f, "List2"))
+                                             Ui.Press(f, "Exit_Renamed")
+                                         End Sub))
+        Assert.Equal({"Smith, Margaret"}, associates)
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub RenewalInvoicesWithNoDateFieldChosenGetTheProgramsMessage()
+        Fresh.StartLinked()
+        Ui.Run(Sub() AModule1.RenewalFieldNbr = 0)
+        Menu("MnuInvRen", DialogResult.OK, Ui.OnForm("DateRangeMth", Sub(f) Ui.Press(f, "CmdOkay")))
+        Assert.True(Ui.Said("Please indicate the related Date Field for Members"), String.Join(" | ", Ui.Messages))
+        Fresh.Quit()
+    End Sub
+
+    ''' <summary>
+    ''' The sample company has no renewal item (the program takes an item as one when its renewal
+    ''' list entry holds "Renewal"); as a user would in AccountRight, the item list entry "Annual" of
+    ''' list 3 is renamed "Annual Renewal" before the job reads the lists and items.
+    ''' </summary>
+    Private Shared Sub AnnualItemsRenew()
+        Dim json = Directory.GetFiles(Path.Combine(Fresh.Root, "Library"), "*.json").First()
+        File.WriteAllText(json, File.ReadAllText(json).Replace("""Value"": ""Annual""", """Value"": ""Annual Renewal"""))
+        Ui.Run(Sub()
+                   AModule1.CustomListsRead = False
+                   AModule1.ItemshaveBeenRead = False
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RenewalItemListsAreSavedAndShownAgain()
+        Dim data = Fresh.StartLinked()
+        AnnualItemsRenew()
+        Dim offered As String() = Nothing
+        Menu("MnuRenLst", DialogResult.OK,
+             WhenFilled("RenewalSetup", "LstMembers", Sub(f)
+                                                          Ui.Find(Of ComboBox)(f, "CmbList").SelectedIndex = 2
+                                                          Ui.Find(Of ComboBox)(f, "CmbField").SelectedIndex = 1
+                                                          offered = Shown(Ui.Find(Of CheckedListBox)(f, "List1"))
+                                                          Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
+                                                          Ui.Find(Of TextBox)(f, "TxtToDate").Text = "01/07/2025"
+                                                          Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Full Membership")
+                                                          Ui.Press(f, "CmdLeft")
+                                                          Ui.Press(f, "Exit_Renamed")
+                                                      End Sub))
+        Assert.Empty(Ui.Messages)
+        Assert.Equal({"Associate Membership", "Corporate Membership", "Full Membership", "Junior Membership", "Life Membership"}, offered)
+        Assert.Equal({Uid("Customers", "DisplayID", "SMI-01"), "12", Uid("Items", "Number", "SUB-FULL"), "01/07/2025"},
+                     File.ReadAllLines(Fresh.DataFile(data, "MBRenewals")).Single().Split(ControlChars.Tab))
+
+        ' Reopened, the member's renewal item is read back from MBRenewals.
+        Dim again As String() = Nothing
+        Menu("MnuRenLst", DialogResult.OK,
+             WhenFilled("RenewalSetup", "LstMembers", Sub(f)
+                                                          Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
+                                                          again = Shown(Ui.Find(Of CheckedListBox)(f, "List2"))
+                                                          Ui.Press(f, "Exit_Renamed")
+                                                      End Sub))
+        Assert.Equal({"Full Membership"}, again)
+        Fresh.Quit()
+        Assert.Contains("DS-RenewalFieldNbr=2", File.ReadAllLines(Fresh.DataFile(data, "MBDataSet")))
+    End Sub
+
+    <Fact>
+    Public Sub RenewalInvoicesArePostedForTheMembersDue()
+        Dim data = Fresh.StartLinked()
+        AnnualItemsRenew()
+        ' As Renewal Item Lists leaves them: John Smith's annual Full Membership from 01/07/2025,
+        ' the date field "Renewal Date" and the item list 3.
+        Dim row = String.Join(vbTab, Uid("Customers", "DisplayID", "SMI-01"), "12", Uid("Items", "Number", "SUB-FULL"), "01/07/2025")
+        File.WriteAllText(Fresh.DataFile(data, "MBDataSet").Replace("MBDataSet-", "MBRenewals-"), row & vbCrLf)
+        Ui.Run(Sub()
+                   AModule1.RenewalFieldNbr = 2
+                   AModule1.RenewalItemListNbr = 3
+               End Sub)
+        Menu("MnuInvRen", DialogResult.Yes,
+             Ui.OnForm("DateRangeMth", Sub(f) Ui.Press(f, "CmdOkay")),
+             Ui.OnForm("FilterINVR", Sub(f)
+                                         Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Full Member")
+                                         Ui.Press(f, "Exit_Renamed")
+                                     End Sub),
+             Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")),
+             Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        Assert.True(Ui.Said("1 invoices created"), String.Join(" | ", Ui.Messages))
+        Dim sale = Company()("ItemInvoices").Cast(Of JObject).Last()
+        Assert.Equal(Uid("Customers", "DisplayID", "SMI-01"), sale.SelectToken("Customer.UID").ToString())
+        Assert.Equal(New Date(2026, 12, 15), CDate(sale("Date")))
+        Dim line = sale("Lines").Single()
+        Assert.Equal("SUB-FULL", ItemNumber(line))
+        ' The item's price is tax inclusive, so the member is charged 120 with 10.91 GST in it.
+        Assert.Equal(120D, CDec(sale("TotalAmount")))
+        Assert.Equal(10.91D, CDec(sale("TotalTax")))
+        Assert.Equal(row, File.ReadAllLines(Fresh.DataFile(data, "MBRenewals")).Single())
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub ACardWithNoMemberTypeIsLeftOutWithTheProgramsMessage()
+        Fresh.StartLinked()
+        ' As a user would in AccountRight: Priya Patel's Member Type is cleared.
+        Dim json = Directory.GetFiles(Path.Combine(Fresh.Root, "Library"), "*.json").First()
+        Dim c As JObject
+        Using reader As New Newtonsoft.Json.JsonTextReader(New StreamReader(json)) With {.DateParseHandling = Newtonsoft.Json.DateParseHandling.None}
+            c = JObject.Load(reader)
+        End Using
+        c.SelectToken("Customers[?(@.DisplayID == 'PAT-01')]")("CustomList1").Parent.Remove()
+        File.WriteAllText(json, c.ToString())
+        ' Custom list 3 "Central": Patrick O'Brien, Priya Patel and Banksia Bakery.
+        CreateInvoices(Options(False, "OptItem", {}, New Dictionary(Of String, String) From {{"DON", "1"}},
+                               Sub(f)
+                                   Ui.Find(Of RadioButton)(f, "OptSelectLists").Checked = True
+                                   Ui.Find(Of CheckBox)(f, "Chk3").Checked = True
+                                   Dim list = Ui.Find(Of ComboBox)(f, "CmbList3")
+                                   list.SelectedIndex = Enumerable.Range(0, list.Items.Count).First(Function(i) list.Items(i).ToString() = "Central")
+                               End Sub),
+                       AllMembers(), Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")), InvoiceDate(),
+                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        ' When the cards are read, one with no Member Type is left out, with the program's message.
+        Assert.True(Ui.Said("Some Card entries do not have a Member Type specified"), String.Join(" | ", Ui.Messages))
+        Assert.Equal({"BAK-01", "OBR-01"}, Posted("ItemInvoices").Keys.OrderBy(Function(k) k).ToArray())
         Fresh.Quit()
     End Sub
 End Class

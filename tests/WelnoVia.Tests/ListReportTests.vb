@@ -14,15 +14,6 @@ Public Class ListReportTests
         Return File.ReadAllLines(files(0)).Select(Function(l) String.Join("|", l.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
     End Function
 
-    ''' <summary>Clicks a menu item that MainF holds as a Friend field (Fresh.Menu finds Public ones only).</summary>
-    Private Shared Sub FriendMenu(name As String, ParamArray answers() As Ui.Answer)
-        Ui.Run(Sub()
-                   Dim main = WelnoVia.My.MyProject.Forms.MainF
-                   Dim item = main.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                   CType(item.GetValue(main), ToolStripMenuItem).PerformClick()
-               End Sub, formAnswers:=answers)
-    End Sub
-
     ''' <summary>A fresh print folder under Fresh.Root, named for the stand-in.</summary>
     Private Shared Function PrintFolder() As String
         Dim folder = Path.Combine(Fresh.Root, "Print")
@@ -69,7 +60,7 @@ Public Class ListReportTests
                       "Member Type:  Life Member", "O'Brien|Patrick", "Total Life Member = 1", "", "Grand Total = 3 Members"}, body)
     End Sub
 
-    ''' <summary>Job 36: years and months since Date Joined, for the chosen member type; an empty date is refused first.</summary>
+    ''' <summary>Job 36: years and months since Date Joined, for the chosen branch; an empty date is refused first.</summary>
     <Fact>
     Public Sub DateQueryGivesTheTermSinceTheCustomFieldDate()
         Fresh.StartLinked()
@@ -87,10 +78,11 @@ Public Class ListReportTests
                                                 Ui.Press(f, "Exit_Renamed")
                                             End Sub),
                    Preview())
-        Assert.True(refused)
-        Assert.True(Ui.Said("Please enter a date"))
+        Dim messages = Ui.Messages.ToList()
         Dim rows = Printed(folder)
         Fresh.Quit()
+        Assert.True(refused)
+        Assert.Equal({"WelnoVia: Please enter a date"}, messages)
         ' Patel has no Date Joined; O'Brien's 47 years 10th month is not complete on the 15th.
         Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("Card ID")).Take(3).ToList()
         Assert.Equal({"Card ID|Last Name|First Name|Date Joined|Years|Months",
@@ -141,9 +133,9 @@ Public Class ListReportTests
         Assert.Contains("10 Members sorted by Member Name", rows)
     End Sub
 
-    ''' <summary>Job 43: the full record of the chosen member, with the invoices of the sample file.</summary>
+    ''' <summary>Job 43: the full record of the chosen member: card details, custom lists and fields, groups.</summary>
     <Fact>
-    Public Sub MemberRecordShowsTheChosenMembersDetailsAndInvoices()
+    Public Sub MemberRecordShowsTheChosenMembersDetails()
         Fresh.StartLinked()
         Dim folder = PrintFolder()
         Fresh.Menu("MnuRptRec", Preview(), Tick("Smith, John"))
@@ -197,7 +189,7 @@ Public Class ListReportTests
                                                Ui.Find(Of TextBox)(f, "TxtLines").Text = "5"
                                                Ui.Press(f, "Exit_Renamed")
                                            End Sub))
-        FriendMenu("RptMBLabels",
+        Fresh.Menu("RptMBLabels",
                    Ui.OnForm("FilterLBLFilter", Sub(f)
                                                     Dim list = Ui.Find(Of CheckedListBox)(f, "List1")
                                                     For i = 0 To list.Items.Count - 1
@@ -213,7 +205,7 @@ Public Class ListReportTests
                                                 End Sub))
         Dim rows = Printed(folder)
         Fresh.Quit()
-        ' Three labels across, the next row of labels five lines down (Smith's second address salutation leads).
+        ' Three labels across, the next row of labels five lines down.
         Assert.Equal("Mr Smith John Smith||Thanh Nguyen||Margaret Smith", rows(0))
         Assert.Equal("14 Wattle Road||Unit 4||14 Wattle Road", rows(1))
         Assert.StartsWith("Linh Nguyen||Minh Nguyen", rows(5))
@@ -225,13 +217,19 @@ Public Class ListReportTests
     Public Sub QuickCheckShowsEachMemberOnScreen()
         Fresh.StartLinked()
         Dim shown As New List(Of String)
-        Fresh.Menu("MnuMbrQuik",
-                   Ui.OnForm("MemberGrid", Sub(f)
-                                               For Each r As DataGridViewRow In Ui.Find(Of DataGridView)(f, "DGV1").Rows
-                                                   shown.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value))))
-                                               Next
-                                               Ui.Press(f, "CmdOkay")
-                                           End Sub))
+        ' The grid reads the cards in its Load, which lets the timer look at the window early:
+        ' until its rows are there, each look leaves it open for the next one.
+        Dim look As Ui.Answer = Function(f)
+                                    If f.Name <> "MemberGrid" Then Return False
+                                    Dim grid = Ui.Find(Of DataGridView)(f, "DGV1")
+                                    If grid.Rows.Count = 0 Then Return True
+                                    For Each r As DataGridViewRow In grid.Rows
+                                        shown.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value))))
+                                    Next
+                                    Ui.Press(f, "CmdOkay")
+                                    Return True
+                                End Function
+        Fresh.Menu("MnuMbrQuik", Enumerable.Repeat(look, 100).ToArray())
         Fresh.Quit()
         ' The ten active cards (Williams is inactive), with their lists and fields.
         Assert.Equal(10, shown.Count)
@@ -248,7 +246,7 @@ Public Class ListReportTests
         Fresh.StartLinked()
         Dim folder = PrintFolder()
         Fresh.Menu("MnuRAW")
-        Assert.True(Ui.Said("No Data fields exist yet"))
+        Dim noFields = Ui.Said("No Data fields exist yet")
         Fresh.Menu("MnuSpecs", Ui.OnForm("DataSpecs", Sub(f)
                                                            Ui.Press(f, "CmdAdd")
                                                            Ui.Find(Of TextBox)(f, "TxtFld").Text = "Locker"
@@ -272,6 +270,7 @@ Public Class ListReportTests
                                                     End Sub), Preview(), Tick("Locker"))
         Dim rows = Printed(folder)
         Fresh.Quit()
+        Assert.True(noFields)
         Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("Card ID")).Take(5).ToList()
         Assert.Equal({"Card ID|Last Name|First Name|Member Status|Locker",
                       "HRE-01|HARBOUR REAL ESTATE PTY LTD||Corporate",
@@ -292,7 +291,7 @@ Public Class ListReportTests
         Dim notice = Path.Combine(Fresh.Root, "Notice.txt")
         File.WriteAllText(notice, "AGM on 1 February")
         Dim chosen = {"Smith, John", "Kelly, Siobhan", "O'Brien, Patrick"}
-        FriendMenu("ReportMBEmails",
+        Fresh.Menu("ReportMBEmails",
                    Ui.OnForm("FilterEmail", Sub(f)
                                                 Dim list = Ui.Find(Of CheckedListBox)(f, "List1")
                                                 For i = 0 To list.Items.Count - 1
@@ -344,7 +343,7 @@ Public Class ListReportTests
         Next
         book.SaveAs(notes)
         book.Close()
-        FriendMenu("RptMBNotes",
+        Fresh.Menu("RptMBNotes",
                    Ui.OnForm("DateRangeMth", Sub(f)
                                                  Dim years = Ui.Find(Of ComboBox)(f, "CmbFinYear")
                                                  years.SelectedIndex = years.FindStringExact("Year ending June 2027")

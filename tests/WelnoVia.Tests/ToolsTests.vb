@@ -11,9 +11,7 @@ Public Class ToolsTests
         Return CStr(card("CustomList1")("Value"))
     End Function
 
-    Shared Debug As String
     Private Shared Sub Choose(box As ComboBox, text As String)
-        Debug &= "[" & String.Join(";", box.Items.Cast(Of Object)().Select(Function(x) x.ToString())) & "] tot=" & AModule1.TotListSub & " ct=" & AModule1.CardType & " extra=" & AModule1.CustomersExtraRead & " sel=" & AModule1.SelectedList
         box.SelectedIndex = box.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString() = text)
     End Sub
 
@@ -43,13 +41,12 @@ Public Class ToolsTests
         Fresh.StartLinked()
         ReadMoreDetailsFirst()
         Dim offered As New List(Of String)
-        ' MnuChangeLists is a Friend field, which Fresh.Menu's late-bound look-up does not see: clicked here directly.
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.MnuChangeLists.PerformClick(), formAnswers:={ChangeFromTo("Full Member", "Life Member", True),
+        Fresh.Menu("MnuChangeLists", ChangeFromTo("Full Member", "Life Member", True),
                    Ui.OnForm("FilterTickBoxes", Sub(f)
                                                     offered.AddRange(Ui.Find(Of CheckedListBox)(f, "LstGroup").Items.Cast(Of Object)().Select(Function(x) x.ToString()))
                                                     Ui.Press(f, "Exit_Renamed")
-                                                End Sub)})
-        Assert.True(Ui.Said("1 successfully updated"), String.Join(" | ", Ui.Messages) & Debug)
+                                                End Sub))
+        Assert.True(Ui.Said("1 successfully updated"), String.Join(" | ", Ui.Messages))
         Assert.Equal({"Nguyen, Thanh"}, offered.Select(Function(x) x.Trim()))
         Assert.Equal("Life Member", MemberType("NGU-01"))
         Assert.Equal("Full Member", MemberType("SMI-01"))
@@ -68,12 +65,12 @@ Public Class ToolsTests
     Public Sub ChangeCustomListLeavesAMemberUntickedInTheListAlone()
         Fresh.StartLinked()
         ReadMoreDetailsFirst()
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.MnuChangeLists.PerformClick(), formAnswers:={ChangeFromTo("Full Member", "Associate", False),
+        Fresh.Menu("MnuChangeLists", ChangeFromTo("Full Member", "Associate", False),
                    Ui.OnForm("FilterTickBoxes", Sub(f)
                                                     Dim list = Ui.Find(Of CheckedListBox)(f, "LstGroup")
                                                     list.SetItemChecked(list.Items.Cast(Of Object)().ToList().FindIndex(Function(x) x.ToString().Trim() = "Nguyen, Thanh"), False)
                                                     Ui.Press(f, "Exit_Renamed")
-                                                End Sub)})
+                                                End Sub))
         Assert.True(Ui.Said("2 successfully updated"), String.Join(" | ", Ui.Messages))
         Assert.Equal("Full Member", MemberType("NGU-01"))
         Assert.Equal("Associate", MemberType("SMI-01"))
@@ -85,12 +82,12 @@ Public Class ToolsTests
     Public Sub ClosingChangeCustomListsEndsTheJob()
         Fresh.StartLinked()
         ReadMoreDetailsFirst()
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.MnuChangeLists.PerformClick(),
-               formAnswers:={Function(f As Form)
-                                 If f.Name <> "ChangeLists" Then Return False
-                                 f.Close()
-                                 Return True
-                             End Function})
+        ' The window closed as with its close box (or Escape): no answer, no Cancel button.
+        Fresh.Menu("MnuChangeLists", Function(f As Form)
+                                         If f.Name <> "ChangeLists" Then Return False
+                                         f.Close()
+                                         Return True
+                                     End Function)
         Assert.Empty(Ui.Messages)
         Fresh.Quit()
     End Sub
@@ -121,21 +118,21 @@ Public Class ToolsTests
         Dim data = Fresh.StartLinked()
         Dim wtx = Path.Combine(data, "WelnoVia.WTX")
         Dim added, changed, deleted As String()
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.MnuSetFormat.PerformClick(),
-               formAnswers:={Ui.OnForm("FilterTextFile", Sub(f)
-                                                            Ui.Find(Of RadioButton)(f, "OptTab").Checked = True
-                                                            Ui.Press(f, "CmdAdd")
-                                                            added = File.ReadAllLines(wtx)
-                                                            Ui.Find(Of RadioButton)(f, "OptComma").Checked = True
-                                                            Ui.Press(f, "CmdChange")
-                                                            changed = File.ReadAllLines(wtx)
-                                                            Ui.Press(f, "CmdDelete")
-                                                            deleted = File.ReadAllLines(wtx)
-                                                            Ui.Press(f, "Command1")
-                                                        End Sub),
-                             TypeIn("Text file name", "Newsletter"),
-                             TickOnly("First Name", "Last Name", "Email Address"),
-                             TickOnly("First Name", "Last Name", "Email Address", "PostCode")})
+        Fresh.Menu("MnuSetFormat",
+                   Ui.OnForm("FilterTextFile", Sub(f)
+                                                   Ui.Find(Of RadioButton)(f, "OptTab").Checked = True
+                                                   Ui.Press(f, "CmdAdd")
+                                                   added = File.ReadAllLines(wtx)
+                                                   Ui.Find(Of RadioButton)(f, "OptComma").Checked = True
+                                                   Ui.Press(f, "CmdChange")
+                                                   changed = File.ReadAllLines(wtx)
+                                                   Ui.Press(f, "CmdDelete")
+                                                   deleted = File.ReadAllLines(wtx)
+                                                   Ui.Press(f, "Command1")
+                                               End Sub),
+                   TypeIn("Text file name", "Newsletter"),
+                   TickOnly("First Name", "Last Name", "Email Address"),
+                   TickOnly("First Name", "Last Name", "Email Address", "PostCode"))
         Assert.True(Ui.Said("The file format Newsletter has been added"), String.Join(" | ", Ui.Messages))
         Assert.Contains("Newsletter~T~First Name~Y", added)
         Assert.Contains("Newsletter~T~Card ID~N", added)
@@ -157,12 +154,12 @@ Public Class ToolsTests
     Public Sub ChangingTheFieldsOfATabFormatKeepsItTabDelimited()
         Dim data = Fresh.StartLinked()
         WriteFormat(data, "Newsletter", "T", "First Name", "Last Name")
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.MnuSetFormat.PerformClick(),
-               formAnswers:={Ui.OnForm("FilterTextFile", Sub(f)
-                                                            Ui.Press(f, "CmdChange")
-                                                            Ui.Press(f, "Command1")
-                                                        End Sub),
-                             TickOnly("First Name", "Last Name", "City")})
+        Fresh.Menu("MnuSetFormat",
+                   Ui.OnForm("FilterTextFile", Sub(f)
+                                                   Ui.Press(f, "CmdChange")
+                                                   Ui.Press(f, "Command1")
+                                               End Sub),
+                   TickOnly("First Name", "Last Name", "City"))
         Assert.Contains("Newsletter~T~City~Y", File.ReadAllLines(Path.Combine(data, "WelnoVia.WTX")))
         Fresh.Quit()
     End Sub
@@ -195,8 +192,8 @@ Public Class ToolsTests
         Dim data = Fresh.StartLinked()
         WriteFormat(data, "Members", "C", "Card ID", "First Name", "Last Name", "Email Address")
         Dim offered As New List(Of String)
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.MnuCreateFile.PerformClick(),
-               formAnswers:={MembersOf("Full Member"), AllMembers(offered), FirstFormat, Fresh.SaveAs(Path.Combine(Fresh.Root, "Members.txt"))})
+        Fresh.Menu("MnuCreateFile",
+                   MembersOf("Full Member"), AllMembers(offered), FirstFormat, Fresh.SaveAs(Path.Combine(Fresh.Root, "Members.txt")))
         Dim lines = File.ReadAllLines(Path.Combine(Fresh.Root, "Members.TXT"))
         Assert.Equal("Card ID,First Name,Last Name,Email Address", lines(0))
         Assert.Equal({"KEL-01,Siobhan,Kelly,s.kelly@example.com.au", "NGU-01,Thanh,Nguyen,thanh.nguyen@example.com.au", "SMI-01,John,Smith,john.smith@example.com.au"},
@@ -209,8 +206,8 @@ Public Class ToolsTests
         Dim data = Fresh.StartLinked()
         WriteFormat(data, "Committee", "T", "Card ID", "Last Name")
         Dim offered As New List(Of String)
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.MnuCreateFile.PerformClick(),
-               formAnswers:={MembersOf(" All entries", "A"), AllMembers(offered), FirstFormat, Fresh.SaveAs(Path.Combine(Fresh.Root, "Committee.txt"))})
+        Fresh.Menu("MnuCreateFile",
+                   MembersOf(" All entries", "A"), AllMembers(offered), FirstFormat, Fresh.SaveAs(Path.Combine(Fresh.Root, "Committee.txt")))
         Assert.Equal({"O'Brien, Patrick", "Smith, John"}, offered.OrderBy(Function(x) x))
         Dim lines = File.ReadAllLines(Path.Combine(Fresh.Root, "Committee.TXT"))
         Assert.Equal({"Card ID" & vbTab & "Last Name", "OBR-01" & vbTab & "O'Brien", "SMI-01" & vbTab & "Smith"}, lines.OrderBy(Function(x) x))
@@ -240,13 +237,13 @@ Public Class ToolsTests
         WriteFormat(data, "Helpers", "E", "Card ID", "First Name", "Last Name", "PostCode")
         Dim offered As New List(Of String)
         Dim workbook = Path.Combine(Fresh.Root, "Helpers.xlsx")
-        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.MnuCreateFile.PerformClick(),
-               formAnswers:={Ui.OnForm("FilterTXT2", Sub(f)
-                                                         Ui.Find(Of CheckBox)(f, "ChkGroups").Checked = True
-                                                         Ui.Find(Of CheckedListBox)(f, "LstGroups").SetItemChecked(0, True)
-                                                         Ui.Press(f, "Exit_Renamed")
-                                                     End Sub),
-                             AllMembers(offered), FirstFormat, Fresh.SaveAs(workbook)})
+        Fresh.Menu("MnuCreateFile",
+                   Ui.OnForm("FilterTXT2", Sub(f)
+                                               Ui.Find(Of CheckBox)(f, "ChkGroups").Checked = True
+                                               Ui.Find(Of CheckedListBox)(f, "LstGroups").SetItemChecked(0, True)
+                                               Ui.Press(f, "Exit_Renamed")
+                                           End Sub),
+                   AllMembers(offered), FirstFormat, Fresh.SaveAs(workbook))
         Assert.False(Ui.Said("error"), String.Join(" | ", Ui.Messages))
         Dim lines = File.ReadAllLines(Path.Combine(Fresh.Root, "Helpers.XLSX"))
         Assert.Equal("CardID" & vbTab & "First Name" & vbTab & "Last Name" & vbTab & "Post Code", lines(0))
@@ -391,5 +388,33 @@ Public Class ToolsTests
         CredentialSettings("15/12/2026", 3, 2, 3, 2)
         Assert.Equal("Eligible Eligible", CredentialsReport()("NGU-01"))
         Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub CredentialsReportRunsCleanAfterAnotherJobHasGoneThroughTheCards()
+        Fresh.StartLinked()
+        MakeGroup("June Meeting", "09/06/2026", "Nguyen, Thanh")
+        CredentialSettings("15/12/2026", 1, 1, 1, 1)
+        ' Change Custom List Settings goes through every card, then is cancelled at its member list.
+        ReadMoreDetailsFirst()
+        Fresh.Menu("MnuChangeLists", ChangeFromTo("Full Member", "Life Member", False))
+        Assert.Equal("Eligible Eligible", CredentialsReport()("NGU-01"))
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub CancellingCredentialStatusKeepsTheSavedTypes()
+        Dim data = Fresh.StartLinked()
+        CredentialTypes("Full Member")
+        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.FilterCRSTAT.ShowDialog(),
+               msgAnswer:=DialogResult.Yes,
+               formAnswers:={Ui.OnForm("FilterCRSTAT", Sub(f)
+                                                          Ui.Find(Of CheckedListBox)(f, "List1").SetItemChecked(0, True)
+                                                          Ui.Press(f, "CmdRight")
+                                                          Ui.Press(f, "Command1")
+                                                      End Sub)})
+        Assert.True(Ui.Said("they will be lost if you cancel"), String.Join(" | ", Ui.Messages))
+        Fresh.Quit()
+        Assert.Equal({"CR-Credential Type~1"}, File.ReadAllLines(Fresh.DataFile(data, "MBDataSet")).Where(Function(x) x.StartsWith("CR-")))
     End Sub
 End Class
