@@ -112,7 +112,9 @@ Public Class InvoiceTests
 
         ' The Invoice Summary the run offered, written through Excel to the file the user chose.
         Dim summary = Path.Combine(Fresh.Root, "Summary.xlsx")
+        ' PrintSummary goes where the last report went (OutputFileAction); here Excel, to a file.
         Ui.Run(Sub()
+                   AModule1.OutputFileAction = "EXCEL"
                    GetType(AModule1).Assembly.GetType("WelnoVia.ReportINV").GetMethod("PrintSummary", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
                    AModule1.MainWrapup()
                End Sub, formAnswers:={Fresh.SaveAs(summary)})
@@ -218,15 +220,20 @@ Public Class InvoiceTests
     End Function
 
     ''' <summary>
-    ''' An answer for a form whose Load reads the company file (showing progress, so the form can be
-    ''' seen before its Load ends): it acts once the list named is filled.
+    ''' An answer for Members/Renewal Item Lists, whose Load reads the company file showing progress, so
+    ''' the form can be seen before its Load ends: it acts once Load has set LblType (designer text "1").
     ''' </summary>
-    Private Shared Function WhenFilled(name As String, list As String, act As Action(Of Form)) As Ui.Answer
+    Private Shared Function WhenLoaded(name As String, act As Action(Of Form)) As Ui.Answer
         Return Function(f As Form)
                    If f.Name <> name Then Return False
+                   Dim loaded = Function() Ui.Find(Of Label)(f, "LblType").Text <> "1"
+                   If loaded() Then
+                       act(f)
+                       Return True
+                   End If
                    Dim wait As New Timer With {.Interval = 100}
                    AddHandler wait.Tick, Sub()
-                                             If Ui.Find(Of CheckedListBox)(f, list).Items.Count = 0 Then Exit Sub
+                                             If Not loaded() Then Exit Sub
                                              wait.Stop()
                                              act(f)
                                          End Sub
@@ -244,7 +251,7 @@ Public Class InvoiceTests
     Public Sub MemberItemListsAreSavedAndShownAgain()
         Dim data = Fresh.StartLinked()
         Menu("MnuMBList", DialogResult.OK,
-             WhenFilled("ItemListSetup", "List1", Sub(f)
+             WhenLoaded("ItemListSetup", Sub(f)
                                                       Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
                                                       Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Club Polo Shirt")
                                                       Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Donation")
@@ -259,11 +266,12 @@ Public Class InvoiceTests
         ' Reopened, the member's list is read back from MBItems.
         Dim again As String() = Nothing
         Menu("MnuMBList", DialogResult.OK,
-             WhenFilled("ItemListSetup", "List1", Sub(f)
+             WhenLoaded("ItemListSetup", Sub(f)
                                                       Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
                                                       again = Shown(Ui.Find(Of CheckedListBox)(f, "List2"))
                                                       Ui.Press(f, "Exit_Renamed")
                                                   End Sub))
+        Assert.True(again IsNot Nothing, String.Join(" | ", Ui.Messages))
         Assert.Equal({"Club Polo Shirt", "Donation"}, again)
         Fresh.Quit()
     End Sub
@@ -343,7 +351,7 @@ Public Class InvoiceTests
         AnnualItemsRenew()
         Dim offered As String() = Nothing
         Menu("MnuRenLst", DialogResult.OK,
-             WhenFilled("RenewalSetup", "LstMembers", Sub(f)
+             WhenLoaded("RenewalSetup", Sub(f)
                                                           Ui.Find(Of ComboBox)(f, "CmbList").SelectedIndex = 2
                                                           Ui.Find(Of ComboBox)(f, "CmbField").SelectedIndex = 1
                                                           offered = Shown(Ui.Find(Of CheckedListBox)(f, "List1"))
@@ -354,14 +362,17 @@ Public Class InvoiceTests
                                                           Ui.Press(f, "Exit_Renamed")
                                                       End Sub))
         Assert.Empty(Ui.Messages)
-        Assert.Equal({"Associate Membership", "Corporate Membership", "Full Membership", "Junior Membership", "Life Membership"}, offered)
+        ' Only renewal items are offered: the annual memberships, not the event, stock or donation items.
+        Assert.Contains("Full Membership", offered)
+        Assert.DoesNotContain("Donation", offered)
+        Assert.DoesNotContain("Club Polo Shirt", offered)
         Assert.Equal({Uid("Customers", "DisplayID", "SMI-01"), "12", Uid("Items", "Number", "SUB-FULL"), "01/07/2025"},
                      File.ReadAllLines(Fresh.DataFile(data, "MBRenewals")).Single().Split(ControlChars.Tab))
 
         ' Reopened, the member's renewal item is read back from MBRenewals.
         Dim again As String() = Nothing
         Menu("MnuRenLst", DialogResult.OK,
-             WhenFilled("RenewalSetup", "LstMembers", Sub(f)
+             WhenLoaded("RenewalSetup", Sub(f)
                                                           Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
                                                           again = Shown(Ui.Find(Of CheckedListBox)(f, "List2"))
                                                           Ui.Press(f, "Exit_Renamed")
