@@ -10,6 +10,7 @@ Public Module Fresh
     ''' <summary>Makes the folder, changes into it and returns the program's data folder inside it.</summary>
     Public Function Folder() As String
         Quit()
+        NewProcessState()
         Root = Path.Combine(Path.GetTempPath(), "welnovia-test-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Dim library = Path.Combine(Root, "Library")
         Directory.CreateDirectory(library)
@@ -33,6 +34,20 @@ Public Module Fresh
                                            Ui.Press(f, "Exit_Renamed")
                                        End Sub)
     End Function
+
+    ''' <summary>
+    ''' The program's modules hold its state; they are set as a new process would have them: their
+    ''' fields cleared and their initialisers run again.
+    ''' </summary>
+    Private Sub NewProcessState()
+        Dim modules = GetType(WelnoVia.MainF).Assembly.GetTypes().Where(Function(t) t.Namespace = "WelnoVia" AndAlso t.IsDefined(GetType(Microsoft.VisualBasic.CompilerServices.StandardModuleAttribute), False))
+        For Each t In modules
+            For Each f In t.GetFields(Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Where(Function(x) Not x.IsLiteral AndAlso Not x.IsInitOnly)
+                f.SetValue(Nothing, Nothing)
+            Next
+            If t.TypeInitializer IsNot Nothing Then t.TypeInitializer.Invoke(Nothing, Nothing)
+        Next
+    End Sub
 
     ''' <summary>Starts the program on a fresh folder and connects the sample company file.</summary>
     Public Function StartConnected() As String
