@@ -98,7 +98,7 @@ Public Module Fresh
     Public Sub Quit()
         Ui.Run(Sub()
                    ' What a test left open (after a failure) is closed too, so the next test starts anew.
-                   For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                   For Each f In Application.OpenForms.Cast(Of Form)().Reverse().Where(Function(x) Not x.InvokeRequired).ToList()
                        f.DialogResult = DialogResult.Cancel
                        f.Close()
                    Next

@@ -58,7 +58,12 @@ Public Module Ui
                                                End Try
                                                finished.Set()
                                            End Sub))
-        If Not finished.WaitOne(seconds * 1000) Then Throw New TimeoutException("UI action did not finish; messages: " & String.Join(" | ", Messages) & "; open forms at " & LastSeen)
+        If Not finished.WaitOne(seconds * 1000) Then
+            ' The stuck thread is left behind; the next test's program runs on a new one.
+            UiThread = Nothing
+            Started.Reset()
+            Throw New TimeoutException("UI action did not finish; messages: " & String.Join(" | ", Messages) & "; open forms at " & LastSeen)
+        End If
         If failure IsNot Nothing Then Throw New Exception("UI action failed: " & failure.ToString() & " messages: " & String.Join(" | ", Messages), failure)
     End Sub
 
