@@ -328,6 +328,24 @@ Public Class SetupTests
                End Sub)
         Assert.Equal("3,1,2,4,5,6", AModule1.MemberSequence)
         Assert.Equal("Life Member", first)
+        ' The next member report, the Member List grouped by member type, follows the sequence.
+        Dim folder = Path.Combine(Fresh.Root, "Print")
+        Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
+        Fresh.Menu("RptMBList",
+                   Ui.OnForm("FilterCSL1", Sub(f)
+                                               Ui.Find(Of RadioButton)(f, "OptList").Checked = True
+                                               Ui.Press(f, "Exit_Renamed")
+                                           End Sub),
+                   Ui.OnForm("FilterCSLList", Sub(f)
+                                                  Ui.Find(Of ComboBox)(f, "CmbList1").SelectedIndex = 1
+                                                  Ui.Press(f, "Exit_Renamed")
+                                              End Sub),
+                   Ui.OnForm("PrintOptions", Sub(f)
+                                                 Ui.Find(Of RadioButton)(f, "OptPreview").Checked = True
+                                                 Ui.Press(f, "Exit_Renamed")
+                                             End Sub))
+        Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single())
+        Assert.Equal("Life Member", rows.SkipWhile(Function(r) Not r.StartsWith("Last Name")).Skip(2).First())
         Fresh.Quit()
     End Sub
 
