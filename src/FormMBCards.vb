@@ -85,6 +85,7 @@ Public Class FormMBCards
                 Try
                     Using CardBitmap As New Bitmap(Me.Card.Width, Me.Card.Height)
                         Card.DrawToBitmap(CardBitmap, New Rectangle(0, 0, CardBitmap.Width, CardBitmap.Height))
+                        DrawCardParts(Card, CardBitmap, Point.Empty)
                         sCrtFileName = sCrtDisplayID & "-" & sCrtName & ".jpeg"
                         CardBitmap.Save(OutputFilePath & sCrtFileName, Imaging.ImageFormat.Jpeg)
 
@@ -213,6 +214,7 @@ Public Class FormMBCards
                     Try
                         Using CardBitmap As New Bitmap(Me.Card.Width, Me.Card.Height)
                             Card.DrawToBitmap(CardBitmap, New Rectangle(0, 0, CardBitmap.Width, CardBitmap.Height))
+                            DrawCardParts(Card, CardBitmap, Point.Empty)
                             ' The file name comes from the display ID and the name, so two cards
                             ' with the same pair write to the same file. An exception skips this
                             ' card's file, and the loop moves on to the next card.
@@ -233,6 +235,7 @@ Public Class FormMBCards
                         Using CardBitmap As New Bitmap(Me.Card.Width, Me.Card.Height)
 
                             Me.Card.DrawToBitmap(CardBitmap, New Rectangle(0, 0, CardBitmap.Width, CardBitmap.Height))
+                            DrawCardParts(Card, CardBitmap, Point.Empty)
                             Clipboard.SetImage(CardBitmap)
 
                         End Using
@@ -265,6 +268,27 @@ Public Class FormMBCards
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Paints the labels and pictures on the card onto its bitmap. Under Mono, DrawToBitmap draws the
+    ''' card's frame alone; on Windows they are drawn already and are painted again the same.
+    ''' </summary>
+    Private Sub DrawCardParts(ByVal Parent As Control, ByVal CardBitmap As Bitmap, ByVal Offset As Point)
+        For Index As Integer = Parent.Controls.Count - 1 To 0 Step -1
+            Dim Part As Control = Parent.Controls(Index)
+            If Not Part.Visible Then Continue For
+            Dim At As New Point(Offset.X + Part.Left, Offset.Y + Part.Top)
+            Using g As Graphics = Graphics.FromImage(CardBitmap)
+                g.TranslateTransform(At.X, At.Y)
+                g.SetClip(New Rectangle(0, 0, Part.Width, Part.Height))
+                Using e As New PaintEventArgs(g, New Rectangle(0, 0, Part.Width, Part.Height))
+                    InvokePaintBackground(Part, e)
+                    InvokePaint(Part, e)
+                End Using
+            End Using
+            DrawCardParts(Part, CardBitmap, At)
+        Next
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click

@@ -137,7 +137,9 @@ Public Class MemberReportTests
         Dim cards = Directory.GetFiles(folder).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x).ToArray()
         Assert.Equal({"KEL-01-Siobhan Kelly.jpeg", "SMI-01-Mr Smith John Smith.jpeg"}, cards)
         Using card As New Bitmap(Path.Combine(folder, cards(0)))
-            Assert.Equal(New Size(397, 224), card.Size) ' Mono's DrawToBitmap draws the card panel only (see report)
+            Assert.Equal(New Size(397, 224), card.Size)
+            ' The QR code stands at the card's top right: a row through it crosses dark modules.
+            Assert.True(Enumerable.Range(300, 75).Count(Function(x) card.GetPixel(x, 50).GetBrightness() < 0.3F) > 10)
         End Using
         Assert.Equal("KEL-01Siobhan Kelly", encoded)
         Dim expected = New MessagingToolkit.QRCode.Codec.QRCodeEncoder().Encode(encoded)
