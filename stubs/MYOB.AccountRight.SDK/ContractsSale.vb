@@ -27,60 +27,50 @@ Namespace MYOB.AccountRight.SDK.Contracts.Version2.Sale
         Credit
     End Enum
 
-    Public Class ItemInvoice
+    ''' <summary>What an item invoice and an item order have alike: the sale and its lines.</summary>
+    Public MustInherit Class ItemSale(Of TLine As ItemSaleLine)
         Public Property UID As Guid
         Public Property Number As String
         Public Property [Date] As DateTime
         Public Property Customer As CardLink
         Public Property IsTaxInclusive As Boolean
-        Public Property InvoiceDeliveryStatus As DocumentAction
         Public Property Comment As String
         Public Property CustomerPurchaseOrderNumber As String
         Public Property JournalMemo As String
         Public Property Category As CategoryLink
-        Public Property Lines As IList(Of ItemInvoiceLine)
+        Public Property Lines As IList(Of TLine)
         Public Property TotalTax As Decimal
         Public Property TotalAmount As Decimal
         Public Property BalanceDueAmount As Decimal
+    End Class
+
+    Public MustInherit Class ItemSaleLine
+        Public Property Type As InvoiceLineType
+        Public Property Item As ItemLink
+        Public Property Description As String
+        Public Property ShipQuantity As Decimal
+        Public Property UnitPrice As Decimal
+        Public Property Total As Decimal
+        Public Property Job As JobLink
+        Public Property TaxCode As TaxCodeLink
+    End Class
+
+    Public Class ItemInvoice
+        Inherits ItemSale(Of ItemInvoiceLine)
+        Public Property InvoiceDeliveryStatus As DocumentAction
         Public Property LastPaymentDate As DateTime?
     End Class
 
     Public Class ItemInvoiceLine
-        Public Property Type As InvoiceLineType
-        Public Property Item As ItemLink
-        Public Property Description As String
-        Public Property ShipQuantity As Decimal
-        Public Property UnitPrice As Decimal
-        Public Property Total As Decimal
-        Public Property Job As JobLink
-        Public Property TaxCode As TaxCodeLink
+        Inherits ItemSaleLine
     End Class
 
     Public Class ItemOrder
-        Public Property UID As Guid
-        Public Property Number As String
-        Public Property [Date] As DateTime
-        Public Property Customer As CardLink
-        Public Property IsTaxInclusive As Boolean
-        Public Property Comment As String
-        Public Property CustomerPurchaseOrderNumber As String
-        Public Property JournalMemo As String
-        Public Property Category As CategoryLink
-        Public Property Lines As IList(Of ItemOrderLine)
-        Public Property TotalTax As Decimal
-        Public Property TotalAmount As Decimal
-        Public Property BalanceDueAmount As Decimal
+        Inherits ItemSale(Of ItemOrderLine)
     End Class
 
     Public Class ItemOrderLine
-        Public Property Type As InvoiceLineType
-        Public Property Item As ItemLink
-        Public Property Description As String
-        Public Property ShipQuantity As Decimal
-        Public Property UnitPrice As Decimal
-        Public Property Total As Decimal
-        Public Property Job As JobLink
-        Public Property TaxCode As TaxCodeLink
+        Inherits ItemSaleLine
     End Class
 
     ''' <summary>A sale invoice of any layout, as the list of all sale invoices shows it.</summary>

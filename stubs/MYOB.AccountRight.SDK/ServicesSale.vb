@@ -33,31 +33,7 @@ Namespace MYOB.AccountRight.SDK.Services.Sale
             SalePosting.CheckBeforeSending(entity IsNot Nothing, If(entity?.Customer, Nothing), If(entity?.Lines?.Count, 0))
             Change(cf, credentials,
                 Function(data As CompanyFileData)
-                    Dim sale As ItemInvoice = SalePosting.Copy(entity)
-                    Dim posting As New SalePosting(data)
-                    posting.CheckCard(sale.Customer, sale.Category)
-                    Dim subtotal As Decimal = 0D
-                    Dim tax As Decimal = 0D
-                    For i As Integer = 0 To sale.Lines.Count - 1
-                        Dim line As ItemInvoiceLine = sale.Lines(i)
-                        Dim code As TaxCodeLink = line.TaxCode
-                        If posting.CheckLine(i + 1, line.Type, line.Item, code, line.Job) Then
-                            line.TaxCode = code
-                            subtotal += line.Total
-                            tax += posting.LineTax(code, line.Total, sale.IsTaxInclusive)
-                        End If
-                    Next
-                    Dim invoices As List(Of ItemInvoice) = data.Records(Of ItemInvoice)("ItemInvoices")
-                    sale.Number = posting.Number(sale.Number, invoices.Select(Function(x) x.Number))
-                    posting.ThrowIfRefused()
-                    sale.UID = Guid.NewGuid()
-                    If sale.Date = DateTime.MinValue Then sale.Date = DateTime.Today
-                    sale.TotalTax = tax
-                    sale.TotalAmount = If(sale.IsTaxInclusive, subtotal, subtotal + tax)
-                    sale.BalanceDueAmount = sale.TotalAmount
-                    sale.LastPaymentDate = Nothing
-                    invoices.Add(sale)
-                    data.Replace("ItemInvoices", invoices)
+                    SalePosting.Add(Of ItemInvoice, ItemInvoiceLine)(data, entity, "ItemInvoices")
                     Return True
                 End Function)
         End Sub
@@ -76,30 +52,7 @@ Namespace MYOB.AccountRight.SDK.Services.Sale
             SalePosting.CheckBeforeSending(entity IsNot Nothing, If(entity?.Customer, Nothing), If(entity?.Lines?.Count, 0))
             Change(cf, credentials,
                 Function(data As CompanyFileData)
-                    Dim order As ItemOrder = SalePosting.Copy(entity)
-                    Dim posting As New SalePosting(data)
-                    posting.CheckCard(order.Customer, order.Category)
-                    Dim subtotal As Decimal = 0D
-                    Dim tax As Decimal = 0D
-                    For i As Integer = 0 To order.Lines.Count - 1
-                        Dim line As ItemOrderLine = order.Lines(i)
-                        Dim code As TaxCodeLink = line.TaxCode
-                        If posting.CheckLine(i + 1, line.Type, line.Item, code, line.Job) Then
-                            line.TaxCode = code
-                            subtotal += line.Total
-                            tax += posting.LineTax(code, line.Total, order.IsTaxInclusive)
-                        End If
-                    Next
-                    Dim orders As List(Of ItemOrder) = data.Records(Of ItemOrder)("ItemOrders")
-                    order.Number = posting.Number(order.Number, orders.Select(Function(x) x.Number))
-                    posting.ThrowIfRefused()
-                    order.UID = Guid.NewGuid()
-                    If order.Date = DateTime.MinValue Then order.Date = DateTime.Today
-                    order.TotalTax = tax
-                    order.TotalAmount = If(order.IsTaxInclusive, subtotal, subtotal + tax)
-                    order.BalanceDueAmount = order.TotalAmount
-                    orders.Add(order)
-                    data.Replace("ItemOrders", orders)
+                    SalePosting.Add(Of ItemOrder, ItemOrderLine)(data, entity, "ItemOrders")
                     Return True
                 End Function)
         End Sub
@@ -160,6 +113,38 @@ Namespace MYOB.AccountRight.SDK.Services.Sale
         ''' <summary>A copy of the caller's sale, so that the caller's object is left as it was.</summary>
         Friend Shared Function Copy(Of T)(ByVal sale As T) As T
             Return JToken.FromObject(sale, CompanyFileData.Serializer).ToObject(Of T)(CompanyFileData.Serializer)
+        End Function
+
+        ''' <summary>
+        ''' Checks the sale against the file, numbers and totals it, and adds it, as an open sale, to the
+        ''' file's list of that name. Gives the sale as added.
+        ''' </summary>
+        Friend Shared Function Add(Of TSale As ItemSale(Of TLine), TLine As ItemSaleLine)(ByVal data As CompanyFileData, ByVal entity As TSale, ByVal listName As String) As TSale
+            Dim sale As TSale = Copy(entity)
+            Dim posting As New SalePosting(data)
+            posting.CheckCard(sale.Customer, sale.Category)
+            Dim subtotal As Decimal = 0D
+            Dim tax As Decimal = 0D
+            For i As Integer = 0 To sale.Lines.Count - 1
+                Dim line As TLine = sale.Lines(i)
+                Dim code As TaxCodeLink = line.TaxCode
+                If posting.CheckLine(i + 1, line.Type, line.Item, code, line.Job) Then
+                    line.TaxCode = code
+                    subtotal += line.Total
+                    tax += posting.LineTax(code, line.Total, sale.IsTaxInclusive)
+                End If
+            Next
+            Dim sales As List(Of TSale) = data.Records(Of TSale)(listName)
+            sale.Number = posting.Number(sale.Number, sales.Select(Function(x) x.Number))
+            posting.ThrowIfRefused()
+            sale.UID = Guid.NewGuid()
+            If sale.Date = DateTime.MinValue Then sale.Date = DateTime.Today
+            sale.TotalTax = tax
+            sale.TotalAmount = If(sale.IsTaxInclusive, subtotal, subtotal + tax)
+            sale.BalanceDueAmount = sale.TotalAmount
+            sales.Add(sale)
+            data.Replace(listName, sales)
+            Return sale
         End Function
 
         Friend Sub CheckCard(ByVal customer As CardLink, ByVal category As CategoryLink)
