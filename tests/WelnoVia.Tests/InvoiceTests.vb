@@ -90,7 +90,8 @@ Public Class InvoiceTests
                                                    Ui.Press(f, "Exit_Renamed")
                                                End Sub),
                        InvoiceDate(),
-                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")),
+                       Fresh.SaveAs(Path.Combine(Fresh.Root, "Summary.xlsx")))
         Assert.True(Ui.Said("3 invoices created"), String.Join(" | ", Ui.Messages))
 
         ' The three Full Members, each with 2 Donations at 50 (GST free), PO, memo, comment and job.
@@ -110,14 +111,7 @@ Public Class InvoiceTests
             Assert.Equal(Company().SelectToken("Jobs[?(@.Number == '200')].UID").ToString(), line.SelectToken("Job.UID").ToString())
         Next
 
-        ' The Invoice Summary the run offered, written through Excel to the file the user chose.
-        Dim summary = Path.Combine(Fresh.Root, "Summary.xlsx")
-        ' PrintSummary goes where the last report went (OutputFileAction); here Excel, to a file.
-        Ui.Run(Sub()
-                   AModule1.OutputFileAction = "EXCEL"
-                   GetType(AModule1).Assembly.GetType("WelnoVia.ReportINV").GetMethod("PrintSummary", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
-                   AModule1.MainWrapup()
-               End Sub, formAnswers:={Fresh.SaveAs(summary)})
+        ' The Invoice Summary the run offered (answered Yes), written through Excel to the file the user chose.
         Dim rows = File.ReadAllLines(Directory.GetFiles(Fresh.Root, "Summary.*").Single())
         Assert.Contains(rows, Function(r) r.Contains("Invoices created" & vbTab & "3"))
         Assert.Contains(vbTab & "Smith, John" & vbTab & "100" & vbTab & "0" & vbTab & "100", rows)

@@ -75,7 +75,9 @@ Public Module Ui
             If Not f.Visible OrElse Not f.Modal OrElse Busy.Contains(f) Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(f.Text & ": " & MessageText(f))
-                f.DialogResult = MsgResult
+                ' A box without the answer's button (an OK/Cancel box when Yes is asked) is answered OK.
+                Dim offered = f.Controls.OfType(Of Button)().Select(Function(x) x.Text.Replace("&", "")).ToList()
+                f.DialogResult = If(offered.Contains(MsgResult.ToString()) OrElse Not offered.Contains("OK"), MsgResult, DialogResult.OK)
                 f.Close()
                 Continue For
             End If
