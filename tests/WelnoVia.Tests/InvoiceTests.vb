@@ -376,6 +376,40 @@ Public Class InvoiceTests
         Assert.Contains("DS-RenewalFieldNbr=2", File.ReadAllLines(Fresh.DataFile(data, "MBDataSet")))
     End Sub
 
+    ''' <summary>Job 44 with "Use Allocated Item Lists": the member details come from MBRenewals and the invoices.</summary>
+    <Fact>
+    Public Sub MemberRenewalsFromTheItemListsGiveTheLastInvoiceAndExpiry()
+        Fresh.StartLinked()
+        AnnualItemsRenew()
+        Menu("MnuRenLst", DialogResult.OK,
+             WhenLoaded("RenewalSetup", Sub(f)
+                                            Ui.Find(Of ComboBox)(f, "CmbList").SelectedIndex = 2
+                                            Ui.Find(Of ComboBox)(f, "CmbField").SelectedIndex = 1
+                                            Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
+                                            Ui.Find(Of TextBox)(f, "TxtToDate").Text = "01/07/2025"
+                                            Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Full Membership")
+                                            Ui.Press(f, "CmdLeft")
+                                            Ui.Press(f, "Exit_Renamed")
+                                        End Sub))
+        Dim folder = Path.Combine(Fresh.Root, "Print")
+        Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
+        Menu("MnuRptRen", DialogResult.OK,
+             Ui.OnForm("FilterRENEW", Sub(f)
+                                          Ui.Find(Of RadioButton)(f, "OptList").Checked = True
+                                          Ui.Find(Of RadioButton)(f, "OptDetail").Checked = True
+                                          Ui.Press(f, "Exit_Renamed")
+                                      End Sub),
+             Ui.OnForm("PrintOptions", Sub(f)
+                                           Ui.Find(Of RadioButton)(f, "OptPreview").Checked = True
+                                           Ui.Press(f, "Exit_Renamed")
+                                       End Sub))
+        Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single()).Select(Function(r) String.Join("|", r.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
+        Fresh.Quit()
+        ' John Smith's Full Membership, started 01/07/2025, last invoiced on 01/07/2026 for $120.
+        Assert.Contains("SMI-01|SMITH|John|01/07/2026|$120|'01/07/2026|Full Membership|Annual|'01/07/2025", rows)
+        Assert.Contains("1 Members sorted by Member Name", rows)
+    End Sub
+
     <Fact>
     Public Sub RenewalInvoicesArePostedForTheMembersDue()
         Dim data = Fresh.StartLinked()
