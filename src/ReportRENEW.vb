@@ -573,7 +573,7 @@ Module ReportRENEW
             Next CardSub
         End If
         TotSortSub = SortSub
-        If TotSortSub = 0 Then
+        If TotSortSub = 0 And ((RenewalMethod = "FIELD") Or (ReportOption = "D")) Then
             If InComplete Then
                 iMsgR = MsgBox("No Incomplete Members found", MsgBoxStyle.OkOnly, "No data for report")
             Else
@@ -583,7 +583,7 @@ Module ReportRENEW
             Exit Sub
         End If
 
-        QSort(SortArray, 1, TotSortSub, sSortOrder)    'sort array in cardfile order
+        If TotSortSub > 0 Then QSort(SortArray, 1, TotSortSub, sSortOrder)    'sort array in cardfile order (the accrued balances build none)
 
         If PrintToFile Then
             OutputFileType = "EXCEL"

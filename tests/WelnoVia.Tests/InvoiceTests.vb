@@ -376,9 +376,15 @@ Public Class InvoiceTests
         Assert.Contains("DS-RenewalFieldNbr=2", File.ReadAllLines(Fresh.DataFile(data, "MBDataSet")))
     End Sub
 
-    ''' <summary>Job 44 with "Use Allocated Item Lists": the member details come from MBRenewals and the invoices.</summary>
-    <Fact>
-    Public Sub MemberRenewalsFromTheItemListsGiveTheLastInvoiceAndExpiry()
+    ''' <summary>
+    ''' Job 44 with "Use Allocated Item Lists", both reports: the member details from MBRenewals and the
+    ''' invoices, and the accrued balances, each month after the range holding a twelfth of the last
+    ''' invoices of the renewal item (three Full Memberships at 109.09 without GST: $27 a month).
+    ''' </summary>
+    <Theory>
+    <InlineData("OptDetail", "SMI-01|SMITH|John|01/07/2026|$120|'01/07/2026|Full Membership|Annual|'01/07/2025")>
+    <InlineData("OptBalances", "Jan|2027|$27")>
+    Public Sub MemberRenewalsFromTheItemLists(reportOption As String, expectedRow As String)
         Fresh.StartLinked()
         AnnualItemsRenew()
         Menu("MnuRenLst", DialogResult.OK,
@@ -396,18 +402,23 @@ Public Class InvoiceTests
         Menu("MnuRptRen", DialogResult.OK,
              Ui.OnForm("FilterRENEW", Sub(f)
                                           Ui.Find(Of RadioButton)(f, "OptList").Checked = True
-                                          Ui.Find(Of RadioButton)(f, "OptDetail").Checked = True
+                                          Ui.Find(Of RadioButton)(f, reportOption).Checked = True
                                           Ui.Press(f, "Exit_Renamed")
                                       End Sub),
+             Ui.OnForm("DateRangeMth", Sub(f)
+                                           Ui.Find(Of ComboBox)(f, "CmbFinYear").Text = "Year ending June 2027"
+                                           Ui.Find(Of ComboBox)(f, "FromMth").Text = "July"
+                                           Ui.Find(Of ComboBox)(f, "ToMth").Text = "December"
+                                           Ui.Press(f, "CmdOkay")
+                                       End Sub),
              Ui.OnForm("PrintOptions", Sub(f)
                                            Ui.Find(Of RadioButton)(f, "OptPreview").Checked = True
                                            Ui.Press(f, "Exit_Renamed")
                                        End Sub))
+        Assert.Empty(Ui.Messages)
         Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single()).Select(Function(r) String.Join("|", r.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
         Fresh.Quit()
-        ' John Smith's Full Membership, started 01/07/2025, last invoiced on 01/07/2026 for $120.
-        Assert.Contains("SMI-01|SMITH|John|01/07/2026|$120|'01/07/2026|Full Membership|Annual|'01/07/2025", rows)
-        Assert.Contains("1 Members sorted by Member Name", rows)
+        Assert.Contains(expectedRow, rows)
     End Sub
 
     <Fact>
