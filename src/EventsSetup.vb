@@ -654,12 +654,12 @@ Friend Class EventsSetup
         N = EventType(EventSub) 'event has stored its own type
         ' J stays 0 when the stored type ID has no match, so GroupTypeName(0) is shown. EventSub
         ' is 0 when there are no groups.
-            For I = 0 To TotGroupTypeSub
-                If GroupTypeID(I) = N Then
-                    J = I
-                    Exit For
-                End If
-            Next I
+        For I = 0 To TotGroupTypeSub
+            If GroupTypeID(I) = N Then
+                J = I
+                Exit For
+            End If
+        Next I
         CmbTypes.Text = GroupTypeName(J)
         If TotGroupTypeSub > 0 Then
             sCrtGroupType = GroupTypeName(J)

@@ -211,56 +211,7 @@ LoopBack:
             ' only the cards flagged 3 or 4 (adding 1 and 2 again listed each family twice).
             If Associate(CrtSub) > 2 Then
                 CrtFlag = Associate(CrtSub)
-                If Associate(CrtSub) = 1 Then
-                    CrtFlag = 1
-
-                    If RptFormat = "P" Then
-                        sLevel = "1"
-                        sPrimaryName = CrdName(CrtSub)
-                        sAssociateName = ""
-                        xSub = CrtSub
-                        Call AddToSortArray(SortSub, SortArray, SortLen, xSub)
-
-                    End If
-                ElseIf Associate(CrtSub) = 2 Then
-                    ' Associates are written with flag 1, so they sort into the same group as
-                    ' the primaries.
-                    CrtFlag = 1
-                    sCardUID = CrdCardStrUID(CrtSub)
-                    If RptFormat = "A" Then
-                        sLevel = "1"
-                        sPrimaryName = CrdName(CrtSub)
-                        sAssociateName = ""
-                        xSub = CrtSub
-                        Call AddToSortArray(SortSub, SortArray, SortLen, xSub)
-                    End If
-
-                    For I = 1 To TotCardSub
-                        For J = 1 To TotAssocSub
-
-                            If MemAssocUID(I, J) = sCardUID Then
-                                ParentSub = I
-                                If RptFormat = "P" Then
-                                    sLevel = "2"
-                                    sPrimaryName = CrdName(I)
-                                    sAssociateName = CrdName(CrtSub)
-                                    xSub = CrtSub
-                                    Call AddToSortArray(SortSub, SortArray, SortLen, xSub)
-                                    Exit For
-                                ElseIf RptFormat = "A" Then
-                                    sLevel = "2"
-                                    sPrimaryName = CrdName(CrtSub)
-                                    sAssociateName = CrdName(I)
-                                    ' In associate format, the level-2 row shows the primary's
-                                    ' card details.
-                                    xSub = ParentSub
-                                    Call AddToSortArray(SortSub, SortArray, SortLen, xSub)
-                                End If
-
-                            End If
-                        Next J
-                    Next I
-                ElseIf Associate(CrtSub) = 3 Then
+                If Associate(CrtSub) = 3 Then
                     sLevel = "3"
                     sPrimaryName = CrdName(CrtSub)
                     sAssociateName = ""

@@ -513,18 +513,18 @@ Module ReportCRED
                                         CardGroupMonths(CrtSub, 2, MM) = CardGroupMonths(CrtSub, 2, MM) + 1
                                     End If
                                 End If
-                                    If sFlippedGroupDate > DateStandLess12Flpd And sFlippedGroupDate <= DateStandFlipped Then
-                                        If CardGroupMonths(CrtSub, 3, MM) < MeetingsPerMonth Then
-                                            CardGroupStand12Mths(CrtSub) = CardGroupStand12Mths(CrtSub) + 1
-                                            CardGroupMonths(CrtSub, 3, MM) = CardGroupMonths(CrtSub, 3, MM) + 1
-                                        End If
+                                If sFlippedGroupDate > DateStandLess12Flpd And sFlippedGroupDate <= DateStandFlipped Then
+                                    If CardGroupMonths(CrtSub, 3, MM) < MeetingsPerMonth Then
+                                        CardGroupStand12Mths(CrtSub) = CardGroupStand12Mths(CrtSub) + 1
+                                        CardGroupMonths(CrtSub, 3, MM) = CardGroupMonths(CrtSub, 3, MM) + 1
                                     End If
-                                        If sFlippedGroupDate > DateStandLess24Flpd And sFlippedGroupDate <= DateStandFlipped Then
-                                            If CardGroupMonths(CrtSub, 4, MM) < MeetingsPerMonth Then
-                                                CardGroupStand24Mths(CrtSub) = CardGroupStand24Mths(CrtSub) + 1
-                                                CardGroupMonths(CrtSub, 4, MM) = CardGroupMonths(CrtSub, 4, MM) + 1
-                                            End If
-                                        End If
+                                End If
+                                If sFlippedGroupDate > DateStandLess24Flpd And sFlippedGroupDate <= DateStandFlipped Then
+                                    If CardGroupMonths(CrtSub, 4, MM) < MeetingsPerMonth Then
+                                        CardGroupStand24Mths(CrtSub) = CardGroupStand24Mths(CrtSub) + 1
+                                        CardGroupMonths(CrtSub, 4, MM) = CardGroupMonths(CrtSub, 4, MM) + 1
+                                    End If
+                                End If
                             End If
                         End If
                     Next z

@@ -159,30 +159,30 @@ Partial Module ReportINV
             ' Each item on this card's member item list gets a line of quantity 1, marked selected
             ' so the line builder includes it (as a subscription item is when chosen).
             For ItemSub = 1 To TotItemSub
-            CrtItemSub = ItemSub
-            sCrtUID = AryItemStrUID(CrtItemSub)
-            'is this Item UID with this card ID in Item Link Table
-            For MBSub = 1 To TotMBSub
-                If AryItmCardUID(MBSub) = CrtCardRecUID And AryItmItemUID(MBSub) = sCrtUID Then
-                    GetItemDetails(sXItemCode,
-                                   sXItemName,
-                                   CrtItemSub)
-                    ItemInvoiceQty(CrtItemSub) = 1 : AryTBItemSelected(CrtItemSub) = -1
-                    ItemsFound = ItemsFound + 1
-                    AddToSortArray(TotSortSub,
-                                   MaxSortSub,
-                                   CrtCardRecUID,
-                                   InvoiceCustSub,
-                                   sCrtLineCust,
-                                   CrtItemSub,
-                                   sXItemCode,
-                                   sXItemName,
-                                   XTaxCodeRate,
-                                   XTaxCode)
-                    ' An item is added only once per card, however many link rows match.
-                    Exit For
-                End If
-            Next MBSub
+                CrtItemSub = ItemSub
+                sCrtUID = AryItemStrUID(CrtItemSub)
+                'is this Item UID with this card ID in Item Link Table
+                For MBSub = 1 To TotMBSub
+                    If AryItmCardUID(MBSub) = CrtCardRecUID And AryItmItemUID(MBSub) = sCrtUID Then
+                        GetItemDetails(sXItemCode,
+                                       sXItemName,
+                                       CrtItemSub)
+                        ItemInvoiceQty(CrtItemSub) = 1 : AryTBItemSelected(CrtItemSub) = -1
+                        ItemsFound = ItemsFound + 1
+                        AddToSortArray(TotSortSub,
+                                       MaxSortSub,
+                                       CrtCardRecUID,
+                                       InvoiceCustSub,
+                                       sCrtLineCust,
+                                       CrtItemSub,
+                                       sXItemCode,
+                                       sXItemName,
+                                       XTaxCodeRate,
+                                       XTaxCode)
+                        ' An item is added only once per card, however many link rows match.
+                        Exit For
+                    End If
+                Next MBSub
             Next ItemSub
         End If
         'search items

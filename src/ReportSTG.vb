@@ -247,7 +247,7 @@ Module ReportSTG
             ' TotLines is reset by every new heading and counts data rows, so the cutoff applies
             ' after 20 rows below the last heading.
             If sRunMode = "Demo" And TotLines > 20 And Not Lorlaro Then
-                ' If the licence has expired and there is not entitlement to "Clearwater" - cut off the printout at 20 lines 
+                ' If the licence has expired and this is not the sample company (Lorlaro) - cut off the printout at 20 lines
                 XLRow += 1
                 XLWS.Cells(XLRow, "A").Value = sCeasePrinting
                 Exit For
