@@ -94,6 +94,25 @@ Public Module Fresh
                End Function
     End Function
 
+    ''' <summary>PrintOptions answered with the output choice named (OptPrinter, OptPreview, OptExcel, OptPDF).</summary>
+    Public Function Output(choice As String) As Ui.Answer
+        Return Ui.OnForm("PrintOptions", Sub(f)
+                                             Ui.Find(Of RadioButton)(f, choice).Checked = True
+                                             Ui.Press(f, "Exit_Renamed")
+                                         End Sub)
+    End Function
+
+    ''' <summary>DateRangeMth answered with a financial year (e.g. "Year ending June 2027") and its months.</summary>
+    Public Function Months(year As String, fromMonth As String, toMonth As String) As Ui.Answer
+        Return Ui.OnForm("DateRangeMth", Sub(f)
+                                             Dim years = Ui.Find(Of ComboBox)(f, "CmbFinYear")
+                                             years.SelectedIndex = years.FindStringExact(year)
+                                             Ui.Find(Of ComboBox)(f, "FromMth").Text = fromMonth
+                                             Ui.Find(Of ComboBox)(f, "ToMth").Text = toMonth
+                                             Ui.Press(f, "CmdOkay")
+                                         End Sub)
+    End Function
+
     ''' <summary>Closes the program as File › Exit does (the settings files are written).</summary>
     Public Sub Quit()
         Ui.Run(Sub()

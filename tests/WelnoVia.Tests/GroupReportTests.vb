@@ -40,13 +40,6 @@ Public Class GroupReportTests
         Return data
     End Function
 
-    Friend Shared Function Output(choice As String) As Ui.Answer
-        Return Ui.OnForm("PrintOptions", Sub(f)
-                                             Ui.Find(Of RadioButton)(f, choice).Checked = True
-                                             Ui.Press(f, "Exit_Renamed")
-                                         End Sub)
-    End Function
-
     ''' <summary>The rows of the one file a report printed into the print folder.</summary>
     Friend Shared Function Printed() As String()
         Return File.ReadAllLines(Directory.GetFiles(Path.Combine(Fresh.Root, "Print")).Single())
@@ -55,7 +48,7 @@ Public Class GroupReportTests
     <Fact>
     Public Sub GroupListPrintsEachGroupWithItsDateAndNote()
         StartWithGroups()
-        Fresh.Menu("RptEventList", Output("OptPrinter"))
+        Fresh.Menu("RptEventList", Fresh.Output("OptPrinter"))
         Dim rows = Printed()
         Assert.Contains("05/01/2027" & vbTab & "Choir" & vbTab & "Not Allocated" & vbTab & "Choir note", rows)
         Assert.Contains("20/12/2026" & vbTab & "Working Bee" & vbTab & "Not Allocated" & vbTab & "Working Bee note", rows)
@@ -70,7 +63,7 @@ Public Class GroupReportTests
                                                                  Ui.Find(Of ComboBox)(f, "CmbEvent").Text = "Choir"
                                                                  Ui.Find(Of CheckBox)(f, "ChkPhone").Checked = True
                                                                  Ui.Press(f, "Exit_Renamed")
-                                                             End Sub), Output("OptExcel"), Fresh.SaveAs(target))
+                                                             End Sub), Fresh.Output("OptExcel"), Fresh.SaveAs(target))
         Assert.True(Ui.Said("An Excel file has been created"), String.Join(" | ", Ui.Messages))
         Dim rows = File.ReadAllLines(Path.Combine(Fresh.Root, "Choir.XLSX"))
         Dim members = rows.SkipWhile(Function(r) Not r.StartsWith("Last Name")).Skip(1).Where(Function(r) r <> "").ToArray()
@@ -83,7 +76,7 @@ Public Class GroupReportTests
         StartWithGroups()
         Ui.Run(Sub() AModule1.LeaveExcelClosed = True) ' Preferences' "leave Excel closed": no PDF viewer here (see report)
         Dim target = Path.Combine(Fresh.Root, "groups.pdf")
-        Fresh.Menu("RptMBEvents", Ui.OnForm("FilterMBEvents", Sub(f) Ui.Press(f, "Exit_Renamed")), Output("OptPDF"), Fresh.SaveAs(target),
+        Fresh.Menu("RptMBEvents", Ui.OnForm("FilterMBEvents", Sub(f) Ui.Press(f, "Exit_Renamed")), Fresh.Output("OptPDF"), Fresh.SaveAs(target),
                    Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")), Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")))
         Assert.True(Ui.Said("A PDF file has been created"), String.Join(" | ", Ui.Messages))
         Dim rows = File.ReadAllLines(Path.Combine(Fresh.Root, "groups.PDF"))
@@ -102,7 +95,7 @@ Public Class GroupReportTests
         Fresh.Menu("RptCalendar", Ui.OnForm("FilterCalendar", Sub(f)
                                                                  Ui.Find(Of TextBox)(f, "TxtMonths").Text = "3"
                                                                  Ui.Press(f, "Exit_Renamed")
-                                                             End Sub), Output("OptPreview"))
+                                                             End Sub), Fresh.Output("OptPreview"))
         Dim events = Printed().Where(Function(r) r.Contains(vbTab & "Choir" & vbTab) Or r.Contains(vbTab & "Working Bee" & vbTab)).Select(Function(r) r.Split(vbTab(0))(0) & " " & r.Split(vbTab(0))(1)).ToArray()
         Assert.Equal({"'20/12/2026 Working Bee", "'03/01/2027 Working Bee", "'05/01/2027 Choir", "'17/01/2027 Working Bee", "'31/01/2027 Working Bee",
                       "'05/02/2027 Choir", "'14/02/2027 Working Bee", "'28/02/2027 Working Bee", "'05/03/2027 Choir"}, events)

@@ -190,10 +190,7 @@ Public Class GroupTests
         Dim print = Path.Combine(Fresh.Root, "Print")
         Directory.CreateDirectory(print)
         Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", print)
-        Fresh.Menu("RptEventList", Ui.OnForm("PrintOptions", Sub(f)
-                                                                 Ui.Find(Of RadioButton)(f, "OptPrinter").Checked = True
-                                                                 Ui.Press(f, "Exit_Renamed")
-                                                             End Sub))
+        Fresh.Menu("RptEventList", Fresh.Output("OptPrinter"))
         Dim report = String.Join(vbLf, Directory.GetFiles(print).Select(Function(p) File.ReadAllText(p)))
         Assert.Contains("Garden Crew", report)
         Assert.Contains("Youth Choir", report)

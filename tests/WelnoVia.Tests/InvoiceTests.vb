@@ -339,22 +339,30 @@ Public Class InvoiceTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Renewal Item Lists filled in as a user does: item list 3 and date field 2, then John Smith's Full
+    ''' Membership from 01/07/2025. look, if given, sees the form once the lists are chosen.
+    ''' </summary>
+    Private Shared Sub AllocateJohnSmithsFullMembership(Optional look As Action(Of Form) = Nothing)
+        Menu("MnuRenLst", DialogResult.OK,
+             WhenLoaded("RenewalSetup", Sub(f)
+                                            Ui.Find(Of ComboBox)(f, "CmbList").SelectedIndex = 2
+                                            Ui.Find(Of ComboBox)(f, "CmbField").SelectedIndex = 1
+                                            If look IsNot Nothing Then look(f)
+                                            Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
+                                            Ui.Find(Of TextBox)(f, "TxtToDate").Text = "01/07/2025"
+                                            Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Full Membership")
+                                            Ui.Press(f, "CmdLeft")
+                                            Ui.Press(f, "Exit_Renamed")
+                                        End Sub))
+    End Sub
+
     <Fact>
     Public Sub RenewalItemListsAreSavedAndShownAgain()
         Dim data = Fresh.StartLinked()
         AnnualItemsRenew()
         Dim offered As String() = Nothing
-        Menu("MnuRenLst", DialogResult.OK,
-             WhenLoaded("RenewalSetup", Sub(f)
-                                                          Ui.Find(Of ComboBox)(f, "CmbList").SelectedIndex = 2
-                                                          Ui.Find(Of ComboBox)(f, "CmbField").SelectedIndex = 1
-                                                          offered = Shown(Ui.Find(Of CheckedListBox)(f, "List1"))
-                                                          Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
-                                                          Ui.Find(Of TextBox)(f, "TxtToDate").Text = "01/07/2025"
-                                                          Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Full Membership")
-                                                          Ui.Press(f, "CmdLeft")
-                                                          Ui.Press(f, "Exit_Renamed")
-                                                      End Sub))
+        AllocateJohnSmithsFullMembership(Sub(f) offered = Shown(Ui.Find(Of CheckedListBox)(f, "List1")))
         Assert.Empty(Ui.Messages)
         ' Only renewal items are offered: the annual memberships, not the event, stock or donation items.
         Assert.Contains("Full Membership", offered)
@@ -387,16 +395,7 @@ Public Class InvoiceTests
     Public Sub MemberRenewalsFromTheItemLists(reportOption As String, expectedRow As String)
         Fresh.StartLinked()
         AnnualItemsRenew()
-        Menu("MnuRenLst", DialogResult.OK,
-             WhenLoaded("RenewalSetup", Sub(f)
-                                            Ui.Find(Of ComboBox)(f, "CmbList").SelectedIndex = 2
-                                            Ui.Find(Of ComboBox)(f, "CmbField").SelectedIndex = 1
-                                            Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
-                                            Ui.Find(Of TextBox)(f, "TxtToDate").Text = "01/07/2025"
-                                            Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Full Membership")
-                                            Ui.Press(f, "CmdLeft")
-                                            Ui.Press(f, "Exit_Renamed")
-                                        End Sub))
+        AllocateJohnSmithsFullMembership()
         Dim folder = Path.Combine(Fresh.Root, "Print")
         Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
         Menu("MnuRptRen", DialogResult.OK,
@@ -405,16 +404,8 @@ Public Class InvoiceTests
                                           Ui.Find(Of RadioButton)(f, reportOption).Checked = True
                                           Ui.Press(f, "Exit_Renamed")
                                       End Sub),
-             Ui.OnForm("DateRangeMth", Sub(f)
-                                           Ui.Find(Of ComboBox)(f, "CmbFinYear").Text = "Year ending June 2027"
-                                           Ui.Find(Of ComboBox)(f, "FromMth").Text = "July"
-                                           Ui.Find(Of ComboBox)(f, "ToMth").Text = "December"
-                                           Ui.Press(f, "CmdOkay")
-                                       End Sub),
-             Ui.OnForm("PrintOptions", Sub(f)
-                                           Ui.Find(Of RadioButton)(f, "OptPreview").Checked = True
-                                           Ui.Press(f, "Exit_Renamed")
-                                       End Sub))
+             Fresh.Months("Year ending June 2027", "July", "December"),
+             Fresh.Output("OptPreview"))
         Assert.Empty(Ui.Messages)
         Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single()).Select(Function(r) String.Join("|", r.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
         Fresh.Quit()

@@ -21,14 +21,6 @@ Public Class ListReportTests
         Return folder
     End Function
 
-    ''' <summary>PrintOptions answered with Print Preview.</summary>
-    Private Shared Function Preview() As Ui.Answer
-        Return Ui.OnForm("PrintOptions", Sub(f)
-                                             Ui.Find(Of RadioButton)(f, "OptPreview").Checked = True
-                                             Ui.Press(f, "Exit_Renamed")
-                                         End Sub)
-    End Function
-
     ''' <summary>FilterTickBoxes answered with the entries whose text is given ticked.</summary>
     Private Shared Function Tick(ParamArray texts() As String) As Ui.Answer
         Return Ui.OnForm("FilterTickBoxes", Sub(f)
@@ -52,7 +44,7 @@ Public Class ListReportTests
                                            End Sub),
                    Tick("Junior", "Life Member"),
                    Ui.OnForm("FilterMCH1", Sub(f) Ui.Press(f, "Exit_Renamed")),
-                   Preview())
+                   Fresh.Output("OptPreview"))
         Dim rows = Printed(folder)
         Fresh.Quit()
         Dim body = rows.SkipWhile(Function(r) r <> "Last Name|First Name").ToList()
@@ -77,7 +69,7 @@ Public Class ListReportTests
                                                 branches.SelectedIndex = branches.FindStringExact("Central")
                                                 Ui.Press(f, "Exit_Renamed")
                                             End Sub),
-                   Preview())
+                   Fresh.Output("OptPreview"))
         Dim messages = Ui.Messages.ToList()
         Dim rows = Printed(folder)
         Fresh.Quit()
@@ -105,7 +97,7 @@ Public Class ListReportTests
                                                    Ui.Find(Of TextBox)(f, "TxtIdents").Text = "A"
                                                    Ui.Press(f, "Exit_Renamed")
                                                End Sub),
-                   Preview())
+                   Fresh.Output("OptPreview"))
         Dim rows = Printed(folder)
         Fresh.Quit()
         Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("|Member List")).ToList()
@@ -121,7 +113,7 @@ Public Class ListReportTests
         Dim folder = PrintFolder()
         Fresh.Menu("RptMBSet",
                    Ui.OnForm("FilterCSHST", Sub(f) Ui.Press(f, "Exit_Renamed")),
-                   Preview(),
+                   Fresh.Output("OptPreview"),
                    Tick("Branch", "Custom Field 1"))
         Dim rows = Printed(folder)
         Dim messages = Ui.Messages.ToList()
@@ -138,7 +130,7 @@ Public Class ListReportTests
     Public Sub MemberRecordShowsTheChosenMembersDetails()
         Fresh.StartLinked()
         Dim folder = PrintFolder()
-        Fresh.Menu("MnuRptRec", Preview(), Tick("Smith, John"))
+        Fresh.Menu("MnuRptRec", Fresh.Output("OptPreview"), Tick("Smith, John"))
         Dim rows = Printed(folder)
         Fresh.Quit()
         Assert.Contains("|Member Record: Smith, John", rows)
@@ -161,7 +153,7 @@ Public Class ListReportTests
                                                 fields.SelectedIndex = 1
                                                 Ui.Press(f, "Exit_Renamed")
                                             End Sub),
-                   Preview())
+                   Fresh.Output("OptPreview"))
         Dim rows = Printed(folder)
         Fresh.Quit()
         Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("Member ID")).ToList()
@@ -197,7 +189,7 @@ Public Class ListReportTests
                                                     Next
                                                     Ui.Press(f, "Exit_Renamed")
                                                 End Sub),
-                   Preview(),
+                   Fresh.Output("OptPreview"),
                    Ui.OnForm("FilterLBLFields", Sub(f)
                                                     Ui.Find(Of CheckBox)(f, "ChkName").Checked = True
                                                     Ui.Find(Of CheckBox)(f, "ChkAddress").Checked = True
@@ -267,7 +259,7 @@ Public Class ListReportTests
                                                         Dim branches = Ui.Find(Of ComboBox)(f, "CmbList3")
                                                         branches.SelectedIndex = branches.FindStringExact("North")
                                                         Ui.Press(f, "Exit_Renamed")
-                                                    End Sub), Preview(), Tick("Locker"))
+                                                    End Sub), Fresh.Output("OptPreview"), Tick("Locker"))
         Dim rows = Printed(folder)
         Fresh.Quit()
         Assert.True(noFields)
@@ -344,19 +336,13 @@ Public Class ListReportTests
         book.SaveAs(notes)
         book.Close()
         Fresh.Menu("RptMBNotes",
-                   Ui.OnForm("DateRangeMth", Sub(f)
-                                                 Dim years = Ui.Find(Of ComboBox)(f, "CmbFinYear")
-                                                 years.SelectedIndex = years.FindStringExact("Year ending June 2027")
-                                                 Ui.Find(Of ComboBox)(f, "FromMth").Text = "July"
-                                                 Ui.Find(Of ComboBox)(f, "ToMth").Text = "June"
-                                                 Ui.Press(f, "CmdOkay")
-                                             End Sub),
+                   Fresh.Months("Year ending June 2027", "July", "June"),
                    Ui.OnForm("FilterMBNoteFile", Sub(f)
                                                      Ui.Find(Of TextBox)(f, "TxtNoteFile").Text = notes
                                                      Ui.Press(f, "Exit_Renamed")
                                                  End Sub),
                    Ui.OnForm("FilterMBNotes", Sub(f) Ui.Press(f, "Exit_Renamed")),
-                   Preview())
+                   Fresh.Output("OptPreview"))
         Dim rows = Printed(folder)
         Fresh.Quit()
         ' The 2020 note lies outside July 2026 - June 2027; the rows go by member ID.

@@ -39,7 +39,7 @@ Public Class MemberReportTests
     <Fact>
     Public Sub MemberAddressesListsTheActiveMembersWithTheirAddresses()
         Fresh.StartLinked()
-        Fresh.Menu("RptMBAddr", Ok("FilterADDR"), GroupReportTests.Output("OptExcel"), Ok("FilterAddr2"), Fresh.SaveAs(Path.Combine(Fresh.Root, "add.xlsx")))
+        Fresh.Menu("RptMBAddr", Ok("FilterADDR"), Fresh.Output("OptExcel"), Ok("FilterAddr2"), Fresh.SaveAs(Path.Combine(Fresh.Root, "add.xlsx")))
         Assert.True(Ui.Said("An Excel file has been created"), String.Join(" | ", Ui.Messages))
         Dim rows = Body("add.XLSX", "Last Name")
         Assert.Equal(11, rows.Length) ' 10 active members (WIL-01 is inactive) and the count line
@@ -51,7 +51,7 @@ Public Class MemberReportTests
     <Fact>
     Public Sub MemberApplicantsGivesTheApplicantAndWhoReferredThem()
         Fresh.StartLinked()
-        Fresh.Menu("RptMBAppl", Ok("FilterCSHST"), GroupReportTests.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "app.xlsx")))
+        Fresh.Menu("RptMBAppl", Ok("FilterCSHST"), Fresh.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "app.xlsx")))
         Dim rows = Body("app.XLSX", "Member ID")
         Assert.StartsWith("'PAT-01" & vbTab & "Priya" & vbTab & "Patel" & vbTab & "Applicant" & vbTab & "Patrick O'Brien", rows(0))
         Assert.DoesNotContain(rows, Function(r) r.Contains("SMI-01"))
@@ -61,7 +61,7 @@ Public Class MemberReportTests
     <Fact>
     Public Sub MemberDetailsGivesEachMembersBalanceAndSalesHistory()
         Fresh.StartLinked()
-        Fresh.Menu("RptMBDetails", Ok("FilterCSHST"), GroupReportTests.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "dtl.xlsx")))
+        Fresh.Menu("RptMBDetails", Ok("FilterCSHST"), Fresh.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "dtl.xlsx")))
         Dim rows = Body("dtl.XLSX", "Member ID")
         ' Balance and all sales from the sample's invoices: SMI-01 65+120+90 with 90 unpaid; BAK-01 930+350 paid.
         Dim smith = rows.Single(Function(r) r.StartsWith("'SMI-01")).Split(vbTab(0))
@@ -74,7 +74,7 @@ Public Class MemberReportTests
     <Fact>
     Public Sub MemberAnniversariesGivesTheNextBirthdayAndMarriageWithTheirNumbers()
         Fresh.StartLinked()
-        Fresh.Menu("RptMBAnnouncements", Ok("FilterAnnounce"), GroupReportTests.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "ann.xlsx")))
+        Fresh.Menu("RptMBAnnouncements", Ok("FilterAnnounce"), Fresh.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "ann.xlsx")))
         Dim rows = Body("ann.XLSX", "DisplayID")
         Dim i = Array.IndexOf(rows, "OBR-01" & vbTab & "O'Brien" & vbTab & "Patrick" & vbTab & "Life Member")
         Assert.True(i >= 0, String.Join(vbLf, rows))
@@ -95,7 +95,7 @@ Public Class MemberReportTests
             Fresh.Menu("RptMBFam", Ui.OnForm("FilterAssoc", Sub(f)
                                                                Ui.Find(Of RadioButton)(f, way).Checked = True
                                                                Ui.Press(f, "Exit_Renamed")
-                                                           End Sub), GroupReportTests.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, way & ".xlsx")))
+                                                           End Sub), Fresh.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, way & ".xlsx")))
         Next
         ' SMI-02 goes with SMI-01, NGU-02 and NGU-03 with NGU-01; each family once.
         Assert.Equal({"NGU-01" & vbTab & "Nguyen" & vbTab & vbTab & "Thanh" & vbTab & "Full Member",
@@ -151,12 +151,7 @@ Public Class MemberReportTests
     <Fact>
     Public Sub MemberChargesTotalsTheChosenItemsSoldInTheMonthsByMemberType()
         Fresh.StartLinked()
-        Fresh.Menu("RptMBCharges", Ui.OnForm("DateRangeMth", Sub(f)
-                                                                Ui.Find(Of ComboBox)(f, "CmbFinYear").Text = "Year ending June 2027"
-                                                                Ui.Find(Of ComboBox)(f, "FromMth").Text = "July"
-                                                                Ui.Find(Of ComboBox)(f, "ToMth").Text = "December"
-                                                                Ui.Press(f, "CmdOkay")
-                                                            End Sub),
+        Fresh.Menu("RptMBCharges", Fresh.Months("Year ending June 2027", "July", "December"),
                    Ui.OnForm("FilterCSL1", Sub(f)
                                                Ui.Find(Of RadioButton)(f, "OptList").Checked = True
                                                Ui.Press(f, "Exit_Renamed")
@@ -166,7 +161,7 @@ Public Class MemberReportTests
                                               Tick(Ui.Find(Of CheckedListBox)(f, "ItemList"), "Full Membership", "Junior Membership", "Club Polo Shirt")
                                               Ui.Press(f, "Exit_Renamed")
                                           End Sub),
-                   Ui.OnForm("FilterMCH1", Sub(f) Ui.Press(f, "Exit_Renamed")), GroupReportTests.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "mch.xlsx")))
+                   Ui.OnForm("FilterMCH1", Sub(f) Ui.Press(f, "Exit_Renamed")), Fresh.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "mch.xlsx")))
         ' July-December 2026, amounts without GST: SMI-01 SUB-FULL 120 + POLO 90; NGU-01 110; KEL-01 120; NGU-02/03 24 each.
         ' Not counted: Corporate and Life members, SMI-01's January half-year, other items.
         Assert.Equal({"Member Type:  Full Member",

@@ -340,10 +340,7 @@ Public Class SetupTests
                                                   Ui.Find(Of ComboBox)(f, "CmbList1").SelectedIndex = 1
                                                   Ui.Press(f, "Exit_Renamed")
                                               End Sub),
-                   Ui.OnForm("PrintOptions", Sub(f)
-                                                 Ui.Find(Of RadioButton)(f, "OptPreview").Checked = True
-                                                 Ui.Press(f, "Exit_Renamed")
-                                             End Sub))
+                   Fresh.Output("OptPreview"))
         Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single())
         Assert.Equal("Life Member", rows.SkipWhile(Function(r) Not r.StartsWith("Last Name")).Skip(2).First())
         Fresh.Quit()
@@ -401,10 +398,7 @@ Public Class SetupTests
         Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", print)
         Fresh.Menu("RptMBSet",
                    Ui.OnForm("FilterCSHST", Sub(f) Ui.Press(f, "Exit_Renamed")),
-                   Ui.OnForm("PrintOptions", Sub(f)
-                                                 Ui.Find(Of RadioButton)(f, "OptPreview").Checked = True
-                                                 Ui.Press(f, "Exit_Renamed")
-                                             End Sub),
+                   Fresh.Output("OptPreview"),
                    Ui.OnForm("FilterTickBoxes", Sub(f)
                                                     Ui.Find(Of CheckedListBox)(f, "LstGroup").SetItemChecked(0, True)
                                                     Ui.Press(f, "Exit_Renamed")

@@ -350,10 +350,7 @@ Public Class ToolsTests
                                                              Ui.Find(Of RadioButton)(f, "OptSummary").Checked = True
                                                              Ui.Press(f, "Exit_Renamed")
                                                          End Sub),
-                             Ui.OnForm("PrintOptions", Sub(f)
-                                                           Ui.Find(Of RadioButton)(f, "OptExcel").Checked = True
-                                                           Ui.Press(f, "Exit_Renamed")
-                                                       End Sub),
+                             Fresh.Output("OptExcel"),
                              Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
                              Ui.OnForm("FilterCRSET", Sub(f) Ui.Press(f, "Exit_Renamed")),
                              AllMembers(members),
