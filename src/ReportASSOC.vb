@@ -341,7 +341,7 @@ LoopBack:
             ' Cancelling the print dialog inside the heading routine stops the report here.
             If PrtCancelled = True Then Exit For
 
-            If sRunMode = "Demo" And TotLines > 20 And Lorlaro = False Then
+            If sRunMode = "Demo" And TotLines > 20 And Clearwater = False Then
                 XLRow = XLRow + 1
                 XLWS.Cells(XLRow, "A").Value = sCeasePrinting
                 Exit For

@@ -246,8 +246,8 @@ Module ReportSTG
             If PrtCancelled Then Exit For
             ' TotLines is reset by every new heading and counts data rows, so the cutoff applies
             ' after 20 rows below the last heading.
-            If sRunMode = "Demo" And TotLines > 20 And Not Lorlaro Then
-                ' If the licence has expired and this is not the sample company (Lorlaro) - cut off the printout at 20 lines
+            If sRunMode = "Demo" And TotLines > 20 And Not Clearwater Then
+                ' If the licence has expired and there is not entitlement to "Clearwater" - cut off the printout at 20 lines 
                 XLRow += 1
                 XLWS.Cells(XLRow, "A").Value = sCeasePrinting
                 Exit For

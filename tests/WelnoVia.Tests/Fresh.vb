@@ -1,4 +1,5 @@
 Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
 
 ''' <summary>
 ''' A fresh working folder for a test: the program's "C:\ProgramData\MembershipManager2" lies below it,
@@ -49,9 +50,15 @@ Public Module Fresh
         Next
     End Sub
 
-    ''' <summary>Starts the program on a fresh folder and connects the sample company file.</summary>
-    Public Function StartConnected() As String
+    ''' <summary>Starts the program on a fresh folder and connects the sample company file, first changed by company if given.</summary>
+    Public Function StartConnected(Optional company As Action(Of JObject) = Nothing) As String
         Dim data = Folder()
+        If company IsNot Nothing Then
+            Dim file = Directory.GetFiles(Path.Combine(Root, "Library"), "*.json").First()
+            Dim json = JObject.Parse(IO.File.ReadAllText(file))
+            company(json)
+            IO.File.WriteAllText(file, json.ToString())
+        End If
         Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Show(), formAnswers:={Connect()})
         Return data
     End Function
@@ -60,8 +67,8 @@ Public Module Fresh
     ''' Starts the program connected to the sample file and sets Setup › Linked Items as a user does:
     ''' the member type is the customer custom list 1 ("Member Type"). Returns the data folder.
     ''' </summary>
-    Public Function StartLinked() As String
-        Dim data = StartConnected()
+    Public Function StartLinked(Optional company As Action(Of JObject) = Nothing) As String
+        Dim data = StartConnected(company)
         Menu("MnuLinks", Ui.OnForm("LinkedItems", Sub(f)
                                                         Ui.Find(Of ComboBox)(f, "CmbDefine1").SelectedIndex = 0
                                                         Ui.Press(f, "CmdOkay")

@@ -125,6 +125,29 @@ Public Class ListReportTests
         Assert.Contains("10 Members sorted by Member Name", rows)
     End Sub
 
+    ''' <summary>
+    ''' Unregistered, Member Settings stops after 20 lines, for a company named Lorlaro (serial not
+    ''' of the sample's kind) too: 20 more Smiths make the lines.
+    ''' </summary>
+    <Fact>
+    Public Sub MemberSettingsStopsAfterTwentyLinesUnregisteredEvenForALorlaroCompany()
+        Fresh.StartLinked(Sub(c)
+                              c("Company")("CompanyName") = "Lorlaro Sports Club"
+                              c("Company")("SerialNumber") = "123456789012"
+                              For i = 3 To 22
+                                  Dim clone = c("Customers")(0).DeepClone()
+                                  clone("UID") = Guid.NewGuid().ToString()
+                                  clone("DisplayID") = "SMI-" & i.ToString("00")
+                                  clone("FirstName") = "Member " & i
+                                  CType(c("Customers"), Newtonsoft.Json.Linq.JArray).Add(clone)
+                              Next
+                          End Sub)
+        Dim folder = PrintFolder()
+        Fresh.Menu("RptMBSet", Ui.OnForm("FilterCSHST", Sub(f) Ui.Press(f, "Exit_Renamed")), Fresh.Output("OptPreview"), Tick("Branch"))
+        Assert.Contains("Printing ceased for unregistered version", Printed(folder))
+        Fresh.Quit()
+    End Sub
+
     ''' <summary>Job 43: the full record of the chosen member: card details, custom lists and fields, groups.</summary>
     <Fact>
     Public Sub MemberRecordShowsTheChosenMembersDetails()
