@@ -84,6 +84,19 @@ Module ReportGROUPS
     ''' SortGroupDate with fixed-width keys, sorts them, and writes one pass of rows.
     ''' </summary>
     Sub PrintGroups(ByRef RptNo As String)
+        If RptNo = "RPTMPT" Then
+            ' The second character of the registration key must be "C" for the participation
+            ' report to run.
+            If Not Mid(UserKey, 2, 1) = "C" Then
+                iMsgR = MsgBox("Your current software registration does not include the Credentials option", MsgBoxStyle.OkOnly, "Credentials Licence")
+                Exit Sub
+            End If
+        End If
+        PrintGroupsReport(RptNo)
+    End Sub
+
+    ''' <summary>The report itself, run by PrintGroups once the licence check has passed.</summary>
+    Sub PrintGroupsReport(ByRef RptNo As String)
 
         'This prints groups in the current file
         'Group information is selected from the top level , then the members in the Groups are listed
@@ -113,14 +126,6 @@ Module ReportGROUPS
         Dim C As Short
         Dim ctr As Short
 
-        If RptNo = "RPTMPT" Then
-            ' The second character of the registration key must be "C" for the participation
-            ' report to run.
-            If Not Mid(UserKey, 2, 1) = "C" Then
-                iMsgR = MsgBox("Your current software registration does not include the Credentials option", MsgBoxStyle.OkOnly, "Credentials Licence")
-                Exit Sub
-            End If
-        End If
         ReportDATE = ""
         If RptNo = "RPTMPT" Then
             If Not DatefromKeys Then

@@ -113,4 +113,30 @@ Public Class GroupReportTests
         Assert.False(Directory.Exists(Path.Combine(Fresh.Root, "Print")))
         Fresh.Quit()
     End Sub
+
+    <Fact>
+    Public Sub MemberParticipationCountsEachMembersGroupsInTheMonthsChosen()
+        StartWithGroups()
+        AddGroup("AGM", "10/03/2027", {"Kelly, Siobhan"}, "1", "Months")
+        ' Behind the licence check, as the menu runs it once the check has passed: December to January.
+        Ui.Run(Sub()
+                   AModule1.RptNo = "RPTMPT"
+                   ReportGROUPS.PrintGroupsReport(AModule1.RptNo)
+               End Sub,
+               formAnswers:={Fresh.Months("Year ending June 2027", "December", "January"),
+                             Ui.OnForm("FilterMBGroups", Sub(f)
+                                                             Ui.Find(Of RadioButton)(f, "OptSummary").Checked = True
+                                                             Ui.Press(f, "Exit_Renamed")
+                                                         End Sub),
+                             Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
+                             Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
+                             Fresh.Output("OptPreview")})
+        Dim rows = Printed().SkipWhile(Function(r) Not r.StartsWith("Member ID")).Select(Function(r) String.Join("|", r.Split(vbTab(0)).Select(Function(c) c.Trim())))
+        Assert.Empty(Ui.Messages)
+        Fresh.Quit()
+        ' The AGM in March is out of the range; each member's count and a mark under each group attended.
+        Assert.Equal({"Member ID|Last Name|First Name|Identifiers|Total Groups|Working Bee|Choir",
+                      "KEL-01|Kelly|Siobhan|C|1||P", "NGU-01|Nguyen|Thanh|BD|1||P",
+                      "OBR-01|O'Brien|Patrick|AC|1|P", "SMI-01|Smith|John|AB|2|P|P"}, rows)
+    End Sub
 End Class
