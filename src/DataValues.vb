@@ -254,8 +254,9 @@ Class DataValues
             sX = sCrtData
             FixdateNZ(sX, BadDate)
             If Not BadDate Then
-                ' Writing the normalised date back raises this event again with the fixed value.
-                Me.DG.Rows.Item(iRow).Cells(iCol).Value = sX
+                ' Writing the normalised date back raises this event again with the fixed value,
+                ' so it is written only when it differs from the cell's.
+                If sX <> sCrtData Then Me.DG.Rows.Item(iRow).Cells(iCol).Value = sX
                 AryDataValues(ArySub, J) = sCrtData
             Else
                 sTxt = sCrtData & " is an invalid entry for " & sCrtFieldName & vbCrLf & vbCrLf
@@ -301,7 +302,7 @@ Class DataValues
                 End If
             Next I
             If J >= 0 Then
-                If sCrtData <> UCase(sSplitValues(J)) Then
+                If sCrtData <> sSplitValues(J) Then
                     Me.DG.Rows.Item(iRow).Cells(iCol).Value = sSplitValues(J)
                 End If
                 AryDataValues(ArySub, iCol) = sCrtData

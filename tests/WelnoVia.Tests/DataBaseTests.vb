@@ -102,6 +102,29 @@ Public Class DataBaseTests
     End Sub
 
     <Fact>
+    Public Sub DataValuesTakesAListedTextAndADateWithoutEndlessWriteBacks()
+        ' Without the mend each value written back raised the change again until the stack overflowed.
+        Dim data = Fresh.StartLinked()
+        Fresh.Menu("MnuSpecs", Ui.OnForm("DataSpecs", Sub(f)
+                                                          AddField(f, "Style", 2, "Stroke,Bow")
+                                                          AddField(f, "Joined", 0, "")
+                                                          Ui.Press(f, "Exit_Renamed")
+                                                      End Sub))
+        Dim uid As String = Nothing
+        Fresh.Menu("MnuDBValues", Ui.OnForm("DataValues", Sub(f)
+                                                              Dim grid = Ui.Find(Of DataGridView)(f, "DG")
+                                                              grid.Rows(0).Cells(1).Value = "Stroke"
+                                                              grid.Rows(0).Cells(2).Value = "1/3/27"
+                                                              uid = CStr(grid.Rows(0).Cells("UID").Value)
+                                                              Ui.Press(f, "Exit_Renamed")
+                                                          End Sub))
+        Assert.False(File.Exists(Path.Combine(data, "DataBaseInUse.Txt")))
+        Assert.Equal({"DD=1~Style~T~Stroke,Bow", "DD=2~Joined~D", "DV=" & uid & "~1~Stroke", "DV=" & uid & "~2~01032027"},
+                     File.ReadAllLines(Fresh.DataFile(data, "MBDataBase")))
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
     Public Sub DataValuesWithNoFieldsSaysSo()
         Fresh.StartLinked()
         Fresh.Menu("MnuDBValues")
