@@ -356,6 +356,8 @@ Friend Class EventsSetup
     End Sub
 
     Private Sub CmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSave.Click
+        ' The group stays on screen, so its notes are kept for the next save.
+        NotSaveBlankEvent = 0
         Call SaveThisEvent()
     End Sub
 

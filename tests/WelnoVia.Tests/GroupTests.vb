@@ -82,6 +82,23 @@ Public Class GroupTests
     End Sub
 
     <Fact>
+    Public Sub SaveGroupThenOkKeepsAMembersNote()
+        Dim data = StartWithGroups()
+        Fresh.Menu("EventMaint", Ui.OnForm("EventsSetup", Sub(f)
+                                                              Dim members = Ui.Find(Of CheckedListBox)(f, "List2")
+                                                              Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Smith, John")
+                                                              Ui.Press(f, "CmdRight")
+                                                              members.SelectedIndex = members.FindStringExact("Patel, Priya")
+                                                              Ui.Find(Of TextBox)(f, "TxtMemNote").Text = "Stroke"
+                                                              members.SelectedIndex = members.FindStringExact("Smith, John")
+                                                              Ui.Press(f, "CmdSave")
+                                                              Ui.Press(f, "Exit_Renamed")
+                                                          End Sub))
+        Assert.Contains("Working Bee" & vbTab & "M" & vbTab & Priya & vbTab & "Patel, Priya" & vbTab & "Stroke", Lines(data, "Working Bee", "M"))
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
     Public Sub GroupOptionsWithNoGroupsSayThereAreNone()
         Fresh.StartLinked()
         For Each menuName In {"MnuEditGroups", "MnuEventAlloc", "MnuEventSeq", "MnuEventCopy", "MnuEventRename", "MnuEventDelete"}
