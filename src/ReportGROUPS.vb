@@ -599,11 +599,11 @@ Module ReportGROUPS
                         ' without regard to case against the comma-separated entries of the
                         ' group's sequence, and its 1-based position is the rank. E.g. sequence
                         ' "Chair,Secretary,Member" with note "secretary, joined" gives rank 2.
-                        N = InStr(MBEventCardNote(CrtSub), ",")
+                        N = InStr(EventMemberNote(CrtSub), ",")
                         If N > 0 Then
-                            sTxt2 = UCase(Left(MBEventCardNote(CrtSub), N - 1))
+                            sTxt2 = UCase(Left(EventMemberNote(CrtSub), N - 1))
                         Else
-                            sTxt2 = UCase(MBEventCardNote(CrtSub))
+                            sTxt2 = UCase(EventMemberNote(CrtSub))
                         End If
                         ' Members whose note matches no entry keep rank 999999 and so sort after
                         ' every listed position.

@@ -72,6 +72,23 @@ Public Class GroupReportTests
     End Sub
 
     <Fact>
+    Public Sub GroupMembersByGroupPrintSequenceFollowTheNotesOfAGroupNotFirstInTheFile()
+        ' Choir stands after Working Bee in the file; its sequence puts the Conductor (Smith, John) before the Secretary (Kelly, Siobhan).
+        Dim data = GroupTests.StartWithGroups()
+        Dim groups = Fresh.DataFile(data, "MBGroups")
+        File.WriteAllLines(groups, File.ReadAllLines(groups).Select(Function(l) If(l.StartsWith("Choir" & vbTab & "S"), l & "Conductor,Secretary", l)).
+                                   Concat({"Choir" & vbTab & "M" & vbTab & GroupTests.Siobhan & vbTab & "Kelly, Siobhan" & vbTab & "Secretary"}))
+        Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", Path.Combine(Fresh.Root, "Print"))
+        Fresh.Menu("RptEventParts", Ui.OnForm("FilterEvents", Sub(f)
+                                                                 Ui.Find(Of ComboBox)(f, "CmbEvent").Text = "Choir"
+                                                                 Ui.Find(Of RadioButton)(f, "OptEventSeq").Checked = True
+                                                                 Ui.Press(f, "Exit_Renamed")
+                                                             End Sub), Fresh.Output("OptPrinter"))
+        Assert.Equal({"Smith", "Kelly"}, Printed().Where(Function(r) r.StartsWith("Smith" & vbTab) Or r.StartsWith("Kelly" & vbTab)).Select(Function(r) r.Split(vbTab(0))(0)).ToArray())
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
     Public Sub MemberGroupsGivesEachMembersGroupsInAPdfFile()
         StartWithGroups()
         Ui.Run(Sub() AModule1.LeaveExcelClosed = True) ' Preferences' "leave Excel closed": no PDF viewer here (see report)

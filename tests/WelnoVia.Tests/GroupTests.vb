@@ -5,7 +5,7 @@ Imports WelnoVia
 Public Class GroupTests
     Const John = "71440f9a-7249-505f-8d0a-86d390eacc3b"
     Const Priya = "e3182c49-9f00-58ef-b0e8-24e3b2c9047e"
-    Const Siobhan = "f947bc1d-46d6-55e6-b5dc-25f394e8f696"
+    Friend Const Siobhan = "f947bc1d-46d6-55e6-b5dc-25f394e8f696"
     Const Patrick = "da1b3d04-91e2-5d53-b7a3-e0df716d353e"
 
     ''' <summary>Answers the program's InputBox (an unnamed form with one text box) with the text given.</summary>
@@ -20,7 +20,7 @@ Public Class GroupTests
     End Function
 
     ''' <summary>Starts linked with two groups as Maintain Groups leaves them: the last saved (Working Bee) first; Choir is a qualifying meeting.</summary>
-    Private Shared Function StartWithGroups() As String
+    Friend Shared Function StartWithGroups() As String
         Dim data = Fresh.StartLinked()
         File.WriteAllLines(Path.Combine(data, AModule1.GroupsFileName), {
             "Working Bee" & vbTab & "H" & vbTab & "01/05/2026" & vbTab & "0" & vbTab & "Garden" & vbTab & "" & vbTab & "0" & vbTab & "Dont Show",
