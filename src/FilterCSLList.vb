@@ -65,7 +65,7 @@ Friend Class FilterCSLList
                     ' The placeholder goes in just before the first matching list, so with no
                     ' matching lists the combo stays empty.
                     If L = 0 Then CmbList1.Items.Add(New CLstItem(" None Required", 0))
-                    CmbList1.Items.Add(New CLstItem(CustomListName(I), I))
+                    CmbList1.Items.Add(New CLstItem(CustomListName(I), CustomListNbr(I)))
                     L = L + 1
                 End If
             End If
@@ -85,7 +85,7 @@ Friend Class FilterCSLList
                 Next K
                 If Not Item Then
                     If L = 0 Then CmbList2.Items.Add(New CLstItem(" None Required", 0))
-                    CmbList2.Items.Add(New CLstItem(CustomListName(I), I))
+                    CmbList2.Items.Add(New CLstItem(CustomListName(I), CustomListNbr(I)))
                     L = L + 1
                 End If
             End If

@@ -103,10 +103,24 @@ Public Module Fresh
 
     ''' <summary>PrintOptions answered with the output choice named (OptPrinter, OptPreview, OptExcel, OptPDF).</summary>
     Public Function Output(choice As String) As Ui.Answer
-        Return Ui.OnForm("PrintOptions", Sub(f)
-                                             Ui.Find(Of RadioButton)(f, choice).Checked = True
-                                             Ui.Press(f, "Exit_Renamed")
-                                         End Sub)
+        Return Pick("PrintOptions", choice)
+    End Function
+
+    ''' <summary>The form of that name answered with the option button named checked, then OK (Exit_Renamed).</summary>
+    Public Function Pick(name As String, choice As String) As Ui.Answer
+        Return Ui.OnForm(name, Sub(f)
+                                   Ui.Find(Of RadioButton)(f, choice).Checked = True
+                                   Ui.Press(f, "Exit_Renamed")
+                               End Sub)
+    End Function
+
+    ''' <summary>FilterCSLList answered with the custom list of that name as the first level.</summary>
+    Public Function ListLevel(list As String) As Ui.Answer
+        Return Ui.OnForm("FilterCSLList", Sub(f)
+                                              Dim lists = Ui.Find(Of ComboBox)(f, "CmbList1")
+                                              lists.SelectedIndex = lists.FindStringExact(list)
+                                              Ui.Press(f, "Exit_Renamed")
+                                          End Sub)
     End Function
 
     ''' <summary>DateRangeMth answered with a financial year (e.g. "Year ending June 2027") and its months.</summary>

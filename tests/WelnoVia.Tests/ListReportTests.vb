@@ -38,10 +38,7 @@ Public Class ListReportTests
         Fresh.StartLinked()
         Dim folder = PrintFolder()
         Fresh.Menu("RptMBIDent",
-                   Ui.OnForm("FilterCSL1", Sub(f)
-                                               Ui.Find(Of RadioButton)(f, "OptList").Checked = True
-                                               Ui.Press(f, "Exit_Renamed")
-                                           End Sub),
+                   Fresh.Pick("FilterCSL1", "OptList"),
                    Tick("Junior", "Life Member"),
                    Ui.OnForm("FilterMCH1", Sub(f) Ui.Press(f, "Exit_Renamed")),
                    Fresh.Output("OptPreview"))
@@ -89,10 +86,7 @@ Public Class ListReportTests
         Fresh.StartLinked()
         Dim folder = PrintFolder()
         Fresh.Menu("RptMBList",
-                   Ui.OnForm("FilterCSL1", Sub(f)
-                                               Ui.Find(Of RadioButton)(f, "OptIdent").Checked = True
-                                               Ui.Press(f, "Exit_Renamed")
-                                           End Sub),
+                   Fresh.Pick("FilterCSL1", "OptIdent"),
                    Ui.OnForm("FilterCSLIdent", Sub(f)
                                                    Ui.Find(Of TextBox)(f, "TxtIdents").Text = "A"
                                                    Ui.Press(f, "Exit_Renamed")
@@ -104,6 +98,22 @@ Public Class ListReportTests
         Assert.Equal("IDENTIFIER A", body(5))
         Assert.Equal({"O'BRIEN, Paddy Patrick, 7 Cabramatta Avenue, Liverpool, NSW, 2170",
                       "SMITH, John John, 14 Wattle Road, Wattle Grove, NSW, 2173", "", "2 Members printed"}, body.Skip(7))
+    End Sub
+
+    ''' <summary>Job 40 and FilterCSLList: Member List grouped by the Branch list (list 3), each member under its branch.</summary>
+    <Fact>
+    Public Sub MemberListByBranchPutsEachMemberUnderItsBranch()
+        Fresh.StartLinked()
+        Dim folder = PrintFolder()
+        Fresh.Menu("RptMBList",
+                   Fresh.Pick("FilterCSL1", "OptList"),
+                   Fresh.ListLevel("Branch"),
+                   Fresh.Output("OptPreview"))
+        Dim rows = Printed(folder)
+        Fresh.Quit()
+        Dim body = rows.SkipWhile(Function(r) r <> "Last Name|First Name").Skip(2).Take(9).ToList()
+        Assert.Equal({"Central", "BANKSIA BAKERY PTY LTD", "O'BRIEN|Paddy Patrick", "PATEL|Priya Priya", "",
+                      "North", "HARBOUR REAL ESTATE PTY LTD", "KELLY|Siobhan Siobhan", "SMITH|John John"}, body)
     End Sub
 
     ''' <summary>Job 45: the chosen custom list and field values of each member.</summary>

@@ -152,10 +152,7 @@ Public Class MemberReportTests
     Public Sub MemberChargesTotalsTheChosenItemsSoldInTheMonthsByMemberType()
         Fresh.StartLinked()
         Fresh.Menu("RptMBCharges", Fresh.Months("Year ending June 2027", "July", "December"),
-                   Ui.OnForm("FilterCSL1", Sub(f)
-                                               Ui.Find(Of RadioButton)(f, "OptList").Checked = True
-                                               Ui.Press(f, "Exit_Renamed")
-                                           End Sub),
+                   Fresh.Pick("FilterCSL1", "OptList"),
                    Ui.OnForm("FilterMCH", Sub(f)
                                               Tick(Ui.Find(Of CheckedListBox)(f, "MemberList"), "Full Member", "Junior")
                                               Tick(Ui.Find(Of CheckedListBox)(f, "ItemList"), "Full Membership", "Junior Membership", "Club Polo Shirt")

@@ -332,14 +332,8 @@ Public Class SetupTests
         Dim folder = Path.Combine(Fresh.Root, "Print")
         Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
         Fresh.Menu("RptMBList",
-                   Ui.OnForm("FilterCSL1", Sub(f)
-                                               Ui.Find(Of RadioButton)(f, "OptList").Checked = True
-                                               Ui.Press(f, "Exit_Renamed")
-                                           End Sub),
-                   Ui.OnForm("FilterCSLList", Sub(f)
-                                                  Ui.Find(Of ComboBox)(f, "CmbList1").SelectedIndex = 1
-                                                  Ui.Press(f, "Exit_Renamed")
-                                              End Sub),
+                   Fresh.Pick("FilterCSL1", "OptList"),
+                   Fresh.ListLevel("Member Type"),
                    Fresh.Output("OptPreview"))
         Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single())
         Assert.Equal("Life Member", rows.SkipWhile(Function(r) Not r.StartsWith("Last Name")).Skip(2).First())
