@@ -107,6 +107,7 @@ Friend Class FilterCSHST
         SortbyCust = 0
         SortbyCustID = 0
         SortByMemberType = 0
+        SortByPostCode = 0
         If OptName.Checked Then
             SortbyCust = -1
         ElseIf OptNbr.Checked Then

@@ -72,6 +72,16 @@ Public Class MemberReportTests
     End Sub
 
     <Fact>
+    Public Sub MemberDetailsByCardNameStaysInNameOrderAfterAddressesByPostCode()
+        Fresh.StartLinked()
+        Fresh.Menu("RptMBAddr", Fresh.Pick("FilterADDR", "OptPost"), Fresh.Output("OptExcel"), Ok("FilterAddr2"), Fresh.SaveAs(Path.Combine(Fresh.Root, "add.xlsx")))
+        Fresh.Menu("RptMBDetails", Ok("FilterCSHST"), Fresh.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "dtl.xlsx")))
+        Dim ids = Body("dtl.XLSX", "Member ID").Where(Function(r) r.StartsWith("'")).Select(Function(r) r.Split(vbTab(0))(0))
+        Assert.Equal({"'BAK-01", "'HRE-01", "'KEL-01", "'NGU-01", "'NGU-02", "'NGU-03", "'OBR-01", "'PAT-01", "'SMI-01", "'SMI-02"}, ids)
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
     Public Sub MemberAnniversariesGivesTheNextBirthdayAndMarriageWithTheirNumbers()
         Fresh.StartLinked()
         Fresh.Menu("RptMBAnnouncements", Ok("FilterAnnounce"), Fresh.Output("OptExcel"), Fresh.SaveAs(Path.Combine(Fresh.Root, "ann.xlsx")))
