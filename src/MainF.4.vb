@@ -430,6 +430,7 @@ Err11:
 	
 	Public Sub MnuMbrQuik_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MnuMbrQuik.Click
 		MemberGrid.ShowDialog()
+		MemberGrid.Dispose()
 	End Sub
 	
 	Public Sub MnuMBSeq_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MnuMBSeq.Click

@@ -20,7 +20,8 @@ Public Class MemberGrid
         ' only the OK button sets it back to True.
         ExitOkay = False
 
-        ' Card details are read once and the arrays are reused on later openings.
+        ' Custom lists and card details are read once and the arrays are reused on later openings.
+        If Not CustomListsRead Then SetupCustomLists()
         If CustomersHaveBeenRead = False Then
             ReadMainCustDetailsByID(MaxCardSub, TotCardSub)
         End If

@@ -63,6 +63,13 @@ Public Module Fresh
         Return data
     End Function
 
+    ''' <summary>Closes the program and starts it again on the same folder, as a new process: it connects the file it saved.</summary>
+    Public Sub Restart()
+        Quit()
+        NewProcessState()
+        Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Show())
+    End Sub
+
     ''' <summary>
     ''' Starts the program connected to the sample file and sets Setup › Linked Items as a user does:
     ''' the member type is the customer custom list 1 ("Member Type"). Returns the data folder.

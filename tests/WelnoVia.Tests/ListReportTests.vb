@@ -237,10 +237,8 @@ Public Class ListReportTests
         Assert.Equal(11, rows.Count)
     End Sub
 
-    ''' <summary>Job 42: the on-screen grid of members with their custom lists and fields.</summary>
-    <Fact>
-    Public Sub QuickCheckShowsEachMemberOnScreen()
-        Fresh.StartLinked()
+    ''' <summary>Member Quick Check opened from the menu: its rows, the cells of each joined by "|", then OK.</summary>
+    Private Shared Function QuickCheck() As List(Of String)
         Dim shown As New List(Of String)
         ' The grid reads the cards in its Load, which lets the timer look at the window early:
         ' until its rows are there, each look leaves it open for the next one.
@@ -255,11 +253,31 @@ Public Class ListReportTests
                                     Return True
                                 End Function
         Fresh.Menu("MnuMbrQuik", Enumerable.Repeat(look, 100).ToArray())
+        Return shown
+    End Function
+
+    ''' <summary>Job 42: the on-screen grid of members with their custom lists and fields.</summary>
+    <Fact>
+    Public Sub QuickCheckShowsEachMemberOnScreen()
+        Fresh.StartLinked()
+        Dim shown = QuickCheck()
         Fresh.Quit()
         ' The ten active cards (Williams is inactive), with their lists and fields.
         Assert.Equal(10, shown.Count)
         Assert.Contains("SMI-01|Smith|John|Full Member|Current|North|15/03/2012|01/07/2026|14/05/1961", shown)
         Assert.Contains("PAT-01|Patel|Priya|Applicant||Central|||11/11/1990", shown)
+    End Sub
+
+    ''' <summary>Job 42 as the first job after a new start (no other job has read the custom lists), and opened again.</summary>
+    <Fact>
+    Public Sub QuickCheckFirstAfterStartShowsTheListsAndEachMemberOnceEachTime()
+        Fresh.StartLinked()
+        Fresh.Restart()
+        Dim first = QuickCheck()
+        Dim second = QuickCheck()
+        Fresh.Quit()
+        Assert.Contains("SMI-01|Smith|John|Full Member|Current|North|15/03/2012|01/07/2026|14/05/1961", first)
+        Assert.Equal(first, second)
     End Sub
 
     ''' <summary>
