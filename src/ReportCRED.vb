@@ -1704,6 +1704,8 @@ L0:
     ''' It leaves ListID changed as a side effect.
     ''' </summary>
     Private Sub GetColumnNames(ByRef CardSub As Short)
+        ' A column not chosen (0) looks up ListID 0, which no list entry has, so it stays blank.
+        ListID = 0
         If SelectedCol1 = 1 Then
             ListID = CrdList1(CardSub)
         End If
@@ -1724,6 +1726,7 @@ L0:
             End If
         Next
 
+        ListID = 0
         If SelectedCol2 = 1 Then
             ListID = CrdList1(CardSub)
         End If

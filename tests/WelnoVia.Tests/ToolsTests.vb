@@ -336,29 +336,42 @@ Public Class ToolsTests
 
     ''' <summary>
     ''' The Credentials report behind its licence check, as the menu would run it after the check:
-    ''' to 15/12/2026, summary to an Excel file, every group and member taken. Returns the vote and
-    ''' stand results by Card ID.
+    ''' to 15/12/2026, in the format chosen (OptSummary or OptDetail) to an Excel file, every group and
+    ''' member taken. Returns the file's lines.
     ''' </summary>
-    Private Shared Function CredentialsReport() As Dictionary(Of String, String)
+    Private Shared Function CredentialsFile(format As String) As String()
         Dim members As New List(Of String)
         Ui.Run(Sub() ReportCRED.CredentialsReport("RPTCRED"),
                formAnswers:={Ui.OnForm("DateRange", Sub(f)
                                                         Ui.Find(Of TextBox)(f, "TxtToDate").Text = "15/12/2026"
                                                         Ui.Press(f, "CmdOkay")
                                                     End Sub),
-                             Ui.OnForm("FilterMBGroups", Sub(f)
-                                                             Ui.Find(Of RadioButton)(f, "OptSummary").Checked = True
-                                                             Ui.Press(f, "Exit_Renamed")
-                                                         End Sub),
+                             Fresh.Pick("FilterMBGroups", format),
                              Fresh.Output("OptExcel"),
                              Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
                              Ui.OnForm("FilterCRSET", Sub(f) Ui.Press(f, "Exit_Renamed")),
                              AllMembers(members),
                              Fresh.SaveAs(Path.Combine(Fresh.Root, "Credentials.xlsx"))})
         Assert.False(Ui.Said("rror"), String.Join(" | ", Ui.Messages))
-        Return File.ReadAllLines(Path.Combine(Fresh.Root, "Credentials.XLSX")).Skip(1).Select(Function(x) x.Split(ControlChars.Tab)).
+        Return File.ReadAllLines(Path.Combine(Fresh.Root, "Credentials.XLSX"))
+    End Function
+
+    ''' <summary>The summary's vote and stand results by Card ID.</summary>
+    Private Shared Function CredentialsReport() As Dictionary(Of String, String)
+        Return CredentialsFile("OptSummary").Skip(1).Select(Function(x) x.Split(ControlChars.Tab)).
             Where(Function(r) r.Length > 2 AndAlso r(0) <> "").ToDictionary(Function(r) r(0), Function(r) r(r.Length - 2) & " " & r(r.Length - 1))
     End Function
+
+    <Fact>
+    Public Sub CredentialsDetailWithNoListColumnsShowsNoListValueAfterTheSummary()
+        Fresh.StartLinked()
+        MakeGroup("June Meeting", "09/06/2026", "Nguyen, Linh", "Smith, Margaret")
+        CredentialSettings("15/12/2026", 1, 1, 1, 1)
+        ' The summary ends with Margaret Smith, an Associate; the detail of Linh Nguyen, a Junior, follows.
+        CredentialsReport()
+        Dim details = CredentialsFile("OptDetail").SkipWhile(Function(x) x <> "Membership Details").Skip(1).Take(2)
+        Assert.Equal({vbTab & vbTab & "Date Joined" & vbTab & "01/08/2019", vbTab & vbTab & "Identifiers"}, details)
+    End Sub
 
     <Fact>
     Public Sub CredentialsReportListsWhoMayVoteAndStandFromTheMeetingsAttended()
