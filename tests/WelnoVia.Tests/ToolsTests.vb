@@ -371,6 +371,7 @@ Public Class ToolsTests
         CredentialsReport()
         Dim details = CredentialsFile("OptDetail").SkipWhile(Function(x) x <> "Membership Details").Skip(1).Take(2)
         Assert.Equal({vbTab & vbTab & "Date Joined" & vbTab & "01/08/2019", vbTab & vbTab & "Identifiers"}, details)
+        Fresh.Quit()
     End Sub
 
     <Fact>
