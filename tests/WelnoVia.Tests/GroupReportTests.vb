@@ -141,10 +141,7 @@ Public Class GroupReportTests
                    ReportGROUPS.PrintGroupsReport(AModule1.RptNo)
                End Sub,
                formAnswers:={Fresh.Months("Year ending June 2027", "December", "January"),
-                             Ui.OnForm("FilterMBGroups", Sub(f)
-                                                             Ui.Find(Of RadioButton)(f, "OptSummary").Checked = True
-                                                             Ui.Press(f, "Exit_Renamed")
-                                                         End Sub),
+                             Fresh.Pick("FilterMBGroups", "OptSummary"),
                              Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
                              Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
                              Fresh.Output("OptPreview")})
