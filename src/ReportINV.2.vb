@@ -801,7 +801,7 @@ Part5:
                     sX = TypePrimaryAss(TypeSub)
                     sX1 = TypeNeeded(TypeSub)
                     sCrtItemNbr = AryItemCode(ItemSub)
-                    ItemInvoiceQty(ItemSub) = 1
+                    ItemInvoiceQty(ItemSub) = 1 : InvoiceInclusive = AryItemPriceInclusive(ItemSub)
                     AryTBItemSelected(ItemSub) = -1
                 Next
                 If TypeNotFound Then

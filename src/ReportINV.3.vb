@@ -167,7 +167,7 @@ Partial Module ReportINV
                         GetItemDetails(sXItemCode,
                                        sXItemName,
                                        CrtItemSub)
-                        ItemInvoiceQty(CrtItemSub) = 1 : AryTBItemSelected(CrtItemSub) = -1
+                        ItemInvoiceQty(CrtItemSub) = 1 : AryTBItemSelected(CrtItemSub) = -1 : InvoiceInclusive = AryItemPriceInclusive(CrtItemSub)
                         ItemsFound = ItemsFound + 1
                         AddToSortArray(TotSortSub,
                                        MaxSortSub,

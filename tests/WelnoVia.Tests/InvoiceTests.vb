@@ -287,6 +287,31 @@ Public Class InvoiceTests
         Fresh.Quit()
     End Sub
 
+    ''' <summary>
+    ''' Match Item to Member Type and Use Member Item List take their item after FilterINV: John
+    ''' Smith's Full Membership (120 with GST in it) is posted tax inclusive, not charged 132.
+    ''' </summary>
+    <Theory>
+    <InlineData("OptStatus")>
+    <InlineData("OptMBList")>
+    Public Sub MemberTypeAndMemberListSalesTakeTheItemsTaxInclusivePrice(method As String)
+        Dim data = Fresh.StartLinked()
+        File.WriteAllText(Fresh.DataFile(data, "MBDataSet").Replace("MBDataSet-", "MBItems-"),
+                          Uid("Customers", "DisplayID", "SMI-01") & vbTab & Uid("Items", "Number", "SUB-FULL") & vbCrLf)
+        CreateInvoices(Options(False, method, {"Full Member"}), OnlyMembers("Smith, John"),
+                       Ui.OnForm("FilterTickBoxSmall", Sub(f)
+                                                           Tick(Ui.Find(Of CheckedListBox)(f, "LstGroup"), "SUB-FULL  Full Membership")
+                                                           Ui.Press(f, "Exit_Renamed")
+                                                       End Sub),
+                       Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")), InvoiceDate(),
+                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        Dim sale = Posted("ItemInvoices")("SMI-01")
+        Assert.True(CBool(sale("IsTaxInclusive")))
+        Assert.Equal(120D, CDec(sale("TotalAmount")))
+        Assert.Equal(10.91D, CDec(sale("TotalTax")))
+        Fresh.Quit()
+    End Sub
+
     <Fact>
     Public Sub AssociateLinksAreBuiltFromTheCardIdPrefix()
         Dim data = Fresh.StartLinked()
