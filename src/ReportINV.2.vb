@@ -243,7 +243,7 @@ Partial Module ReportINV
         ReDim AryItemTotal(AModule1.TotItemSub)
         ReDim AryItemGST(AModule1.TotItemSub)
 
-        Dim AryItemPrice(AModule1.TotItemSub, 6) As Decimal
+        ReDim AryItemPrice(AModule1.TotItemSub, 6)
         ReadItemPrices(DataTransfer.AryItemStrUID, AryItemPrice, AModule1.TotItemSub)
 
         If AModule1.TaxCodesRead = False Then

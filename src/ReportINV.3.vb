@@ -269,6 +269,8 @@ Partial Module ReportINV
         APIInvThisLine.Item = APIItemLink
         APIInvThisLine.ShipQuantity = CDec(ItemInvoiceQty(CrtItemSub))
         DbPrice = CDbl(AryItemSellPrice(CrtItemSub))
+        ' A customer on price level A to F pays that level's price (columns 1 to 6 of AryItemPrice).
+        If Len(CrdPriceLevelID(InvoiceCustSub)) = 1 Then DbPrice = CDbl(AryItemPrice(CrtItemSub, Asc(CrdPriceLevelID(InvoiceCustSub)) - 64))
         If AryItemPriceInclusive(CrtItemSub) = "Y" Then
         End If
         APIInvThisLine.UnitPrice = CDec(DbPrice)
@@ -390,6 +392,7 @@ Partial Module ReportINV
             DbPrice = 0  'invoice Assoc, provided already paid for by main member
         Else
             DbPrice = CDbl(AryItemSellPrice(CrtItemSub))
+            If Len(CrdPriceLevelID(InvoiceCustSub)) = 1 Then DbPrice = CDbl(AryItemPrice(CrtItemSub, Asc(CrdPriceLevelID(InvoiceCustSub)) - 64))
         End If
         If AryItemPriceInclusive(CrtItemSub) = "Y" Then
         End If

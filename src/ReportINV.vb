@@ -29,6 +29,7 @@ Partial Module ReportINV
     Private CrtAmtV As Decimal
     Private CrtCardRecUID As String
     Private CrtItemPrice As Decimal
+    Private AryItemPrice(,) As Decimal
     Private DescrOption As String
     Private FrequencyMonths As Short
     Private IdentifiersOkay As Short

@@ -146,12 +146,25 @@ Public Class InvoiceTests
         Assert.True(Ui.Said("2 invoices created"), String.Join(" | ", Ui.Messages))
         Dim orders = Posted("ItemOrders")
         Assert.Equal({"BAK-01", "HRE-01"}, orders.Keys.OrderBy(Function(k) k).ToArray())
-        For Each order In orders.Values
-            Dim line = order("Lines").Single()
+        For Each order In orders
+            Dim line = order.Value("Lines").Single()
             Assert.Equal("SUB-CORP", ItemNumber(line))
-            Assert.Equal(350D, CDec(line("Total")))
+            ' Banksia Bakery is on price level B (315), Harbour Real Estate on the base price.
+            Assert.Equal(If(order.Key = "BAK-01", 315D, 350D), CDec(line("Total")))
             Assert.Equal("GST", CStr(line("TaxCode")("Code")))
         Next
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub EachMemberIsChargedTheItemPriceOfItsPriceLevel()
+        Fresh.StartLinked()
+        ' Of the Full Members, Thanh Nguyen is on price level A (Full Membership 110), the others on the base price.
+        CreateInvoices(Options(False, "OptItem", {"Full Member"}, New Dictionary(Of String, String) From {{"SUB-FULL", "1"}}),
+                       AllMembers(), Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")), InvoiceDate(),
+                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        Dim prices = Posted("ItemInvoices").OrderBy(Function(s) s.Key).Select(Function(s) s.Key & " " & CDec(s.Value("Lines").Single()("UnitPrice")))
+        Assert.Equal({"KEL-01 120", "NGU-01 110", "SMI-01 120"}, prices)
         Fresh.Quit()
     End Sub
 
