@@ -870,6 +870,7 @@ Part5:
             ' set.
             InvoiceMethod = "R"  'Renewal; different to frequency method
             InvoiceRecipient = "M"
+            PrintToFile = -1 : PrintToPrinter = 0
             sX = CStr(FirstMonth)
             If Len(sX) = 1 Then sX = "0" & sX
             ' The financial year starts in FirstMonth. When FirstMonth is 1 it starts in

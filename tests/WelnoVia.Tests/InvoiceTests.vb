@@ -450,26 +450,38 @@ Public Class InvoiceTests
         Assert.Contains(expectedRow, rows)
     End Sub
 
-    <Fact>
-    Public Sub RenewalInvoicesArePostedForTheMembersDue()
-        Dim data = Fresh.StartLinked()
+    ''' <summary>
+    ''' As Renewal Item Lists leaves them: John Smith's annual Full Membership from 01/07/2025, the
+    ''' date field "Renewal Date" and the item list 3. Returns his MBRenewals row.
+    ''' </summary>
+    Private Shared Function JohnSmithsRenewal(data As String) As String
         AnnualItemsRenew()
-        ' As Renewal Item Lists leaves them: John Smith's annual Full Membership from 01/07/2025,
-        ' the date field "Renewal Date" and the item list 3.
         Dim row = String.Join(vbTab, Uid("Customers", "DisplayID", "SMI-01"), "12", Uid("Items", "Number", "SUB-FULL"), "01/07/2025")
         File.WriteAllText(Fresh.DataFile(data, "MBDataSet").Replace("MBDataSet-", "MBRenewals-"), row & vbCrLf)
         Ui.Run(Sub()
                    AModule1.RenewalFieldNbr = 2
                    AModule1.RenewalItemListNbr = 3
                End Sub)
+        Return row
+    End Function
+
+    ''' <summary>Runs Invoices › Create Renewal Invoices for the Full Members to the dates answered; message boxes are answered Yes.</summary>
+    Private Shared Sub CreateRenewalInvoices(dates As Ui.Answer, ParamArray more() As Ui.Answer)
         Menu("MnuInvRen", DialogResult.Yes,
-             Ui.OnForm("DateRangeMth", Sub(f) Ui.Press(f, "CmdOkay")),
-             Ui.OnForm("FilterINVR", Sub(f)
-                                         Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Full Member")
-                                         Ui.Press(f, "Exit_Renamed")
-                                     End Sub),
-             Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")),
-             Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+             {dates,
+              Ui.OnForm("FilterINVR", Sub(f)
+                                          Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Full Member")
+                                          Ui.Press(f, "Exit_Renamed")
+                                      End Sub),
+              Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")),
+              Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed"))}.Concat(more).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub RenewalInvoicesArePostedForTheMembersDueAndSummarised()
+        Dim data = Fresh.StartLinked()
+        Dim row = JohnSmithsRenewal(data)
+        CreateRenewalInvoices(Ui.OnForm("DateRangeMth", Sub(f) Ui.Press(f, "CmdOkay")), Fresh.SaveAs(Path.Combine(Fresh.Root, "Summary.xlsx")))
         Assert.True(Ui.Said("1 invoices created"), String.Join(" | ", Ui.Messages))
         Dim sale = Company()("ItemInvoices").Cast(Of JObject).Last()
         Assert.Equal(Uid("Customers", "DisplayID", "SMI-01"), sale.SelectToken("Customer.UID").ToString())
@@ -480,6 +492,9 @@ Public Class InvoiceTests
         Assert.Equal(120D, CDec(sale("TotalAmount")))
         Assert.Equal(10.91D, CDec(sale("TotalTax")))
         Assert.Equal(row, File.ReadAllLines(Fresh.DataFile(data, "MBRenewals")).Single())
+        ' The Invoice Summary the run offered (answered Yes), written through Excel to the file the user chose.
+        Dim rows = File.ReadAllLines(Directory.GetFiles(Fresh.Root, "Summary.*").Single())
+        Assert.Contains(rows, Function(r) r.Contains("Invoices created" & vbTab & "1"))
         Fresh.Quit()
     End Sub
 
