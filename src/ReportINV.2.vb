@@ -899,6 +899,7 @@ Part5:
 
             sUpdateArray = "M"
             CommonRoutines.ReadRenewalsTextFile(TotRNSub, MaxRNSub)
+            If Not AModule1.InvoiceListHasBeenRead Then ReportRENEW.GetListofInvoices()
 
             ' RenewalFieldNbr 1 to 3 picks a card custom field and 4 the since date. This is the
             ' card's fallback start date when no renewal history exists.

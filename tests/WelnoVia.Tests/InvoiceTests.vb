@@ -499,6 +499,17 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
+    Public Sub RenewalsAlreadyInvoicedAreNotInvoicedAgain()
+        Dim data = Fresh.StartLinked()
+        JohnSmithsRenewal(data)
+        ' His renewal due 01/07/2026 was invoiced that day (in the sample company); none is due by June 2027.
+        CreateRenewalInvoices(Fresh.Months("Year ending June 2027", "July", "June"))
+        Assert.True(Ui.Said("No new Renewal invoices required"), String.Join(" | ", Ui.Messages))
+        Assert.Equal(14, Company()("ItemInvoices").Count())
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
     Public Sub ACardWithNoMemberTypeIsLeftOutWithTheProgramsMessage()
         Fresh.StartLinked()
         ' As a user would in AccountRight: Priya Patel's Member Type is cleared.
