@@ -60,7 +60,7 @@ Friend Class RenewalSetup
                 CardSub = sItem.ItemID
                 ' If several members are checked, sCardUID ends as the last checked card, but the
                 ' work below runs only when the count is 1.
-                sCardUID = CrdCardStrUID(CardSub)
+                If sMemberSetting = "T" Then sCardUID = AryRNTypeUID(CardSub) Else sCardUID = CrdCardStrUID(CardSub)
             End If
         Next
         If MemberCount = 0 Then
@@ -274,7 +274,7 @@ Friend Class RenewalSetup
     Private Sub CmdSetType_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles CmdSetType.Click
         sItem = LstMembers.Items.Item(LstMembers.SelectedIndex)
         N = sItem.ItemID
-        MemberTypeUID = AryItemStrUID(N)
+        MemberTypeUID = AryRNTypeUID(N) : MemberTypeID = CShort(MemberTypeUID)
         J = 0
         For I = 1 To TotMBNameSub
             If AryRNTypeUID(I) = MemberTypeUID Then

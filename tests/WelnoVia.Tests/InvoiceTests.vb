@@ -379,18 +379,21 @@ Public Class InvoiceTests
 
     ''' <summary>
     ''' Renewal Item Lists filled in as a user does: item list 3 and date field 2, then John Smith's Full
-    ''' Membership from 01/07/2025. look, if given, sees the form once the lists are chosen.
+    ''' Membership from 01/07/2025, or, with memberType, that member type's, set for each of its members
+    ''' by "Set Member Type" (answered Yes). look, if given, sees the form once the lists are chosen.
     ''' </summary>
-    Private Shared Sub AllocateJohnSmithsFullMembership(Optional look As Action(Of Form) = Nothing)
-        Menu("MnuRenLst", DialogResult.OK,
+    Private Shared Sub AllocateFullMembership(Optional look As Action(Of Form) = Nothing, Optional memberType As String = Nothing)
+        Menu("MnuRenLst", DialogResult.Yes,
              WhenLoaded("RenewalSetup", Sub(f)
                                             Ui.Find(Of ComboBox)(f, "CmbList").SelectedIndex = 2
                                             Ui.Find(Of ComboBox)(f, "CmbField").SelectedIndex = 1
                                             If look IsNot Nothing Then look(f)
-                                            Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
+                                            If memberType IsNot Nothing Then Ui.Find(Of RadioButton)(f, "OptTypes").Checked = True
+                                            Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), If(memberType, "Smith, John"))
                                             Ui.Find(Of TextBox)(f, "TxtToDate").Text = "01/07/2025"
                                             Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Full Membership")
                                             Ui.Press(f, "CmdLeft")
+                                            If memberType IsNot Nothing Then Ui.Press(f, "CmdSetType")
                                             Ui.Press(f, "Exit_Renamed")
                                         End Sub))
     End Sub
@@ -400,7 +403,7 @@ Public Class InvoiceTests
         Dim data = Fresh.StartLinked()
         AnnualItemsRenew()
         Dim offered As String() = Nothing
-        AllocateJohnSmithsFullMembership(Sub(f) offered = Shown(Ui.Find(Of CheckedListBox)(f, "List1")))
+        AllocateFullMembership(Sub(f) offered = Shown(Ui.Find(Of CheckedListBox)(f, "List1")))
         Assert.Empty(Ui.Messages)
         ' Only renewal items are offered: the annual memberships, not the event, stock or donation items.
         Assert.Contains("Full Membership", offered)
@@ -422,6 +425,19 @@ Public Class InvoiceTests
         Assert.Contains("DS-RenewalFieldNbr=2", File.ReadAllLines(Fresh.DataFile(data, "MBDataSet")))
     End Sub
 
+    <Fact>
+    Public Sub AMemberTypesRenewalItemsAreSetForEachMemberOfThatType()
+        Dim data = Fresh.StartLinked()
+        AnnualItemsRenew()
+        AllocateFullMembership(memberType:="Full Member")
+        Assert.True(Ui.Said("This will reset ALL Full Members."), String.Join(" | ", Ui.Messages))
+        ' A renewal row for each Full Member: John Smith, Thanh Nguyen and Siobhan Kelly.
+        Dim row = Function(id As String) String.Join(vbTab, Uid("Customers", "DisplayID", id), "12", Uid("Items", "Number", "SUB-FULL"), "01/07/2025")
+        Assert.Equal({row("KEL-01"), row("NGU-01"), row("SMI-01")}.OrderBy(Function(x) x).ToArray(),
+                     File.ReadAllLines(Fresh.DataFile(data, "MBRenewals")).OrderBy(Function(x) x).ToArray())
+        Fresh.Quit()
+    End Sub
+
     ''' <summary>
     ''' Job 44 with "Use Allocated Item Lists", both reports: the member details from MBRenewals and the
     ''' invoices, and the accrued balances, each month after the range holding a twelfth of the last
@@ -433,7 +449,7 @@ Public Class InvoiceTests
     Public Sub MemberRenewalsFromTheItemLists(reportOption As String, expectedRow As String)
         Fresh.StartLinked()
         AnnualItemsRenew()
-        AllocateJohnSmithsFullMembership()
+        AllocateFullMembership()
         Dim folder = Path.Combine(Fresh.Root, "Print")
         Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
         Menu("MnuRptRen", DialogResult.OK,
