@@ -227,26 +227,20 @@ Public Class InvoiceTests
     End Function
 
     ''' <summary>
-    ''' An answer for Members/Renewal Item Lists, whose Load reads the company file showing progress, so
-    ''' the form can be seen before its Load ends: it acts once Load has set LblType (designer text "1").
+    ''' Answers for Members/Renewal Item Lists, whose Load reads the company file showing progress, so
+    ''' the form can be seen before its Load ends: until Load has set LblType (designer text "1"), each
+    ''' look leaves it open for the next one; then it acts.
     ''' </summary>
-    Private Shared Function WhenLoaded(name As String, act As Action(Of Form)) As Ui.Answer
-        Return Function(f As Form)
-                   If f.Name <> name Then Return False
-                   Dim loaded = Function() Ui.Find(Of Label)(f, "LblType").Text <> "1"
-                   If loaded() Then
-                       act(f)
-                       Return True
-                   End If
-                   Dim wait As New Timer With {.Interval = 100}
-                   AddHandler wait.Tick, Sub()
-                                             If Not loaded() Then Exit Sub
-                                             wait.Stop()
-                                             act(f)
-                                         End Sub
-                   wait.Start()
-                   Return True
-               End Function
+    Private Shared Function WhenLoaded(name As String, act As Action(Of Form)) As Ui.Answer()
+        Dim acted = False
+        Dim look As Ui.Answer = Function(f As Form)
+                                    If f.Name <> name OrElse acted Then Return False
+                                    If Ui.Find(Of Label)(f, "LblType").Text = "1" Then Return True
+                                    acted = True
+                                    act(f)
+                                    Return True
+                                End Function
+        Return Enumerable.Repeat(look, 100).ToArray()
     End Function
 
     ''' <summary>Clicks a menu item of MainF; message boxes are answered with the answer given.</summary>
