@@ -358,20 +358,6 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>
-    ''' The sample company has no renewal item (the program takes an item as one when its renewal
-    ''' list entry holds "Renewal"); as a user would in AccountRight, the item list entry "Annual" of
-    ''' list 3 is renamed "Annual Renewal" before the job reads the lists and items.
-    ''' </summary>
-    Private Shared Sub AnnualItemsRenew()
-        Dim json = Directory.GetFiles(Path.Combine(Fresh.Root, "Library"), "*.json").First()
-        File.WriteAllText(json, File.ReadAllText(json).Replace("""Value"": ""Annual""", """Value"": ""Annual Renewal"""))
-        Ui.Run(Sub()
-                   AModule1.CustomListsRead = False
-                   AModule1.ItemshaveBeenRead = False
-               End Sub)
-    End Sub
-
-    ''' <summary>
     ''' Renewal Item Lists filled in as a user does: item list 3 and date field 2, then John Smith's Full
     ''' Membership from 01/07/2025, or, with memberType, that member type's, set for each of its members
     ''' by "Set Member Type" (answered Yes). look, if given, sees the form once the lists are chosen.
@@ -395,7 +381,6 @@ Public Class InvoiceTests
     <Fact>
     Public Sub RenewalItemListsAreSavedAndShownAgain()
         Dim data = Fresh.StartLinked()
-        AnnualItemsRenew()
         Dim offered As String() = Nothing
         AllocateFullMembership(Sub(f) offered = Shown(Ui.Find(Of CheckedListBox)(f, "List1")))
         Assert.Empty(Ui.Messages)
@@ -422,7 +407,6 @@ Public Class InvoiceTests
     <Fact>
     Public Sub AMemberTypesRenewalItemsAreSetForEachMemberOfThatType()
         Dim data = Fresh.StartLinked()
-        AnnualItemsRenew()
         AllocateFullMembership(memberType:="Full Member")
         Assert.True(Ui.Said("This will reset ALL Full Members."), String.Join(" | ", Ui.Messages))
         ' A renewal row for each Full Member: John Smith, Thanh Nguyen and Siobhan Kelly.
@@ -442,7 +426,6 @@ Public Class InvoiceTests
     <InlineData("OptBalances", "Jan|2027|$27")>
     Public Sub MemberRenewalsFromTheItemLists(reportOption As String, expectedRow As String)
         Fresh.StartLinked()
-        AnnualItemsRenew()
         AllocateFullMembership()
         Dim folder = Path.Combine(Fresh.Root, "Print")
         Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
@@ -465,7 +448,6 @@ Public Class InvoiceTests
     ''' date field "Renewal Date" and the item list 3. Returns his MBRenewals row.
     ''' </summary>
     Private Shared Function JohnSmithsRenewal(data As String) As String
-        AnnualItemsRenew()
         Dim row = String.Join(vbTab, Uid("Customers", "DisplayID", "SMI-01"), "12", Uid("Items", "Number", "SUB-FULL"), "01/07/2025")
         File.WriteAllText(Fresh.DataFile(data, "MBDataSet").Replace("MBDataSet-", "MBRenewals-"), row & vbCrLf)
         Ui.Run(Sub()
