@@ -53,12 +53,7 @@ Public Module Fresh
     ''' <summary>Starts the program on a fresh folder and connects the sample company file, first changed by company if given.</summary>
     Public Function StartConnected(Optional company As Action(Of JObject) = Nothing) As String
         Dim data = Folder()
-        If company IsNot Nothing Then
-            Dim file = Directory.GetFiles(Path.Combine(Root, "Library"), "*.json").First()
-            Dim json = JObject.Parse(IO.File.ReadAllText(file))
-            company(json)
-            IO.File.WriteAllText(file, json.ToString())
-        End If
+        If company IsNot Nothing Then ChangeCompany(company)
         Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Show(), formAnswers:={Connect()})
         Return data
     End Function
@@ -68,6 +63,17 @@ Public Module Fresh
         Quit()
         NewProcessState()
         Ui.Run(Sub() WelnoVia.My.MyProject.Forms.MainF.Show())
+    End Sub
+
+    ''' <summary>Changes the test's copy of the company file, as a user would in AccountRight; its date texts are kept as they stand.</summary>
+    Public Sub ChangeCompany(change As Action(Of JObject))
+        Dim file = Directory.GetFiles(Path.Combine(Root, "Library"), "*.json").First()
+        Dim company As JObject
+        Using reader As New Newtonsoft.Json.JsonTextReader(New StreamReader(file)) With {.DateParseHandling = Newtonsoft.Json.DateParseHandling.None}
+            company = JObject.Load(reader)
+        End Using
+        change(company)
+        IO.File.WriteAllText(file, company.ToString())
     End Sub
 
     ''' <summary>

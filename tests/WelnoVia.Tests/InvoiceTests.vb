@@ -505,13 +505,7 @@ Public Class InvoiceTests
     Public Sub ACardWithNoMemberTypeIsLeftOutWithTheProgramsMessage()
         Fresh.StartLinked()
         ' As a user would in AccountRight: Priya Patel's Member Type is cleared.
-        Dim json = Directory.GetFiles(Path.Combine(Fresh.Root, "Library"), "*.json").First()
-        Dim c As JObject
-        Using reader As New Newtonsoft.Json.JsonTextReader(New StreamReader(json)) With {.DateParseHandling = Newtonsoft.Json.DateParseHandling.None}
-            c = JObject.Load(reader)
-        End Using
-        c.SelectToken("Customers[?(@.DisplayID == 'PAT-01')]")("CustomList1").Parent.Remove()
-        File.WriteAllText(json, c.ToString())
+        Fresh.ChangeCompany(Sub(c) c.SelectToken("Customers[?(@.DisplayID == 'PAT-01')]")("CustomList1").Parent.Remove())
         ' Custom list 3 "Central": Patrick O'Brien, Priya Patel and Banksia Bakery.
         CreateInvoices(Options(False, "OptItem", {}, New Dictionary(Of String, String) From {{"DON", "1"}},
                                Sub(f)
