@@ -166,8 +166,8 @@ Friend Class RenewalSetup
 
     ''' <summary>
     ''' Rows are blanked in place, not removed. TotRNSub does not shrink, and row indexes such as
-    ''' ClickedRNSub keep pointing at the same rows. In type mode rows are matched on XTypeID
-    ''' instead of the card UID.
+    ''' ClickedRNSub keep pointing at the same rows. In type mode the type's rows are matched on
+    ''' its list ID.
     ''' </summary>
     Private Sub DeductRNArray(ByRef sCardUID As String, ByRef XFreqID As Integer, ByRef sItemUID As String, ByRef sXDateID As String,
                               ByRef AryRNCardUID() As String, ByRef AryRNFreqID() As Integer, ByRef AryRNItemUID() As String, ByRef AryRNDateID() As String,
@@ -185,7 +185,7 @@ Friend Class RenewalSetup
 
         If sMemberSetting = "T" Then
             For RNSub = 1 To TotRNTypeSub
-                If AryRNTypeCardUID(RNSub) = XTypeID And AryRNTypeItemUID(RNSub) = sItemUID Then
+                If AryRNTypeCardUID(RNSub) = sCardUID And AryRNTypeItemUID(RNSub) = sItemUID Then
                     AryRNTypeCardUID(RNSub) = 0
                     AryRNTypeFreqID(RNSub) = 0
                     AryRNTypeItemUID(RNSub) = 0
@@ -730,7 +730,7 @@ EventExitSub:
             If LstMembers.GetItemChecked(MemberListIndex) Then
                 sItem = LstMembers.Items.Item(MemberListIndex)
                 CardSub = sItem.ItemID
-                sCardUID = CrdCardStrUID(CardSub)
+                sCardUID = AryRNTypeUID(CardSub)
                 For I = 0 To LstMembers.Items.Count - 1
                     If LstMembers.GetItemChecked(I) Then
                         If I <> MemberListIndex Then LstMembers.SetItemChecked(I, False)
@@ -739,6 +739,8 @@ EventExitSub:
             Else
                 sCardUID = ""
             End If
+            List2.Items.Clear()
+            If sCardUID <> "" Then DisplayMembersList(sCardUID, TotRNSub)
             LblType.Text = ""
             TxtToDate.Text = ""
         End If
@@ -838,7 +840,7 @@ EventExitSub:
             End If
             If sMemberSetting = "T" Then
                 For J = 1 To TotRNTypeSub
-                    If AryRNTypeCardUID(J) = XTypeID And AryRNTypeItemUID(J) = sItemUID Then
+                    If AryRNTypeCardUID(J) = sCardUID And AryRNTypeItemUID(J) = sItemUID Then
                         RNSub = J
                         Exit For
                     End If

@@ -1791,10 +1791,12 @@ LinksProcessed:
 
                         SomeItemNotReady = 0
                     Else
-                        ' NbrUpdated counts every successful insert and drives the demo limit.
+                        ' NbrUpdated counts every successful insert and drives the demo limit;
+                        ' the invoice list is read again by its next reader.
                         ' SumNbrInvoices, the figure reported at the end, only counts sales where
                         ' both NewCustInvoice and CustLinesCreated are set.
                         AModule1.NbrUpdated = AModule1.NbrUpdated + 1
+                        AModule1.InvoiceListHasBeenRead = False
                         If NewCustInvoice And CustLinesCreated Then SumNbrInvoices += 1
                     End If
                 End If

@@ -416,6 +416,46 @@ Public Class InvoiceTests
         Fresh.Quit()
     End Sub
 
+    <Fact>
+    Public Sub AMemberTypesRowsAreShownRemovedAndDatedAgainstTheTypeTicked()
+        Dim data = Fresh.StartLinked()
+        Dim juniorsFirst As String() = Nothing, juniorsLeft As String() = Nothing, dateShown = ""
+        Menu("MnuRenLst", DialogResult.Yes,
+             WhenLoaded("RenewalSetup", Sub(f)
+                                            Dim types = Ui.Find(Of CheckedListBox)(f, "LstMembers"), items = Ui.Find(Of CheckedListBox)(f, "List1"), rows = Ui.Find(Of CheckedListBox)(f, "List2")
+                                            Ui.Find(Of ComboBox)(f, "CmbList").SelectedIndex = 2
+                                            Ui.Find(Of ComboBox)(f, "CmbField").SelectedIndex = 1
+                                            Ui.Find(Of RadioButton)(f, "OptTypes").Checked = True
+                                            Tick(types, "Full Member")
+                                            Ui.Find(Of TextBox)(f, "TxtToDate").Text = "01/07/2025"
+                                            Tick(items, "Full Membership")
+                                            Ui.Press(f, "CmdLeft")
+                                            Tick(types, "Junior")
+                                            juniorsFirst = Shown(rows)
+                                            Ui.Find(Of TextBox)(f, "TxtToDate").Text = "01/01/2026"
+                                            Tick(items, "Junior Membership")
+                                            Tick(items, "Full Membership Half-year")
+                                            Ui.Press(f, "CmdLeft")
+                                            Tick(rows, "Full Membership Half-year")
+                                            Ui.Press(f, "CmdRight")
+                                            juniorsLeft = Shown(rows)
+                                            Ui.Find(Of TextBox)(f, "TxtToDate").Text = ""
+                                            Tick(rows, "Junior Membership")
+                                            dateShown = Ui.Find(Of TextBox)(f, "TxtToDate").Text
+                                            Ui.Press(f, "CmdSetType")
+                                            Ui.Press(f, "Exit_Renamed")
+                                        End Sub))
+        ' Junior's rows only: none at first, then Junior Membership once the Half-year is removed.
+        Assert.Empty(juniorsFirst)
+        Assert.Equal({"Junior Membership"}, juniorsLeft)
+        Assert.Equal("01/01/2026", dateShown)
+        Assert.True(Ui.Said("This will reset ALL Juniors."), String.Join(" | ", Ui.Messages))
+        Dim row = Function(id As String) String.Join(vbTab, Uid("Customers", "DisplayID", id), "12", Uid("Items", "Number", "SUB-JUN"), "01/01/2026")
+        Assert.Equal({row("NGU-02"), row("NGU-03")}.OrderBy(Function(x) x).ToArray(),
+                     File.ReadAllLines(Fresh.DataFile(data, "MBRenewals")).OrderBy(Function(x) x).ToArray())
+        Fresh.Quit()
+    End Sub
+
     ''' <summary>
     ''' Job 44 with "Use Allocated Item Lists", both reports: the member details from MBRenewals and the
     ''' invoices, and the accrued balances, each month after the range holding a twelfth of the last
@@ -498,6 +538,22 @@ Public Class InvoiceTests
         CreateRenewalInvoices(Fresh.Months("Year ending June 2027", "July", "June"))
         Assert.True(Ui.Said("No new Renewal invoices required"), String.Join(" | ", Ui.Messages))
         Assert.Equal(14, Company()("ItemInvoices").Count())
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub ASecondRenewalRunInTheSameSessionInvoicesNothingAgain()
+        ' As a user would in AccountRight: John Smith's Full Membership due 01/07/2026 is not yet invoiced.
+        Dim data = Fresh.StartLinked(Sub(c) c.SelectToken("ItemInvoices[?(@.Date == '2026-07-01T00:00:00' && @.Customer.UID == '" &
+                                                           c.SelectToken("Customers[?(@.DisplayID == 'SMI-01')].UID").ToString() & "')]").Remove())
+        JohnSmithsRenewal(data)
+        Dim invoices = Company()("ItemInvoices").Count()
+        Dim toJune = Fresh.Months("Year ending June 2027", "July", "June")
+        CreateRenewalInvoices(toJune, Fresh.SaveAs(Path.Combine(Fresh.Root, "Summary.xlsx")))
+        Assert.True(Ui.Said("1 invoices created"), String.Join(" | ", Ui.Messages))
+        CreateRenewalInvoices(toJune)
+        Assert.True(Ui.Said("No new Renewal invoices required"), String.Join(" | ", Ui.Messages))
+        Assert.Equal(invoices + 1, Company()("ItemInvoices").Count())
         Fresh.Quit()
     End Sub
 
