@@ -184,19 +184,24 @@ Public Class InvoiceTests
         Fresh.Quit()
     End Sub
 
+    ''' <summary>Create Invoices: one Donation to each member whose card custom list listNbr holds entry.</summary>
+    Private Shared Sub DonateToMembersOf(listNbr As Integer, entry As String)
+        CreateInvoices(Options(False, "OptItem", {}, New Dictionary(Of String, String) From {{"DON", "1"}},
+                               Sub(f)
+                                   Ui.Find(Of RadioButton)(f, "OptSelectLists").Checked = True
+                                   Ui.Find(Of CheckBox)(f, "Chk" & listNbr).Checked = True
+                                   Dim list = Ui.Find(Of ComboBox)(f, "CmbList" & listNbr)
+                                   list.SelectedIndex = Enumerable.Range(0, list.Items.Count).First(Function(i) list.Items(i).ToString() = entry)
+                               End Sub),
+                       AllMembers(), Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")), InvoiceDate(),
+                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+    End Sub
+
     <Fact>
     Public Sub TheUnregisteredVersionStopsAfterFiveInvoices()
         Fresh.StartLinked()
         ' Custom list 2 "Current" selects eight active members.
-        CreateInvoices(Options(False, "OptItem", {}, New Dictionary(Of String, String) From {{"DON", "1"}},
-                               Sub(f)
-                                   Ui.Find(Of RadioButton)(f, "OptSelectLists").Checked = True
-                                   Ui.Find(Of CheckBox)(f, "Chk2").Checked = True
-                                   Dim list = Ui.Find(Of ComboBox)(f, "CmbList2")
-                                   list.SelectedIndex = Enumerable.Range(0, list.Items.Count).First(Function(i) list.Items(i).ToString() = "Current")
-                               End Sub),
-                       AllMembers(), Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")), InvoiceDate(),
-                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        DonateToMembersOf(2, "Current")
         Assert.True(Ui.Said("The trial version can create five sample invoices"), String.Join(" | ", Ui.Messages))
         Assert.True(5 = Posted("ItemInvoices").Count, String.Join(" | ", Ui.Messages))
         Fresh.Quit()
@@ -563,15 +568,7 @@ Public Class InvoiceTests
         ' As a user would in AccountRight: Priya Patel's Member Type is cleared.
         Fresh.ChangeCompany(Sub(c) c.SelectToken("Customers[?(@.DisplayID == 'PAT-01')]")("CustomList1").Parent.Remove())
         ' Custom list 3 "Central": Patrick O'Brien, Priya Patel and Banksia Bakery.
-        CreateInvoices(Options(False, "OptItem", {}, New Dictionary(Of String, String) From {{"DON", "1"}},
-                               Sub(f)
-                                   Ui.Find(Of RadioButton)(f, "OptSelectLists").Checked = True
-                                   Ui.Find(Of CheckBox)(f, "Chk3").Checked = True
-                                   Dim list = Ui.Find(Of ComboBox)(f, "CmbList3")
-                                   list.SelectedIndex = Enumerable.Range(0, list.Items.Count).First(Function(i) list.Items(i).ToString() = "Central")
-                               End Sub),
-                       AllMembers(), Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")), InvoiceDate(),
-                       Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        DonateToMembersOf(3, "Central")
         ' When the cards are read, one with no Member Type is left out, with the program's message.
         Assert.True(Ui.Said("Some Card entries do not have a Member Type specified"), String.Join(" | ", Ui.Messages))
         Assert.Equal({"BAK-01", "OBR-01"}, Posted("ItemInvoices").Keys.OrderBy(Function(k) k).ToArray())
