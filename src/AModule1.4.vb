@@ -71,11 +71,11 @@ Partial Module AModule1
                 If DD = 29 Then
                     Full = YY
                     ' 29 February passes when the year divides by 4, except a year divisible by
-                    ' 100 fails unless it also divides by 1000.
+                    ' 100 fails unless it also divides by 400.
                     If (((Full Mod 4) = 0)) Then
                         '1992/4 = 498 no remainder
-                        If (((Full Mod 1000) = 0)) Then
-                            'DIVISIBLE BY 1000
+                        If (((Full Mod 400) = 0)) Then
+                            'DIVISIBLE BY 400
                         ElseIf (((Full Mod 100) = 0)) Then
                             CheckDate = False
                             '1900 whcih is divisible by 100 is not a leap year
@@ -272,8 +272,8 @@ ErrorExit:
         For I = 1 To NbrItems
             sX = DataItems(I)
             ZapDollar(sX)
-            ' ZapDollar and ZapComma each remove only the first "$" or comma, so "$1,234,567.89"
-            ' becomes "1234,567.89".
+            ' ZapDollar removes only the first "$" and ZapComma removes every comma, so
+            ' "$1,234,567.89" becomes "1234567.89".
             ZapComma(sX)
             DataItems(I) = sX
         Next
@@ -691,7 +691,7 @@ ErrorExit:
 
     Public Sub ZapComma(ByRef sX As String)
         N = InStr(sX, ",")
-        If N Then sX = Left(sX, N - 1) & Mid(sX, N + 1)
+        If N Then sX = Replace(sX, ",", "")
     End Sub
 
     Public Sub ZapDollar(ByRef sX As String)
