@@ -192,9 +192,9 @@ Partial Module AModule1
         End If
         Dim NbrCommas As Short
         Dim S As Double
-        ' Val reads only the leading numeric part of the text, so a comma or a currency sign stops
-        ' it. For example, "1,234" gives 1.
-        S = Val(FmtStr)
+        ' Commas and $ signs are taken out first, because Val reads only the leading numeric part
+        ' of the text. For example, "$1,234" gives 1234.
+        S = Val(Replace(Replace(FmtStr, ",", ""), "$", ""))
         Roundup(S, FmtDecimalsOut)
         FmtStr = LTrim(Str(S))
         If Left(FmtStr, 1) = "." Then
@@ -221,8 +221,9 @@ Partial Module AModule1
             FmtBrktFound = -1
         End If
         AddBrackets(FmtStr, FmtBrktFound)
-        If Currsn <> "" Then
-            ' Currsn is put in front of everything, including any sign or bracket.
+        If Currsn <> "" And Not (FmtDlsn = -1 And Currsn = "$") Then
+            ' Currsn is put in front of everything, including any sign or bracket, unless it is
+            ' the $ already added above.
             FmtStr = Currsn + FmtStr
         End If
         ' Finally, right justify to required width
@@ -355,8 +356,7 @@ L2:
         If InStr(UCase(NewOutName), "CSV") Then
             MainF.CdlSave.FilterIndex = 2
         End If
-        MainF.CdlSave.ShowDialog()
-        If MainF.CdlSave.FileName = "" Then
+        If MainF.CdlSave.ShowDialog() <> System.Windows.Forms.DialogResult.OK OrElse MainF.CdlSave.FileName = "" Then
             ExitOkay = False
             Exit Sub
         End If

@@ -103,13 +103,12 @@ Public Module Fresh
         Return Directory.GetFiles(data, prefix & "-*").First()
     End Function
 
-    ''' <summary>Answers a file dialog of MainF (CdlSave unless named) with the path given, on the program's own thread.</summary>
-    Public Function SaveAs(fileName As String, Optional dialogName As String = "CdlSave") As Ui.Answer
+    ''' <summary>Answers a file dialog as a user does, on the program's own thread: the path typed as the file name, then Save pressed.</summary>
+    Public Function SaveAs(fileName As String) As Ui.Answer
         Return Function(f As Form)
                    If f.GetType().FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return False
-                   CType(CallByName(WelnoVia.My.MyProject.Forms.MainF, dialogName, CallType.Get), FileDialog).FileName = fileName
-                   f.DialogResult = DialogResult.OK
-                   f.Close()
+                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                   CType(f.AcceptButton, Button).PerformClick()
                    Return True
                End Function
     End Function
