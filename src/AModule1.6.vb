@@ -368,12 +368,14 @@ Partial Module AModule1
 
         WordFileOpen = 0
         Dim WDFILE As String
+        Dim bStarted As Boolean
 
 
         WDFILE = SystemFilePath + "\XX.doc"
 
         ' Each call starts a separate Word instance and opens the fixed file XX.doc.
         WDAPP = CreateObject("Word.Application") 'START A NEW INSTANCE OF WORD
+        bStarted = True
         WDDoc = WDAPP.Documents.Open(WDFILE)
 
         WDAPP.Visible = True
@@ -395,6 +397,10 @@ Err_Handler:
         End If
         sTxt = "Opening Word file"
         N = MsgBox(sX, 0, sTxt)
+        If bStarted Then
+            WDAPP.Quit()
+            WDAPP = Nothing
+        End If
         Resume Exit_Err_Handler
     End Sub
 
@@ -405,7 +411,7 @@ Err_Handler:
 
         Result = 0
 
-        WDAPP.SaveAs(SystemFilePath + "\XX.doc")
+        WDAPP.ActiveDocument.SaveAs(OutputFilePath & OutputFileName)
         ' Result becomes -1 only when SaveAs succeeded.
         Result = -1
 
@@ -413,7 +419,7 @@ Err_Handler:
 ' flag reset.
 Exit_Err_Handler:
 
-        WDAPP.Close()
+        WDAPP.Documents.Close(False)
         WDAPP.Quit()
         WDAPP = Nothing
 
@@ -458,7 +464,7 @@ Err_Handler:
         ' -1 if the search key is not found
         Dim lo, hi, Result As Integer
         ' A LastEl of 0 returns -1 without searching.
-        If LastEl = 0 Then
+        If Not IsNothing(LastEl) AndAlso LastEl = 0 Then
             BinarySearch = -1 ' look for it but don't return what is already sorted
 
         Else
