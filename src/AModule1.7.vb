@@ -67,10 +67,15 @@ Partial Module AModule1
 		I = Val(D)
 		M = Val(Mn)
 		
-		' The day limit comes only from MthDays for the month. The year is never checked.
+		' The day limit comes from MthDays for the month. The year must be four digits, and the
+		' 29th of February needs a leap year.
 		If M < 1 Or M > UBound(MthDays) Then
 			sOutDate = ""
 		ElseIf I < 1 Or I > MthDays(M) Then
+			sOutDate = ""
+		ElseIf Not (Y Like "####") OrElse Val(Y) < 1 Then
+			sOutDate = ""
+		ElseIf M = 2 And I = 29 AndAlso Not Date.IsLeapYear(CInt(Y)) Then
 			sOutDate = ""
 		End If
 		
