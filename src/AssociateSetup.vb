@@ -367,8 +367,8 @@ Partial Friend Class AssociateSetup
                 ReqdCategoryName = CmbList3.SelectedItem.ToString
             End If
         End If
-        ' Unlike LoadList1, this fill lists every card that passes the filter, untagged, and does
-        ' not leave out the current primary or its associates.
+        ' Unlike LoadList1, this fill lists every card that passes the filter, untagged. Like
+        ' LoadList1, it leaves out the current primary and its associates.
         List1.Items.Clear()
         For CardSub = 1 To TotCardSub
             Okay = True
@@ -378,6 +378,13 @@ Partial Friend Class AssociateSetup
                 If ReqdCategoryNo = 1 And CrdList1(CardSub) <> ReqdCategoryID Then Okay = False
                 If ReqdCategoryNo = 2 And CrdList2(CardSub) <> ReqdCategoryID Then Okay = False
                 If ReqdCategoryNo = 3 And CrdList3(CardSub) <> ReqdCategoryID Then Okay = False
+            End If
+            If Okay And CurrentPrimarySub > 0 Then
+                If CrdCardStrUID(CardSub) = CrdCardStrUID(CurrentPrimarySub) Then Okay = False
+                For J = 1 To TotAssocSub
+                    If MemAssocUID(CurrentPrimarySub, J) = "" Then Exit For
+                    If MemAssocUID(CurrentPrimarySub, J) = CrdCardStrUID(CardSub) Then Okay = False
+                Next J
             End If
             If Okay Then
                 List1.Items.Add(New CLstItem(CrdName(CardSub), CardSub))
