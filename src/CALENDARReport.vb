@@ -58,9 +58,10 @@ Module CALENDARReport
             MM = Val(Mid(sCrtDate, 4, 2))
             YY = Val(Right(sCrtDate, 4))
             ' The window covers the start month plus NbrCalendarMonths-1 more. For example,
-            ' 15/03/2024 over 6 months gives DateSerial(2024, 8, 15), and the end date becomes the
-            ' last day of August 2024.
-            sX = DateSerial(YY, MM + NbrCalendarMonths - 1, DD)
+            ' 15/03/2024 over 6 months gives DateSerial(2024, 8, 1), and the end date becomes the
+            ' last day of August 2024. The first of the month keeps a start on the 31st from
+            ' running into the month after.
+            sX = DateSerial(YY, MM + NbrCalendarMonths - 1, 1)
             Call FlipDateNZ(sX)
             MM = Val(Mid(sX, 3, 2))
             ' Keeps the flipped year and month and puts that month's last day from MthDays after
@@ -110,9 +111,13 @@ Module CALENDARReport
                 End If
                 If CalendarPeriod = ("Months") Then
                     N = CalendarFrequency
-                    ' Month overflow also rolls forward. For example, 31/01/2024 plus 1 month
-                    ' gives 02/03/2024, and later steps start from that new date.
-                    sCrtDate = DateSerial(YY, MM + N, DD)
+                    ' The start day is kept each month, limited to the month's last day. For
+                    ' example, 31/01/2024 plus 1 month gives 29/02/2024, then 31/03/2024.
+                    sCrtDate = MonthStep(YY, MM + N, CInt(Val(Left(sStartDate, 2))))
+                End If
+                If Left(CalendarPeriod, 3) = ("Yea") Then
+                    N = CalendarFrequency * 12
+                    sCrtDate = MonthStep(YY, MM + N, CInt(Val(Left(sStartDate, 2))))
                 End If
                 sX = sCrtDate
             Loop
@@ -179,7 +184,8 @@ Module CALENDARReport
 
             EventTypeSub = EventType(GroupSub)
             ' The loop does not stop at a match, so the last matching type wins. With no match,
-            ' the previous event's type name stays in sCrtEventType.
+            ' sCrtEventType stays blank.
+            sCrtEventType = ""
             For I = 1 To TotGroupTypeSub
                 If GroupTypeID(I) = EventTypeSub Then
                     sCrtEventType = GroupTypeName(I)
@@ -234,6 +240,11 @@ Module CALENDARReport
         Call MainWrapup()
 
     End Sub
+
+    Private Function MonthStep(ByVal YY As Integer, ByVal MM As Integer, ByVal DD As Integer) As Date
+        Dim dFirst As Date = DateSerial(YY, MM, 1)
+        Return DateSerial(Year(dFirst), Month(dFirst), Math.Min(DD, Date.DaysInMonth(Year(dFirst), Month(dFirst))))
+    End Function
 
     Private Sub DoNewPage()
 

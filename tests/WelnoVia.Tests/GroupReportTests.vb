@@ -109,13 +109,15 @@ Public Class GroupReportTests
     <Fact>
     Public Sub EventCalendarPreviewsEachRepeatWithinTheMonthsChosen()
         StartWithGroups()
+        ' A monthly group on the 31st keeps its day, or the month's last day.
+        AddGroup("AGM", "31/12/2026", {"Kelly, Siobhan"}, "1", "Months")
         Fresh.Menu("RptCalendar", Ui.OnForm("FilterCalendar", Sub(f)
                                                                  Ui.Find(Of TextBox)(f, "TxtMonths").Text = "3"
                                                                  Ui.Press(f, "Exit_Renamed")
                                                              End Sub), Fresh.Output("OptPreview"))
-        Dim events = Printed().Where(Function(r) r.Contains(vbTab & "Choir" & vbTab) Or r.Contains(vbTab & "Working Bee" & vbTab)).Select(Function(r) r.Split(vbTab(0))(0) & " " & r.Split(vbTab(0))(1)).ToArray()
-        Assert.Equal({"'20/12/2026 Working Bee", "'03/01/2027 Working Bee", "'05/01/2027 Choir", "'17/01/2027 Working Bee", "'31/01/2027 Working Bee",
-                      "'05/02/2027 Choir", "'14/02/2027 Working Bee", "'28/02/2027 Working Bee", "'05/03/2027 Choir"}, events)
+        Dim events = Printed().Where(Function(r) {"Choir", "Working Bee", "AGM"}.Any(Function(g) r.Contains(vbTab & g & vbTab))).Select(Function(r) r.Split(vbTab(0))(0) & " " & r.Split(vbTab(0))(1)).ToArray()
+        Assert.Equal({"'20/12/2026 Working Bee", "'31/12/2026 AGM", "'03/01/2027 Working Bee", "'05/01/2027 Choir", "'17/01/2027 Working Bee", "'31/01/2027 AGM", "'31/01/2027 Working Bee",
+                      "'05/02/2027 Choir", "'14/02/2027 Working Bee", "'28/02/2027 AGM", "'28/02/2027 Working Bee", "'05/03/2027 Choir"}, events)
         Fresh.Quit()
     End Sub
 
