@@ -103,6 +103,8 @@ Partial Module CommonRoutines
             ' The sort order decides which members fall inside MemberLimit and the order in which
             ' progress advances.
             customerCollection.Sort(New CustomerSorter)
+        Else
+            ReadingDBase.Close()
         End If
         For Each oCustomer In customerCollection
             '----------------------- Code starts to filter reading of Customers here
@@ -140,6 +142,8 @@ Partial Module CommonRoutines
                         Cust.CreditLimit = oCustomer.SellingDetails.Credit.Limit
                         If oCustomer.SellingDetails.Credit.OnHold = True Then
                             Cust.OnHold = "Y"
+                        Else
+                            Cust.OnHold = ""
                         End If
                         Cust.TermsID = 0
                         ' Only the first four letters of the PaymentIsDue name are compared. This
@@ -262,6 +266,7 @@ Partial Module CommonRoutines
 
                         If F = 2 Then
                             I = -1
+                            Erase Addr
                             Cust.Saluation2 = ""
                             Dim Adres As Address = Nothing
                             For Each Adres In oCustomer.Addresses
@@ -337,7 +342,7 @@ Partial Module CommonRoutines
             If EscapeKeyPressed = True Then Exit For
             ' A MemberLimit of zero or less means no limit. Inactive and unmatched customers count
             ' toward the limit too.
-            If MemberLimit > 0 And RecCount > MemberLimit Then Exit For
+            If MemberLimit > 0 And RecCount >= MemberLimit Then Exit For
         Next
         If WithinDateRangeFlag = True Then
             Progress.Close()
@@ -416,11 +421,18 @@ Partial Module CommonRoutines
         Dim results As MYOB.AccountRight.SDK.Contracts.Version2.PagedCollection(Of MYOB.AccountRight.SDK.Contracts.Version2.GeneralLedger.Category)
         Dim categoriesApiSvc As New MYOB.AccountRight.SDK.Services.GeneralLedger.CategoryService(APIConfig, Nothing, APITokens)
 
+        Dim categoryCollection As New List(Of MYOB.AccountRight.SDK.Contracts.Version2.GeneralLedger.Category)
         Try
             sX = "?$orderby=DisplayID"
-            ' A single request is made with no $top or $skip, so only the categories returned in
-            ' that one response are loaded.
-            results = categoriesApiSvc.GetRange(APIDataFile, "", APICredentials)
+            ' Pages of PageTopV categories are requested until an empty page returns, and all of
+            ' them are loaded.
+            PageTopV = 100
+            PageSkipV = 0
+            Do
+                results = categoriesApiSvc.GetRange(APIDataFile, sX & "&$top=" & CType(PageTopV, String) & "&$skip=" & CType(PageSkipV, String), APICredentials)
+                categoryCollection.AddRange(results.Items)
+                PageSkipV = PageSkipV + PageTopV
+            Loop While results.Items.Count() > 0
         Catch e As Exception
             sX = "No Jobs found"
             iMsgR = MsgBox(sX)
@@ -429,7 +441,7 @@ Partial Module CommonRoutines
         End Try
 
         ' With no categories the arrays are not resized and TotCatSub stays 0.
-        For Each oCategory In results.Items
+        For Each oCategory In categoryCollection
             TotCatSub += 1
             ' The arrays grow 100 entries at a time. The 101st category, for example, raises the
             ' upper bound from 100 to 200. Preserve keeps the entries already stored.
