@@ -120,6 +120,7 @@ Partial Module CommonRoutines
 
         ReadingDBase.Close()
 
+        RecCount = 0
         For Each Customer In CustomerCustomListValues
 
             ' The progress bar is set up only while RecCount is still zero.
@@ -132,6 +133,7 @@ Partial Module CommonRoutines
                 ProgressShowing = True
             End If
 
+            sX1 = ""
             If Customer.ListType.ToString = "Item" Then
                 sX1 = "I"
             End If
@@ -164,7 +166,15 @@ Partial Module CommonRoutines
                 CustomListName(TotListSub) = Customer.ListName
                 CustomListText(TotListSub) = Customer.Values(I).Value.ToString
             Next
+            RecCount = RecCount + 1
+            Progress.PBar.Value = RecCount
         Next
+
+        If ProgressShowing Then
+            Progress.Hide()
+            Progress.Close()
+            ProgressShowing = False
+        End If
 
         ' This stays unset when the service returned no list values.
         If TotListSub > 0 Then CustomListsRead = True
@@ -209,7 +219,9 @@ Partial Module CommonRoutines
             End While
 
         Catch ex As Exception
-            If sListType = "C" Then sX = "No Custom Lists found"
+            sX = "Error while reading Customer Lists: " + vbNewLine
+            sX = sX + SelreliaExceptionInterpreter.InterpretMYOBException(ex)
+            ReadingDBase.Close()
             iMsgR = CShort(MsgBox(sX, MsgBoxStyle.OkOnly))
             Okay = False
             Exit Sub
