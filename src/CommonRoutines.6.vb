@@ -154,7 +154,7 @@ Partial Module CommonRoutines
     End Sub
 
     ''' <summary>
-    ''' ActiveItemsOnly uses -1 for yes and 0 for no, and it is combined with a bitwise And below.
+    ''' ActiveItemsOnly uses -1 for yes and 0 for no, and with 0 inactive items are kept as well.
     ''' </summary>
     Public Sub ReadItems(ByRef MaxItemSub As Short,
                          ByRef TotItemSub As Short,
@@ -277,9 +277,9 @@ Partial Module CommonRoutines
                     .BSI = "" : If ItemEntity.IsBought Then .BSI += "B"
                     If ItemEntity.IsSold Then .BSI += "S"
                     If ItemEntity.IsInventoried Then .BSI += "I"
-                    ' -1 And True gives -1, so with ActiveItemsOnly = -1 only active items are
+                    ' With ActiveItemsOnly = -1 only active items are
                     ' passed to DT_UpdateItems.
-                    If ActiveItemsOnly And ItemEntity.IsActive Then
+                    If ActiveItemsOnly = 0 Or ItemEntity.IsActive Then
                         'Put current Item into array used to select items to include in spreadsheet
                         DT_UpdateItems(TotItemSub, MaxItemSub)
                     End If
@@ -355,6 +355,7 @@ Partial Module CommonRoutines
                 .Descr = JobEntity.Description
                 ' Every job is given level 1.
                 .Level = 1
+                .Header = "" : .Inactive = ""
                 If JobEntity.IsHeader.GetValueOrDefault Then
                     .Header = "Y"
                 End If
