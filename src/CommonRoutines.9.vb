@@ -81,6 +81,7 @@ Partial Module CommonRoutines
         sX = SystemFilePath & "\" & "MBAssoc1.Txt"
         ' The new list goes to a separate file first, so the old one is removed only after this
         ' one is fully written.
+        If AssociatesFileName = "" Then Exit Sub 'not required
         FileOpen(1, SystemFilePath & "\" & "MBAssoc1.Txt", OpenMode.Output)
         For CardSub = 1 To TotCardSub
             sX = ""
