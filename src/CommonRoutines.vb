@@ -433,17 +433,20 @@ Nxt_I_1:
 
                     M = SplGroup
                     GetSplitDetails(sEventNotes, sEmails, sPhones, M, SplitIdx)
-                    ' A split part after the first with no email address is not stored.
-                    If SplitIdx > 1 And sEmails = "" Then
+                    ' A split part with no member name is not stored, and ends the card's parts.
+                    If SplitIdx > 0 And sEmails = "" Then
                         GoTo CheckIfDeleted
                     End If
                 End If
             End If
 
             DT_UpdateMainCustomerArray(TotCardSub, MaxCardSub, sEmails, sPhones, SplitIdx, M)
+            If SplitCombined = True And SplitIdx > 0 Then
+                GoTo ReadNext_Record
+            End If
 CheckIfDeleted:
             ' Every card examined counts, stored or not, so MemberLimit caps cards read rather
-            ' than cards kept. With MemberLimit 50 the loop ends after the 51st card.
+            ' than cards kept. With MemberLimit 50 the loop ends after the 50th card.
             RecCount = RecCount + 1
             Progress.PBar.Value = RecCount
             ' Lets the form process keystrokes so an Escape can set EscapeKeyPressed during the
@@ -452,7 +455,7 @@ CheckIfDeleted:
             If EscapeKeyPressed = True Then
                 Exit For
             End If
-            If MemberLimit > 0 And RecCount > MemberLimit Then
+            If MemberLimit > 0 And RecCount >= MemberLimit Then
                 Exit For
             End If
         Next
