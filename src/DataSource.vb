@@ -15,6 +15,7 @@ Partial Friend Class DataSource
     Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As Integer, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
     Private Declare Function SQLDrivers Lib "ODBC32.DLL" (ByVal henv As Integer, ByVal fDirection As Short, ByVal szDRV As String, ByVal cbDRVMax As Short, ByRef pcbDRV As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
     Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Integer) As Short
+    Private Declare Function SQLFreeEnv Lib "ODBC32.DLL" (ByVal env As Integer) As Short
     Private Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
     Private Declare Function RegCreateKey Lib "advapi32.dll" Alias "RegCreateKeyA" (ByVal Hkey As Integer, ByVal lpSubKey As String, ByRef phkResult As Integer) As Integer
     Private Declare Function RegCloseKey Lib "advapi32.dll" (ByVal Hkey As Integer) As Integer
@@ -167,7 +168,8 @@ Partial Friend Class DataSource
                 End If
                 APICompanyFileService = New CompanyFileService(APIConfig, Nothing, APITokens)
             Catch ex As Exception
-
+                MsgBox("Unable to connect to cloud files", MsgBoxStyle.Critical, "MYOB Connection")
+                Exit Sub
             End Try
         End If
         FileNbr = 0
@@ -281,7 +283,7 @@ Partial Friend Class DataSource
                 iMsgR = MsgBox(sX, MsgBoxStyle.OkOnly, "MYOB Connection")
                 Exit_Renamed.Focus()
             Catch ex As Exception
-                If ex.InnerException.Message.Contains("404") Then
+                If ex.InnerException IsNot Nothing AndAlso ex.InnerException.Message.Contains("404") Then
                     sX = "Remote server not found" + vbNewLine
                 Else
                     sX = "Invalid Username, Password or MYOB File version not current. Please try again."
@@ -291,7 +293,7 @@ Partial Friend Class DataSource
             End Try
 
         Catch ex As Exception
-            If ex.InnerException.Message.Contains("501") Then
+            If ex.InnerException IsNot Nothing AndAlso ex.InnerException.Message.Contains("501") Then
                 sX = "This file is version " + FileVersion(FileNbr) + vbNewLine
                 sX = sX + "It is not compatible with your computer's version of MYOB." + vbNewLine
             Else
@@ -379,7 +381,7 @@ Partial Friend Class DataSource
             collectionP = accPropertiesService.GetRange(APIDataFile, "", APICredentials, Nothing)
             N = collectionP.Count
         Catch ex As Exception
-            If ex.InnerException.Message.Contains("501") Then
+            If ex.InnerException IsNot Nothing AndAlso ex.InnerException.Message.Contains("501") Then
                 sX = "This file is version " + FileVersion(FileNbr) + vbNewLine
                 sX = sX + "It is not compatible with your computer's version of MYOB." + vbNewLine
             Else
@@ -424,11 +426,11 @@ Partial Friend Class DataSource
 
         Dim Hux2011, Hux2012, Hux2013 As Short
         If Strings.Right(UCase(sFile), 4) = "MYOX" Then
-            Hux2011 = 0
-            Hux2012 = 0
-            Hux2013 = 0
+            Hux2011 = -1
+            Hux2012 = -1
+            Hux2013 = -1
             J = 0
-            For I = 1 To cboDrivers.Items.Count - 1
+            For I = 1 To cboDrivers.Items.Count
                 If cboDrivers.Items(I - 1) = "MYOB_AccountRight_2011" Then
                     Hux2011 = I - 1
                     J = J + 1
@@ -443,9 +445,9 @@ Partial Friend Class DataSource
                 End If
 
                 If J = 1 Then
-                    If Hux2011 > 0 Then cboDrivers.Text = cboDrivers.Items(Hux2011)
-                    If Hux2012 > 0 Then cboDrivers.Text = cboDrivers.Items(Hux2012)
-                    If Hux2013 > 0 Then cboDrivers.Text = cboDrivers.Items(Hux2013)
+                    If Hux2011 >= 0 Then cboDrivers.Text = cboDrivers.Items(Hux2011)
+                    If Hux2012 >= 0 Then cboDrivers.Text = cboDrivers.Items(Hux2012)
+                    If Hux2013 >= 0 Then cboDrivers.Text = cboDrivers.Items(Hux2013)
                 End If
             Next
             If MYOBInterface = "API" Then
@@ -481,6 +483,7 @@ Partial Friend Class DataSource
     Public Sub GetDSNsAndDrivers()
         Dim pcbDSN As Short
         Dim pcbDescription As Short
+        Dim pcbAttributes As Short
         Dim henv As Integer
         Dim dsnBuffer As String
         Dim descriptionBuffer As String
@@ -499,13 +502,14 @@ Partial Friend Class DataSource
         If SQLAllocEnv(henv) <> -1 Then
             Do Until I <> 0
                 descriptionBuffer = Space(1024)
-                I = SQLDrivers(henv, 1, descriptionBuffer, 1024, pcbDescription, DescriptionOut, 1024, pcbDescription)
+                I = SQLDrivers(henv, 1, descriptionBuffer, 1024, pcbDescription, DescriptionOut, 1024, pcbAttributes)
                 description = Strings.Left(descriptionBuffer, pcbDescription)
                 If UCase(Strings.Left(description, 3)) = "MYO" And description <> Space(pcbDescription) Then
                     cboDrivers.Items.Add((description))
                     NbrDrivers = NbrDrivers + 1
                 End If
             Loop
+            SQLFreeEnv(henv)
         End If
 
         I = 0
@@ -519,11 +523,12 @@ Partial Friend Class DataSource
                 description = Strings.Left(descriptionBuffer, pcbDescription)
                 If UCase(Strings.Left(description, 3)) = "MYO" And description <> Space(pcbDescription) Then
                     If InStr(description, "2011") > 0 Then
-                        sX = DSNOut
+                        sX = dsn
                         NbrDSN = NbrDSN + 1
                     End If
                 End If
             Loop
+            SQLFreeEnv(henv)
         End If
 
     End Sub
