@@ -156,9 +156,9 @@ Friend Class DataSpecs
 
             For I = 1 To TotDataFieldSub
                 If DataFieldID(I) > N Then N = DataFieldID(I)
-                ' This compares against every slot, deleted ones included. Trailing spaces count,
+                ' This compares against every active slot, skipping deleted ones. Trailing spaces count,
                 ' because only LTrim was applied.
-                If DataFieldName(I) = sFld Then
+                If DataFieldID(I) > 0 And DataFieldName(I) = sFld Then
                     N = MsgBox("This Item already exists", 0, "ADDING a field")
                     Exit Sub
                 End If
@@ -232,6 +232,13 @@ Friend Class DataSpecs
                 If sFld = "" Then
                     sFld = DataFieldName(J)
                 End If
+
+                For I = 1 To TotDataFieldSub
+                    If I <> J And DataFieldID(I) > 0 And DataFieldName(I) = sFld Then
+                        N = MsgBox("This Item already exists", 0, "Changing a field")
+                        Exit Sub
+                    End If
+                Next I
 
                 sTxt = DataFieldType(J)
                 sX1 = TxtValues.Text
