@@ -540,6 +540,7 @@ Module DataTransfer
         AryItemDescr(TotItemSub) = Item.Descr
         AryItemUseDescr(TotItemSub) = Item.UseDescr
         AryItemQtyOH(TotItemSub) = Item.QtyOH
+        AryItemValOH(TotItemSub) = Item.ValOH
         AryItemSellUnit(TotItemSub) = Item.SellUnit
         AryItemSellPrice(TotItemSub) = Item.SellPrice
         AryItemPriceInclusive(TotItemSub) = Item.PriceInclusive
