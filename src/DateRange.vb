@@ -38,7 +38,7 @@ Friend Class DateRange
         If OnlyFromNeeded = 0 Then
 
             CheckTheDate((TxtToDate.Text), sOutDate)
-            If sOutDate <> "" Then ToDateX = sOutDate Else ExitOkay = False
+            If sOutDate <> "" Then ToDateX = sOutDate Else ExitOkay = False : Exit Sub
         Else
             ToDateX = TxtFromDate.Text
         End If
@@ -208,6 +208,7 @@ Friend Class DateRange
         Else
             ' disgard all other characters
             sX = XX
+            BadDate = 0
             If WinDateFormat = "DMY" Then FixdateNZ(sX, BadDate)
             If Not BadDate Then If Not CheckDate(sX) Then BadDate = -1
             If BadDate Then
@@ -285,11 +286,12 @@ Friend Class DateRange
         If Len(sX) = 1 Then sX = "0" & sX & Mid(FromDateX, 3)
         If Len(sX) = 2 Then sX = sX & Mid(FromDateX, 3)
 
+        BadDate = 0
         If WinDateFormat = "DMY" Then FixdateNZ(sX, BadDate)
         If Not BadDate Then If Not CheckDate(sX) Then BadDate = -1
         If BadDate Then
-            TxtToDate.Text = InputBox("Please enter the correct date", "Date error")
-            If TxtFromDate.Text = "" Then
+            sX = InputBox("Please enter the correct date", "Date error")
+            If sX = "" Then
                 Me.Close() : Exit Sub
             End If
         Else
