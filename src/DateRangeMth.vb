@@ -184,7 +184,7 @@ Friend Class DateRangeMth
         CmbFinYear.Items.Add(sX)
         sX = "Year ending " & Months(LastMth) & " " & CStr(CurrentYear - 2)
         CmbFinYear.Items.Add(sX)
-        If SelectedYear = CurrentYear + 1 Then
+        If SelectedYear = CurrentYear + 2 Then
             CmbFinYear.Text = CmbFinYear.Items.Item(0).ToString
         Else
             CmbFinYear.Text = CmbFinYear.Items.Item(1).ToString
