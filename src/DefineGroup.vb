@@ -25,6 +25,8 @@ Friend Class DefineGroup
 		If GroupType = "C1" Or GroupType = "C2" Then
 			LblCLType.Text = "Customers"
 			TxtGroup.Text = GroupDefinitionCustomer
+			If GroupType = "C1" And DefinedCustBox1Name <> "" Then TxtGroup.Text = DefinedCustBox1Name
+			If GroupType = "C2" And DefinedCustBox2Name <> "" Then TxtGroup.Text = DefinedCustBox2Name
 		ElseIf GroupType = "I" Then 
 			LblCLType.Text = "Items"
 			TxtGroup.Text = GroupDefinitionItem
