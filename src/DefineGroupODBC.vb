@@ -116,7 +116,7 @@ Friend Class DefineGroupODBC
             For AModule1.I = 1 To CmbList.Items.Count
                 ' check each combo item
                 If (((GroupType = "C") And (AModule1.GroupDefinitionCustomer <> "")) And (CmbList.Items.Item(AModule1.I - 1) = AModule1.GroupDefinitionCustomer)) Then CmbCount = AModule1.I
-                If (GroupType = "S") Then CmbCount = AModule1.I
+                If (((GroupType = "S") And (AModule1.GroupDefinitionSupplier <> "")) And (CmbList.Items.Item(AModule1.I - 1) = AModule1.GroupDefinitionSupplier)) Then CmbCount = AModule1.I
                 If (((GroupType = "I") And (AModule1.GroupDefinitionItem <> "")) And (CmbList.Items.Item(AModule1.I - 1) = AModule1.GroupDefinitionItem)) Then CmbCount = AModule1.I
             Next AModule1.I
 
