@@ -259,9 +259,9 @@ Friend Class EventsAllocation
                 CardSub = BinarySearch(CrdCardStrUID, sCardUID, TotCardSub)
                 If CardSub > 0 Then
                     sX = CrdName(CardSub)
-                    ' Header and sequence lines are produced only for a group that still has at
-                    ' least one member row here, so a group with no surviving members gets no
-                    ' lines in the rewritten file.
+                    ' Header and sequence lines are produced here for a group that still has at
+                    ' least one member row; groups with no surviving members get theirs after
+                    ' this loop.
                     If AryWrittenSub(EventSub) = 0 Then
                         'Write the Event name on the in-memory file (Note the Group note is not stored)
                         AddSortSub(TotSortSub, MaxSortSub, SortArray)
@@ -294,6 +294,22 @@ Friend Class EventsAllocation
                 End If ' End of "If Cardsub"
             End If ' End of "If the member has not been zapped from this group"
         Next MBSub
+        For EventSub = 1 To TotEventSub
+            If AryWrittenSub(EventSub) = 0 Then
+                sEventName = EventName(EventSub)
+                AddSortSub(TotSortSub, MaxSortSub, SortArray)
+                SortArray(TotSortSub) = Space(SortLen)
+                Mid(SortArray(TotSortSub), 1, 40) = sEventName
+                Mid(SortArray(TotSortSub), 41, 2) = "AH"
+                Mid(SortArray(TotSortSub), 43, 8) = EventSub
+                AddSortSub(TotSortSub, MaxSortSub, SortArray)
+                SortArray(TotSortSub) = Space(SortLen)
+                Mid(SortArray(TotSortSub), 1, 40) = sEventName
+                Mid(SortArray(TotSortSub), 41, 2) = "BS"
+                Mid(SortArray(TotSortSub), 43, 8) = EventSub
+                AryWrittenSub(EventSub) = True
+            End If
+        Next EventSub
         ' If QSort compares plain text, members inside a group follow their MBSub text rather than
         ' their names, so "10" comes before "9".
         QSort(SortArray, 1, TotSortSub, sSortOrder)

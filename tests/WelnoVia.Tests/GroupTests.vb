@@ -166,6 +166,20 @@ Public Class GroupTests
     End Sub
 
     <Fact>
+    Public Sub RemovingAGroupsLastMemberKeepsTheGroup()
+        Dim data = StartWithGroups()
+        Fresh.Menu("MnuEventAlloc", Ui.OnForm("EventsAllocation", Sub(f)
+                                                                      Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Patel, Priya")
+                                                                      Tick(Ui.Find(Of CheckedListBox)(f, "List2"), "Working Bee")
+                                                                      Ui.Press(f, "CmdLeft")
+                                                                      Ui.Press(f, "Exit_Renamed")
+                                                                  End Sub))
+        Assert.Empty(Lines(data, "Working Bee", "M"))
+        Assert.Equal("Garden", Lines(data, "Working Bee", "H").Single().Split(vbTab(0))(4))
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
     Public Sub PrintSequenceIsSavedWithoutLosingTheGroupsDetails()
         Dim data = StartWithGroups()
         Fresh.Menu("MnuEventSeq", Ui.OnForm("EventsPrintSeq", Sub(f)
