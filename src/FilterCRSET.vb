@@ -86,18 +86,23 @@ Friend Class FilterCRSET
 		
 		' CShort throws on blank or non-numeric text, unlike Val above, which gives 0 for both. So
 		' each of these twelve boxes must hold a number.
-		MT1VMths12 = CShort(Mt1VoteMths12.Text)
-		MT1SMths12 = CShort(Mt1StandMths12.Text)
-		MT1VMths24 = CShort(Mt1VoteMths24.Text)
-		MT1SMths24 = CShort(Mt1StandMths24.Text)
-		MT2VMths12 = CShort(Mt2VoteMths12.Text)
-		MT2SMths12 = CShort(Mt2StandMths12.Text)
-		MT2VMths24 = CShort(Mt2VoteMths24.Text)
-		MT2SMths24 = CShort(Mt2StandMths24.Text)
-		MT3VMths12 = CShort(Mt3VoteMths12.Text)
-		MT3SMths12 = CShort(Mt3StandMths12.Text)
-		MT3VMths24 = CShort(Mt3VoteMths24.Text)
-		MT3SMths24 = CShort(Mt3StandMths24.Text)
+		Try
+			MT1VMths12 = CShort(Mt1VoteMths12.Text)
+			MT1SMths12 = CShort(Mt1StandMths12.Text)
+			MT1VMths24 = CShort(Mt1VoteMths24.Text)
+			MT1SMths24 = CShort(Mt1StandMths24.Text)
+			MT2VMths12 = CShort(Mt2VoteMths12.Text)
+			MT2SMths12 = CShort(Mt2StandMths12.Text)
+			MT2VMths24 = CShort(Mt2VoteMths24.Text)
+			MT2SMths24 = CShort(Mt2StandMths24.Text)
+			MT3VMths12 = CShort(Mt3VoteMths12.Text)
+			MT3SMths12 = CShort(Mt3StandMths12.Text)
+			MT3VMths24 = CShort(Mt3VoteMths24.Text)
+			MT3SMths24 = CShort(Mt3StandMths24.Text)
+		Catch ex As System.InvalidCastException
+			N = MsgBox("Please enter a number in each meeting month box", MsgBoxStyle.OkOnly, "Invalid Number")
+			Exit Sub
+		End Try
 		
 		MaxMeetings = CInt(Val(TxtMax.Text))
 		' The limit must be 1 to 20. If this check fails, the flags and values set above stay
