@@ -42,7 +42,7 @@ Partial Friend Class FilterDateQ
         If Opt1.Checked = True Then
             aSort = CmbList1.SelectedIndex
             ' With no entry picked, the chosen list is used for grouping instead of filtering.
-            If aSort < 0 Then
+            If aSort <= 0 Then
                 aSort = 0
                 OptSortGroup1.Checked = True
             Else
@@ -54,7 +54,7 @@ Partial Friend Class FilterDateQ
             End If
         ElseIf Opt2.Checked = True Then
             aSort = CmbList2.SelectedIndex
-            If aSort < 0 Then
+            If aSort <= 0 Then
                 aSort = 0
                 OptSortGroup2.Checked = True
             Else
@@ -66,7 +66,7 @@ Partial Friend Class FilterDateQ
             End If
         ElseIf Opt3.Checked = True Then
             aSort = CmbList3.SelectedIndex
-            If aSort < 0 Then
+            If aSort <= 0 Then
                 aSort = 0
                 OptSortGroup3.Checked = True
             Else
@@ -349,6 +349,7 @@ Partial Friend Class FilterDateQ
         End If
         ' AnyYearOkay is set only for this check and cleared after it.
         AnyYearOkay = True
+        BadDate = False
         If WinDateFormat = "DMY" Then FixdateNZ(sX, BadDate)
         If Not BadDate Then
             If Not CheckDate(sX) Then BadDate = True
