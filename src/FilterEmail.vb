@@ -157,7 +157,7 @@ Public Class FilterEmail
                 ReqdListNo(2) = DefinedCustBox2Nbr
                 ReqdListID(2) = CustomListID(J)
                 ReqdListSettingName(2) = sItem.Text
-                ReqdListName(2) = CustomerCustomList1Name
+                ReqdListName(2) = CustomerCustomList2Name
                 NbrSelected = NbrSelected + 1  'A member for at least 1 list is selected.
                 ReqdCategoryName = CmbList2.SelectedItem.ToString
             End If
@@ -173,7 +173,7 @@ Public Class FilterEmail
                 ReqdListNo(3) = DefinedCustBox3Nbr
                 ReqdListID(3) = CustomListID(J)
                 ReqdListSettingName(3) = sItem.Text
-                ReqdListName(3) = CustomerCustomList1Name
+                ReqdListName(3) = CustomerCustomList3Name
                 NbrSelected = NbrSelected + 1  'A member for at least 1 list is selected.
                 ReqdCategoryName = CmbList3.SelectedItem.ToString
             End If
