@@ -71,7 +71,7 @@ Partial Friend Class FilterEvents
                 Exit Sub
             End If
         End If
-        If ListCol2 = ListCol3 Then
+        If ListCol2 = ListCol3 Or ListCol1 = ListCol3 Then
             If ListCol3 <> 0 Then
                 sTxt = "Custom List columns can not be the same selection" & vbNewLine
                 sTxt += "Please change your selection and try again"
