@@ -522,8 +522,9 @@ Friend Class FilterINV
             LstMembers.SetItemChecked(I, False)
             AryTBMemberTypeSelected(I) = False
         Next
-        For I = 1 To LstMembers.Items.Count
-            AryTBMemberTypeSelected(I) = False
+        For I = 0 To LstMembers.Items.Count - 1
+            sItem = LstMembers.Items.Item(I)
+            AryTBMemberTypeSelected(sItem.ItemID) = False
         Next
 		
 	End Sub
@@ -700,6 +701,7 @@ Friend Class FilterINV
             OptItem.Checked = True
             OptStatus.Enabled = True
             OptMBList.Enabled = False
+            OptSelectIdentifiers.Checked = False
             GroupBoxIdents.Enabled = False  'no need to select by identifiers
             FrameTicks.Enabled = False
             CmbList1.Enabled = False
@@ -781,6 +783,7 @@ Friend Class FilterINV
         CmbList1.Enabled = True
         CmbList2.Enabled = True
         CmbList3.Enabled = True
+        If OptSelectLists.Checked Then OptSelectIdentifiers.Checked = False
         LblAssoc.Text = "(All Members with the Custom List settings will be invoiced)"
 	End Sub
 	
