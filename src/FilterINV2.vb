@@ -28,6 +28,11 @@ Friend Class FilterINV2
                 Else
                     ' This needs at least one entry in the list. With nothing selected, the first
                     ' entry in sorted order is used.
+                    If CmbCat.Items.Count = 0 Then
+                        sX = "There are no categories to select" & vbNewLine
+                        iMsgR = MsgBox(sX, MsgBoxStyle.OkOnly, "Category")
+                        Return
+                    End If
                     sItem = CType(CmbCat.Items.Item(0), DataTransfer.CLstItem)
                     N = sItem.ItemID
                 End If
@@ -44,6 +49,11 @@ Friend Class FilterINV2
                 sItem = CType(CmbJob.Items.Item(CmbJob.SelectedIndex), DataTransfer.CLstItem)
                 N = sItem.ItemID
             Else
+                If CmbJob.Items.Count = 0 Then
+                    sX = "There are no jobs to select" & vbNewLine
+                    iMsgR = MsgBox(sX, MsgBoxStyle.OkOnly, "Job")
+                    Return
+                End If
                 sItem = CType(CmbJob.Items.Item(0), DataTransfer.CLstItem)
                 N = sItem.ItemID
             End If
