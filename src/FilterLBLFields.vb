@@ -11,42 +11,42 @@ Public Class FilterLBLFields
         Else
             ChkName.Checked = False
         End If
-        If ChkAddress.Checked = True Then
+        If LblPrintAddress <> 0 Then
             ChkAddress.Checked = True
         Else
             ChkAddress.Checked = False
         End If
-        If ChkCardID.Checked = True Then
+        If LblPrintCardID <> 0 Then
             ChkCardID.Checked = True
         Else
             ChkCardID.Checked = False
         End If
-        If ChkList1.Checked = True Then
+        If LblPrintList1 <> 0 Then
             ChkList1.Checked = True
         Else
             ChkList1.Checked = False
         End If
-        If ChkList2.Checked = True Then
+        If LblPrintList2 <> 0 Then
             ChkList2.Checked = True
         Else
             ChkList2.Checked = False
         End If
-        If ChkList3.Checked = True Then
+        If LblPrintList3 <> 0 Then
             ChkList3.Checked = True
         Else
             ChkList3.Checked = False
         End If
-        If ChkField1.Checked = True Then
+        If LblPrintField1 <> 0 Then
             ChkField1.Checked = True
         Else
             ChkField1.Checked = False
         End If
-        If ChkField2.Checked = True Then
+        If LblPrintField2 <> 0 Then
             ChkField2.Checked = True
         Else
             ChkField2.Checked = False
         End If
-        If ChkField3.Checked = True Then
+        If LblPrintField3 <> 0 Then
             ChkField3.Checked = True
         Else
             ChkField3.Checked = False
