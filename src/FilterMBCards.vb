@@ -171,7 +171,8 @@ Public Class FilterMBCards
             Exit Sub
         End If
         ' Only members shown in List1 are written. Members filtered out keep the 0 set by the
-        ' ReDim when the form loaded.
+        ' ReDim just below.
+        ReDim AryTBItemSelected(TotCardSub)
         For I = 0 To List1.Items.Count - 1
             sItem = List1.Items(I)
             ' ItemID is the CardSub index. CShort limits it to 32767, so TotCardSub must stay
