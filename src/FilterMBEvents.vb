@@ -45,7 +45,7 @@ Friend Class FilterMBEvents
                 ReqdCategoryID = CustomListID(J)
                 ReqdCategoryName = CmbList1.SelectedItem.ToString
             End If
-            SelectedListName = CustomListName(1)
+            SelectedListName = sList1Hdg
         End If
         If Opt2.Checked And (RptNo <> "RPTAPP" Or MemberBoxNbr <> 2) Then
             Indx = CmbList2.SelectedIndex
@@ -59,7 +59,7 @@ Friend Class FilterMBEvents
                 ReqdCategoryID = CustomListID(J)
                 ReqdCategoryName = CmbList2.SelectedItem.ToString
             End If
-            SelectedListName = CustomListName(2)
+            SelectedListName = sList2Hdg
         End If
         If Opt3.Checked And (RptNo <> "RPTAPP" Or MemberBoxNbr <> 3) Then
             Indx = CmbList3.SelectedIndex
@@ -73,7 +73,7 @@ Friend Class FilterMBEvents
                 ReqdCategoryID = CustomListID(J)
                 ReqdCategoryName = CmbList3.SelectedItem.ToString
             End If
-            SelectedListName = CustomListName(3)
+            SelectedListName = sList3Hdg
         End If
         If OptNone.Checked Then
             ReqdCategoryNo = 0
