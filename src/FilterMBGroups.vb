@@ -155,7 +155,7 @@ Friend Class FilterMBGroups
 				ReqdCategoryID = CustomListID(J)
 				ReqdCategoryName = CmbList1.SelectedItem.ToString
 			End If
-			SelectedListName = CustomListName(1)
+			SelectedListName = sList1Hdg
 		End If
 		If Opt2.Checked And (RptNo <> "RPTAPP" Or MemberBoxNbr <> 2) Then
 			CatID = CmbList2.SelectedIndex
@@ -168,7 +168,7 @@ Friend Class FilterMBGroups
 				ReqdCategoryID = CustomListID(J)
 				ReqdCategoryName = CmbList2.SelectedItem.ToString
 			End If
-			SelectedListName = CustomListName(2)
+			SelectedListName = sList2Hdg
 		End If
 		If Opt3.Checked And (RptNo <> "RPTAPP" Or MemberBoxNbr <> 3) Then
 			CatID = CmbList3.SelectedIndex
@@ -181,7 +181,7 @@ Friend Class FilterMBGroups
 				ReqdCategoryID = CustomListID(J)
 				ReqdCategoryName = CmbList3.SelectedItem.ToString
 			End If
-			SelectedListName = CustomListName(3)
+			SelectedListName = sList3Hdg
 		End If
 		
 		' This runs after the three list checks, so it overrides anything they set.
