@@ -27,9 +27,9 @@ Public Class FilterMBNotes
                 End If
             Next
             If K = 0 Then
-                TotalTypes = TotalTypes + 1
                 ' Only the first 100 distinct types are stored and listed.
-                If TotalTypes <= 100 Then
+                If TotalTypes < 100 Then
+                    TotalTypes = TotalTypes + 1
                     NoteType(TotalTypes) = sX
                     CmbType.Items.Add(New DataTransfer.cLstItem(sX, TotalTypes))
                 End If
