@@ -53,6 +53,9 @@ Friend Class FilterMCH
 				N = sItem.ItemID
                 AryTBItemSelected(N) = -1
                 iNbr = iNbr + 1
+			Else
+				sItem = MemberList.Items.Item(I)
+				AryTBItemSelected(sItem.ItemID) = 0
 			End If
 		Next 
 
@@ -112,6 +115,15 @@ Friend Class FilterMCH
         Else
             ItemSel.Text = N & " selected"
         End If
+    End Sub
+
+    Private Sub Lists_ItemCheck(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.ItemCheckEventArgs) Handles ItemList.ItemCheck, MemberList.ItemCheck
+        ' The tick has not changed yet, so the count is adjusted by the coming change.
+        Dim TickedList As CheckedListBox = CType(eventSender, CheckedListBox)
+        Dim iCount As Integer = TickedList.CheckedItems.Count
+        If eventArgs.CurrentValue = System.Windows.Forms.CheckState.Unchecked AndAlso eventArgs.NewValue <> System.Windows.Forms.CheckState.Unchecked Then iCount = iCount + 1
+        If eventArgs.CurrentValue <> System.Windows.Forms.CheckState.Unchecked AndAlso eventArgs.NewValue = System.Windows.Forms.CheckState.Unchecked Then iCount = iCount - 1
+        If TickedList Is ItemList Then ItemSel.Text = iCount & " selected" Else LblSel.Text = iCount & " selected"
     End Sub
 
     Private Sub MemberList_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MemberList.SelectedIndexChanged
