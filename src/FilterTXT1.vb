@@ -92,13 +92,18 @@ Public Class FilterTXT1
     Private Sub Exit_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Exit_Renamed.Click
         sFileTitle = CmbTxtFile.Text
         SelectedFileNbr = 0
-        ' With duplicate titles the first match wins. With no match, SelectedFileNbr stays 0.
-        For N = 1 To TotTextFiles
-            If TxtFileName(N) = sFileTitle Then
-                SelectedFileNbr = CShort(N)
-                Exit For
-            End If
-        Next
+        ' The selected entry gives its own format number. Otherwise the first title match wins,
+        ' and with no match SelectedFileNbr stays 0.
+        If CmbTxtFile.SelectedIndex >= 0 AndAlso CmbTxtFile.SelectedItem.ToString = sFileTitle Then
+            SelectedFileNbr = CShort(CType(CmbTxtFile.SelectedItem, CLstItem).ItemID)
+        Else
+            For N = 1 To TotTextFiles
+                If TxtFileName(N) = sFileTitle Then
+                    SelectedFileNbr = CShort(N)
+                    Exit For
+                End If
+            Next
+        End If
         SelectedDelimiter = TxtFileDlmtr(SelectedFileNbr)
         ExitOkay = True
         Me.Close()
