@@ -208,18 +208,24 @@ Friend Partial Class FilterTXT2
 		' A box with no matching entries is disabled together with its checkbox.
 		If NbrLst1 > 0 Then
 			CmbList1.Text = CmbList1.Items(0).ToString
+			CmbList1.Enabled = ChkMembers.Checked
+			Chk1.Enabled = ChkMembers.Checked
 		Else
 			CmbList1.Enabled = False
 			Chk1.Enabled = False
 		End If
 		If NbrLst2 > 0 Then
 			CmbList2.Text = CmbList2.Items(0).ToString
+			CmbList2.Enabled = ChkMembers.Checked
+			Chk2.Enabled = ChkMembers.Checked
 		Else
 			CmbList2.Enabled = False
 			Chk2.Enabled = False
 		End If
 		If NbrLst3 > 0 Then
 			CmbList3.Text = CmbList3.Items(0).ToString
+			CmbList3.Enabled = ChkMembers.Checked
+			Chk3.Enabled = ChkMembers.Checked
 		Else
 			CmbList3.Enabled = False
 			Chk3.Enabled = False
@@ -261,12 +267,12 @@ Friend Partial Class FilterTXT2
 		If ChkMembers.Checked Then
 			IdentFrame.Enabled = True
 			CustListFrame.Enabled = True
-			Chk1.Enabled = True
-			Chk2.Enabled = True
-			Chk3.Enabled = True
-			CmbList1.Enabled = True
-			CmbList2.Enabled = True
-			CmbList3.Enabled = True
+			Chk1.Enabled = NbrLst1 > 0
+			Chk2.Enabled = NbrLst2 > 0
+			Chk3.Enabled = NbrLst3 > 0
+			CmbList1.Enabled = NbrLst1 > 0
+			CmbList2.Enabled = NbrLst2 > 0
+			CmbList3.Enabled = NbrLst3 > 0
 			GroupFrame.Enabled = False
             LstGroups.Enabled = False
             ChkGroups.Checked = False
@@ -297,12 +303,12 @@ Friend Partial Class FilterTXT2
 		Else
 			IdentFrame.Enabled = True
 			CustListFrame.Enabled = True
-			Chk1.Enabled = True
-			Chk2.Enabled = True
-			Chk3.Enabled = True
-			CmbList1.Enabled = True
-			CmbList2.Enabled = True
-			CmbList3.Enabled = True
+			Chk1.Enabled = NbrLst1 > 0
+			Chk2.Enabled = NbrLst2 > 0
+			Chk3.Enabled = NbrLst3 > 0
+			CmbList1.Enabled = NbrLst1 > 0
+			CmbList2.Enabled = NbrLst2 > 0
+			CmbList3.Enabled = NbrLst3 > 0
 			ChkMembers.Checked = True
 		End If
 	End Sub
