@@ -13,6 +13,7 @@ Friend Class FilterTextFile
         ' Asks again until the name matches no existing layout. The comparison is exact.
         Do
             sFileTitle = InputBox("Please enter a name for the new text file", "Text file name", "")
+            If sFileTitle = "" Then Exit Sub
             Okay = True
             For N = 1 To TotTextFiles
                 If sFileTitle = TxtFileName(N) Then
@@ -147,7 +148,7 @@ Friend Class FilterTextFile
         End If
         ACDMode = "D"
         WriteTextFile(ACDMode, CrtFileNbr)
-        sX = "The file format " & sFileTitle & " has been deleted " & sTxt & vbNewLine
+        sX = "The file format " & sFileTitle & " has been deleted " & vbNewLine
         N = MsgBox(sX, MsgBoxStyle.OkOnly, "File Deleted")
         LoadTextFiles()
     End Sub
@@ -304,9 +305,9 @@ Friend Class FilterTextFile
             If ACDMode = "D" And N = CrtFileNbr Then Continue For
             For I = 1 To TotFldNbr
                 sField = TxtFieldName(I, N)
-                ' A layout's fields end at its first empty field name, so later fields of that
-                ' layout are not written.
-                If sField = "" Then Exit For
+                ' A layout's fields end at its first field with no Y or N flag. Fields with empty
+                ' names are still written so that field positions are kept.
+                If TxtFieldChosen(I, N) = "" Then Exit For
                 sX = TxtFieldChosen(I, N)
                 PrintLine(9, sTitle & "~" & sDelimiter & "~" & FldName(I) & "~" & sX)
             Next 
