@@ -76,7 +76,8 @@ Friend Class FilterTickBoxes
             'make sure at least one field is 'selected'
             '============================================
             If NbrSelected = 0 Then
-                ' The form stays open, and ExitOkay stays True until Cancel is pressed.
+                ' The form stays open, and ExitOkay stays False until OK succeeds.
+                ExitOkay = False
                 iMsgR = MsgBox("Please select an entry or Cancel", MsgBoxStyle.Information)
             Else
                 NewPageFlag = 0
