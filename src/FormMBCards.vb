@@ -57,6 +57,7 @@ Public Class FormMBCards
         ' Pasting restarts at cell A1 each time the form loads.
         NextExcelColumn = 1
         NextExcelRow = 1
+        Dim SaveFailed As Boolean = False
 
 
         If CardTestFlag Then
@@ -94,7 +95,8 @@ Public Class FormMBCards
                     MessageBox.Show("Cards are successfully Saved")
 
                 Catch ex As Exception
-
+                    SaveFailed = True
+                    MessageBox.Show(ex.Message)
                 End Try
 
             End If
@@ -200,7 +202,11 @@ Public Class FormMBCards
                     End If
                     Generate.QRCodeBackgroundColor = Color.White
                     Try
-                        PictureBox2.Image = New Bitmap(Generate.Encode(TxtInput.Text))
+                        Dim OldImage As Image = PictureBox2.Image
+                        Using QRBitmap As Bitmap = Generate.Encode(TxtInput.Text)
+                            PictureBox2.Image = New Bitmap(QRBitmap)
+                        End Using
+                        If OldImage IsNot Nothing Then OldImage.Dispose()
                         PictureBox2.SizeMode = PictureBoxSizeMode.StretchImage
                     Catch ex As Exception
                         PictureBox2.Image = Nothing
@@ -223,6 +229,7 @@ Public Class FormMBCards
                             CardBitmap.Dispose()
                         End Using
                     Catch ex As Exception
+                        SaveFailed = True
                     End Try
                 End If
 
@@ -251,6 +258,7 @@ Public Class FormMBCards
                         SomethingPrinted = True
 
                     Catch ex As Exception
+                        MessageBox.Show("Card could not be printed for " & sCrtName & ": " & ex.Message)
                     End Try
                 End If
 
@@ -258,7 +266,13 @@ Public Class FormMBCards
             Next CardSub
         End If
 
-        If CardsSavetoFile Then MessageBox.Show("Cards are successfully saved in the folder " & OutputFilePath)
+        If CardsSavetoFile Then
+            If SaveFailed Then
+                MessageBox.Show("Some cards could not be saved in the folder " & OutputFilePath)
+            Else
+                MessageBox.Show("Cards are successfully saved in the folder " & OutputFilePath)
+            End If
+        End If
 
         ' Outside test mode the form closes itself once every selected card is done. Test mode
         ' stays open so the sample card can be previewed.
@@ -296,11 +310,11 @@ Public Class FormMBCards
 
             Using bmp As New Bitmap(Me.Card.Width, Me.Card.Height)
                 Card.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-                bmp.Save("E:\MemberCard-1.jpeg", ImageFormat.Bmp)
+                bmp.Save(OutputFilePath & "MemberCard-1.jpeg", ImageFormat.Jpeg)
             End Using
             MessageBox.Show("Successfully Saved")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -314,11 +328,12 @@ Public Class FormMBCards
         g = Card.CreateGraphics()
 
         StartXY.X = Card.Location.X + 20
-        StartXY.Y = Card.Location.X + 20
+        StartXY.Y = Card.Location.Y + 20
         EndXY.X = Card.Location.X + 100
         EndXY.Y = Card.Location.Y + 50
         g.DrawLine(RectangleCard, StartXY, EndXY)
         RectangleCard.Dispose()
+        g.Dispose()
 
     End Sub
 
