@@ -14,9 +14,9 @@ Friend Class GroupTypes
         ' TotGroups is recounted from the H records written, not kept from ReadGroups.
         TotGroups = 0
         If GroupsFileName <> "" Then
+            FileOpen(1, SystemFilePath & "\" & "MBGroups1.Txt", OpenMode.Output)
             If FileExist(SystemFilePath & "\" & GroupsFileName, GotError) Then
                 FileOpen(2, SystemFilePath & "\" & GroupsFileName, OpenMode.Input)
-                FileOpen(1, SystemFilePath & "\" & "MBGroups1.Txt", OpenMode.Output)
                 NbrFormatItems = 3
                 Do Until EOF(2)
                     sTxt = LineInput(2)
@@ -33,16 +33,15 @@ Friend Class GroupTypes
                 ' place afterwards.
                 FileClose(2)
                 Kill(SystemFilePath & "\" & GroupsFileName)
-                ' Only entries 1 to TotGroupTypeSub are written, so entry 0 is never saved. Each
-                ' row has four tab-separated fields, e.g. "GroupType", "T", 5, "Youth".
-                For i = 1 To TotGroupTypeSub
-                    Call PrintLine(1, "GroupType" & vbTab & "T" & vbTab & GroupTypeID(i) & vbTab & GroupTypeName(i))
-                Next i
             End If
-
+            ' Only entries 1 to TotGroupTypeSub are written, so entry 0 is never saved. Each
+            ' row has four tab-separated fields, e.g. "GroupType", "T", 5, "Youth".
+            For i = 1 To TotGroupTypeSub
+                Call PrintLine(1, "GroupType" & vbTab & "T" & vbTab & GroupTypeID(i) & vbTab & GroupTypeName(i))
+            Next i
+            FileClose(1)
+            Rename(SystemFilePath & "\" & "MBGroups1.Txt", SystemFilePath & "\" & GroupsFileName)
         End If
-        FileClose(1)
-        Rename(SystemFilePath & "\" & "MBGroups1.Txt", SystemFilePath & "\" & GroupsFileName)
 		ExitOkay = True
 		Me.Close()
 	End Sub
@@ -132,8 +131,8 @@ Friend Class GroupTypes
         Next
         ' repopulate the combobox after changing the selected group name 
         CmbTypes.Items.Clear()
-        For I = 1 To TotGroupTypeSub
-            CmbTypes.Items.Add(GroupTypeName(I))
+        For I = 0 To TotGroupTypeSub
+            Call CmbTypes.Items.Add(New DataTransfer.CLstItem(GroupTypeName(I), I))
         Next
 
         If TotGroupTypeSub > 0 Then
@@ -183,9 +182,9 @@ Friend Class GroupTypes
             End If
         Next
         TotGroupTypeSub = N
-        ReDim GroupTypeID(MaxGroupTypeSub)
-        ReDim GroupTypeName(MaxGroupTypeSub)
-        ReDim GroupTypeUsed(MaxGroupTypeSub)
+        ReDim Preserve GroupTypeID(MaxGroupTypeSub)
+        ReDim Preserve GroupTypeName(MaxGroupTypeSub)
+        ReDim Preserve GroupTypeUsed(MaxGroupTypeSub)
         For I = 1 To TotGroupTypeSub
             GroupTypeID(I) = TGroupTypeID(I)
             GroupTypeName(I) = TGroupTypeName(I)
@@ -194,8 +193,8 @@ Friend Class GroupTypes
 
         ' repopulate the combobox after deleting the selected group name 
         CmbTypes.Items.Clear()
-        For I = 1 To TotGroupTypeSub
-            CmbTypes.Items.Add(GroupTypeName(I))
+        For I = 0 To TotGroupTypeSub
+            Call CmbTypes.Items.Add(New DataTransfer.CLstItem(GroupTypeName(I), I))
         Next
 
         If TotGroupTypeSub > 0 Then
