@@ -29,9 +29,10 @@ Friend Class IdentifierGroups
 	Private Sub IdentifierGroups_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 		' When no data file is connected, Load stops here and the form still opens with empty
-		' boxes. OK would then store those blanks.
+		' boxes. OK is disabled so those blanks are not stored.
 		If APIFileUID = "" Then
 			N = MsgBox("Please connect to a data file using Setup / MYOB Data Source",MsgBoxStyle.OkOnly)
+			CmdOkay.Enabled = False
 			Exit Sub
 		End If
 
