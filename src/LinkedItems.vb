@@ -100,12 +100,12 @@ Friend Class LinkedItems
             Next I
         End If
 
-        ' These test the names as they stood before this click, because the text boxes are copied
-        ' into them only further down. Field 3 wins over 1 and 2, and with no match HandicapFldNbr
+        ' These test the names as typed in the text boxes for this click. Field 3 wins over 1 and
+        ' 2, and with no match HandicapFldNbr
         ' keeps its old value.
-        If UCase(DefinedCustFld1Name) = "HANDICAP" Then HandicapFldNbr = 1
-        If UCase(DefinedCustFld2Name) = "HANDICAP" Then HandicapFldNbr = 2
-        If UCase(DefinedCustFld3Name) = "HANDICAP" Then HandicapFldNbr = 3
+        If UCase(TxtDefinedFld1.Text) = "HANDICAP" Then HandicapFldNbr = 1
+        If UCase(TxtDefinedFld2.Text) = "HANDICAP" Then HandicapFldNbr = 2
+        If UCase(TxtDefinedFld3.Text) = "HANDICAP" Then HandicapFldNbr = 3
         DefinedCustBox1Name = "Member Type"
         DefinedCustBox2Name = TxtDefinedList2.Text
         DefinedCustBox3Name = TxtDefinedList3.Text
@@ -229,6 +229,15 @@ Friend Class LinkedItems
             Exit Sub
         End If
 
+        If CmbDefItemFld1.SelectedIndex >= 0 Then
+            DefinedItemFld1Nbr = CmbDefItemFld1.SelectedIndex + 1
+        End If
+        If CmbDefItemFld2.SelectedIndex >= 0 Then
+            DefinedItemFld2Nbr = CmbDefItemFld2.SelectedIndex + 1
+        End If
+        If CmbDefItemFld3.SelectedIndex >= 0 Then
+            DefinedItemFld3Nbr = CmbDefItemFld3.SelectedIndex + 1
+        End If
         DefinedItemFld1Name = TxtDefItemFld1.Text
         DefinedItemFld2Name = TxtDefItemFld2.Text
         DefinedItemFld3Name = TxtDefItemFld3.Text
@@ -295,11 +304,11 @@ Friend Class LinkedItems
         Else
             TxtDefinedList3.Text = CustomList3Name
         End If
-        ' The field name boxes end up showing the CustomCustField names, not the DefinedCustFld
-        ' names that SetupLists put there.
-        TxtDefinedFld1.Text = CustomCustField1Name
-        TxtDefinedFld2.Text = CustomCustField2Name
-        TxtDefinedFld3.Text = CustomCustField3Name
+        ' The field name boxes keep the saved DefinedCustFld names, and show the CustomCustField
+        ' names only when no name is saved.
+        TxtDefinedFld1.Text = If(DefinedCustFld1Name <> "", DefinedCustFld1Name, CustomCustField1Name)
+        TxtDefinedFld2.Text = If(DefinedCustFld2Name <> "", DefinedCustFld2Name, CustomCustField2Name)
+        TxtDefinedFld3.Text = If(DefinedCustFld3Name <> "", DefinedCustFld3Name, CustomCustField3Name)
         HelpContextID = 1400
     End Sub
     ''' <summary>
