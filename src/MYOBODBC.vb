@@ -124,7 +124,10 @@ Module MYOBODBC
                     Exit For
                 End If
             Next
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(SelreliaExceptionInterpreter.InterpretMYOBException(ex), "Error")
+            Okay = False
+            Exit Sub
         End Try
         RecCount = RecCount + 1
         If NewDataSource Then
@@ -188,7 +191,7 @@ Module MYOBODBC
         End If
 
         If UserCountry = "NZ" Then GSTName = "GST"
-        If UserCountry = "AUS" Then GSTName = "GST"
+        If UserCountry = "AU" Then GSTName = "GST"
         If UserCountry = "HK" Then GSTName = "TAX"
         If UserCountry = "MY" Then GSTName = "TAX"
         If UserCountry = "SG" Then GSTName = "GST"
@@ -222,7 +225,7 @@ Module MYOBODBC
                 If InStr(sX, "SalesAccountDiscounts") > 0 Then CompanyInfo.LinkedReceivablesDiscountsAcCode = LinkedAccount.Account.DisplayID
                 If InStr(sX, "SalesAccountFreight") > 0 Then CompanyInfo.LinkedReceivablesFreightAcCode = LinkedAccount.Account.DisplayID
                 If InStr(sX, "SupplierDeposits") > 0 Then CompanyInfo.LinkedPayablesDepositsAcCode = LinkedAccount.Account.DisplayID
-                If InStr(sX, "Discounts") > 0 Then CompanyInfo.LinkedPayablesDiscountsAcCode = LinkedAccount.Account.DisplayID
+                If InStr(sX, "Discounts") > 0 And InStr(sX, "SalesAccountDiscounts") = 0 Then CompanyInfo.LinkedPayablesDiscountsAcCode = LinkedAccount.Account.DisplayID
                 If InStr(sX, "Current") > 0 Then CompanyInfo.LinkedCurrentEarningsAcCode = LinkedAccount.Account.DisplayID
                 If InStr(sX, "Retained") > 0 Then CompanyInfo.LinkedRetainedEarningsAcCode = LinkedAccount.Account.DisplayID
             Catch ex As Exception
