@@ -83,10 +83,10 @@ Partial Friend Class MainF
         sX = "Text files (*.TXT)|*.TXT"
         CdlSave.Filter = ""
         CdlSave.FilterIndex = 1
-        ' The dialog is only used to browse to a folder. Its result is not checked, and the name
-        ' shown here is discarded below.
+        ' The dialog is only used to browse to a folder. If it is cancelled nothing is copied, and
+        ' the name shown here is discarded below.
         CdlSave.FileName = "Please select a folder ... "
-        CdlSave.ShowDialog()
+        If CdlSave.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         ' Only the folder part of the chosen name is used. The loop scans back to the last
         ' backslash (or, under Mono, slash) and keeps everything up to and including it, so any file name left in the box
@@ -126,12 +126,11 @@ Partial Friend Class MainF
                     Exit For
                 End If
             Next I
-            ' With no dot in the name, the timestamp is not added and the backup keeps the source
-            ' file's own name.
+            ' With no dot in the name, the timestamp and ".Txt" are appended to the whole name.
             If J > 0 Then
                 sFX = Microsoft.VisualBasic.Left(sX, J - 1) & sX2 & ".Txt"
             Else
-                sFX = sX
+                sFX = sX & sX2 & ".Txt"
             End If
             If FileExist(SystemFilePath & "\" & sFX, GotError) Then Kill(SystemFilePath & "\" & sFX)
             FileCopy(SystemFilePath & "\" & DataSetFileName, sFile & sFX)
@@ -151,7 +150,7 @@ Partial Friend Class MainF
             If J > 0 Then
                 sFX = Microsoft.VisualBasic.Left(sX, J - 1) & sX2 & ".Txt"
             Else
-                sFX = sX
+                sFX = sX & sX2 & ".Txt"
             End If
             If FileExist(SystemFilePath & "\" & sFX, GotError) Then Kill(SystemFilePath & "\" & sFX)
             FileCopy(SystemFilePath & "\" & DataBaseFileName, sFile & sFX)
@@ -171,7 +170,7 @@ Partial Friend Class MainF
             If J > 0 Then
                 sFX = Microsoft.VisualBasic.Left(sX, J - 1) & sX2 & ".Txt"
             Else
-                sFX = sX
+                sFX = sX & sX2 & ".Txt"
             End If
             If FileExist(SystemFilePath & "\" & sFX, GotError) Then Kill(SystemFilePath & "\" & sFX)
             FileCopy(SystemFilePath & "\" & GroupsFileName, sFile & sFX)
@@ -191,7 +190,7 @@ Partial Friend Class MainF
             If J > 0 Then
                 sFX = Microsoft.VisualBasic.Left(sX, J - 1) & sX2 & ".Txt"
             Else
-                sFX = sX
+                sFX = sX & sX2 & ".Txt"
             End If
             If FileExist(SystemFilePath & "\" & sFX, GotError) Then Kill(SystemFilePath & "\" & sFX)
             FileCopy(SystemFilePath & "\" & RenewalsFileName, sFile & sFX)
@@ -211,7 +210,7 @@ Partial Friend Class MainF
             If J > 0 Then
                 sFX = Microsoft.VisualBasic.Left(sX, J - 1) & sX2 & ".Txt"
             Else
-                sFX = sX
+                sFX = sX & sX2 & ".Txt"
             End If
             If FileExist(SystemFilePath & "\" & sFX, GotError) Then Kill(SystemFilePath & "\" & sFX)
             FileCopy(SystemFilePath & "\" & AssociatesFileName, sFile & sFX)

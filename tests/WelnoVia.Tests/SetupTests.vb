@@ -94,6 +94,9 @@ Public Class SetupTests
         Dim data = Fresh.StartLinked()
         Dim target = Path.Combine(Fresh.Root, "Backups")
         Directory.CreateDirectory(target)
+        ' Cancelled, the dialog copies nothing.
+        Fresh.Menu("MnuBackup")
+        Assert.False(Ui.Said("have been copied to"), String.Join(" | ", Ui.Messages))
         Fresh.Menu("MnuBackup", Fresh.SaveAs(Path.Combine(target, "Please select a folder ... ")))
         Assert.True(Ui.Said("have been copied to"), String.Join(" | ", Ui.Messages))
         Dim copy = Directory.GetFiles(target, "MBDataSet-*-Backup-*.Txt").Single()
