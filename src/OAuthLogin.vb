@@ -45,7 +45,9 @@ Module OAuthLogin
 
         ' Returns Nothing if the window closed before any URL held code=, and "" if code= appeared
         ' without a following "&scope".
-        Return myAuthForm.Code
+        Dim authCode = myAuthForm.Code
+        myAuthForm.Dispose()
+        Return authCode
 
     End Function
 
