@@ -24,7 +24,7 @@ Friend Class PDFfolder
             OpenFileDialog1.InitialDirectory = ""
         End If
 
-        If PDFFile <> "" And IO.File.Exists(PDFFile) Then
+        If PDFFile <> "" And IO.File.Exists(PDFPathFile) Then
             OpenFileDialog1.FileName = PDFPathFile
         Else
             OpenFileDialog1.FileName = ""
@@ -32,14 +32,14 @@ Friend Class PDFfolder
 
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.Filter = "PDF files(*.PDF)|*.PDF"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         If iRslt <> 0 Then
             txtPDFFile.Text = OpenFileDialog1.FileName
         End If
 
-        ' The dialog result is not checked; on Cancel, FileName keeps the value set above, and
-        ' that value is stored.
+        ' On Cancel the sub exits above, so the stored path and the text box keep their
+        ' earlier values.
         PDFPathFile = OpenFileDialog1.FileName
 
         Exit Sub
