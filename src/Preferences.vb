@@ -195,6 +195,10 @@ Friend Class Preferences
 				SystemFileCentralPath = ""
 				SystemFilePath = ProgramDataFolder
 				SystemFileUsePath = "ProgramData"
+				OptProgData.Checked = True
+				LblProgData.Text = ProgramDataFolder
+				LblApp.Text = ""
+				LblCentral.Text = ""
 			End If
 		Else
 			SystemFileCentral = False
