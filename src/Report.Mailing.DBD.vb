@@ -267,7 +267,7 @@ Module ReportDBD
             FilterTickBoxes.LblHeading.Text = "Select Fields"
             FilterTickBoxes.ChkNewPage.Visible = False
 
-            For iSub = 1 To FilterTickBoxes.LstGroup.Items.Count - 1
+            For iSub = 0 To FilterTickBoxes.LstGroup.Items.Count - 1
                 FilterTickBoxes.LstGroup.SetItemChecked(iSub, True)
             Next
 
@@ -346,9 +346,9 @@ Module ReportDBD
 
         For I = 2 To TotSortedFields
             DataCol(I) = NextCol
-            N = Asc(NextCol) - 64
-            N = N + 1
-            NextCol = Chr(64 + N)
+            ' Field I sits in column 4 + I, so the next field's column number is 5 + I.
+            N = 5 + I
+            NextCol = If(N > 26, Chr(64 + (N - 1) \ 26), "") & Chr(65 + (N - 1) Mod 26)
 
         Next
 
