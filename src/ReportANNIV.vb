@@ -236,7 +236,7 @@ NextAnnouncement:
         ' Key layout: characters 1 to 30 hold the sort text and characters 31 to 35 hold the card
         ' number, read back with Right(…, 5).
         SortLen = 35
-        ReDim SortArray(TotCardSub)
+        ReDim SortArray(TotCardSub * 3)
 
         For CardSub = 1 To TotCardSub
             sCrtName = Left(CrdLastName(CardSub), 30)
