@@ -151,6 +151,7 @@ LoopBack:
                         sCrtUID = MemAssocUID(CardSub, I)
                         If sCrtUID = "" Then Exit For
                         CrtSub = BinarySearch(CrdCardStrUID, sCrtUID, TotCardSub)
+                        If CrtSub <= 0 Then Continue For
 
                         sLevel = "2"
                         sPrimaryName = CrdName(CardSub)
@@ -333,7 +334,7 @@ LoopBack:
             End If
 
             ' NeedHdg starts True, so the heading is always written before the first row.
-            If PrintToFile And (NeedHdg Or NewPageFlag) Then
+            If NeedHdg Or NewPageFlag Then
                 Call DoNewPage()
 
             End If
