@@ -94,6 +94,7 @@ ListLoop:
             sX = CrdName(CardSub)
             'read this account
             ChangeListSetting()
+            If ExitOkay = False Then sX = "Update Error" : Exit For
 
 ListLoop2:
 
@@ -127,9 +128,15 @@ ListLoop2:
         Dim crCustomer As Global.MYOB.AccountRight.SDK.Contracts.Version2.Contact.Customer
 
         ' The full record is read first so the update sends every other field back unchanged.
-        crCustomer = CustService.Get(APIDataFile,
-                                    CrdCardGUID(CardSub),
-                                    APICredentials)
+        Try
+            crCustomer = CustService.Get(APIDataFile,
+                                        CrdCardGUID(CardSub),
+                                        APICredentials)
+        Catch ex As Exception
+            ExitOkay = False
+            MsgBox(SelreliaExceptionInterpreter.InterpretMYOBException(ex))
+            Exit Sub
+        End Try
 
         If SelectedList = 1 Then
             ' A new, empty Identifier is used when the list is missing or the target is empty;
