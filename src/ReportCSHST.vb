@@ -249,6 +249,8 @@ Module ReportCSHST
 
             sTxt = "No 'Applicants' found for this Report "
             iMsgR = Microsoft.VisualBasic.MsgBox(sTxt, MsgBoxStyle.OkOnly, "No data for report")
+            Call MainWrapup()
+            Exit Sub
         End If
 
         If RptNo = "RPTADD" Then
@@ -331,7 +333,12 @@ Module ReportCSHST
 
             ' This must run before the report loop, which reads CustTotalSales and CustLastPmtDate
             ' for each row.
+            Okay = True
             Call ReadSalesHistory(CrdCardStrUID, CustTotalSales, TotCardSub)
+            If Okay = False Then
+                Call MainWrapup()
+                Exit Sub
+            End If
 
         End If
 
@@ -545,7 +552,7 @@ Module ReportCSHST
                     If MemberBoxNbr = 3 Then XListID = CrdList3(CardSub)
                     sCustMemberType = ""
                     For I = 1 To TotListSub
-                        If CustomListType(I) = CardType And CustomListID(I) = XListID Then
+                        If CustomListType(I) = CardType And CustomListNbr(I) = MemberBoxNbr And CustomListID(I) = XListID Then
                             sCustMemberType = CustomListText(I) '
                             Exit For
                         End If
@@ -1187,8 +1194,10 @@ ErrorTrap:
 
                 XLWS.Range(XLWS.Cells(XLRow, List1Col), XLWS.Cells(XLRow, Field3Col)).HorizontalAlignment = Excel.Constants.xlLeft
 
-                XLWS.Columns(BalanceCol & ":" & BalanceCol).HorizontalAlignment = Excel.Constants.xlRight
-                XLWS.Columns(LastPmtDateCol & ":AB").HorizontalAlignment = Excel.Constants.xlLeft
+                If CardType = "C" Then
+                    XLWS.Columns(BalanceCol & ":" & BalanceCol).HorizontalAlignment = Excel.Constants.xlRight
+                    XLWS.Columns(LastPmtDateCol & ":AB").HorizontalAlignment = Excel.Constants.xlLeft
+                End If
 
 
                 XLWS.Cells(XLRow, IDCol).Value = "Member ID"
@@ -1213,6 +1222,7 @@ ErrorTrap:
                 XLWS.Cells(XLRow, Field2Col).Value = CustomCustField2Name
                 XLWS.Cells(XLRow, Field3Col).Value = CustomCustField3Name
                 XLWS.Cells(XLRow, EmailCol).Value = "Email Address"
+                sLastCol = EmailCol
 
 
                 If CardType = "C" Then
@@ -1292,6 +1302,7 @@ ErrorTrap:
                 ' An empty page means every invoice has been fetched. This is the only normal way
                 ' out of the loop.
                 If XInvoices.Items.Length = 0 Then
+                    If AllInvoices.Count = 0 Then ReadingDBase.Close()
                     If XInvoices.Items.Count = 0 Then
                         Exit Do
                     End If
