@@ -52,6 +52,7 @@ Module ReportEMAIL
             If My.Computer.FileSystem.FileExists(EmailAttachment) = True Then
             Else
                 N = MsgBox("Your file " & EmailAttachment & " does not exist", , "Email file")
+                MainWrapup()
                 Exit Sub
             End If
 
