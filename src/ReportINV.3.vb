@@ -102,29 +102,31 @@ Partial Module ReportINV
                 ' not cleared here.
                 If sCrtDate = sLastDate Or sLastDate = "" Then
                     sCrtUID = RenItemUID(RenSub)
-                    If sItemUID <> "" Then
+                    If sCrtUID <> "" Then
                         CrtItemSub = BinarySearch(AryItemStrUID,
                                                   sCrtUID,
                                                   TotItemSub)
-                        GetItemDetails(sXItemCode,
-                                       sXItemName,
-                                       CrtItemSub)
-                        ' Quantity 1, marked selected, and the sale's tax basis from the item's price.
-                        ItemInvoiceQty(CrtItemSub) = 1 : AryTBItemSelected(CrtItemSub) = -1 : InvoiceInclusive = AryItemPriceInclusive(CrtItemSub)
-                        ItemsFound += 1
-                        AddToSortArray(TotSortSub,
-                                       MaxSortSub,
-                                       CrtCardRecUID,
-                                       InvoiceCustSub,
-                                       sCrtLineCust,
-                                       CrtItemSub,
-                                       sXItemCode,
-                                       sXItemName,
-                                       XTaxCodeRate,
-                                       XTaxCode)
-                        ' Zeroing the card marks this renewal as used, so no later pass matches it
-                        ' again.
-                        RenCardUID(RenSub) = 0 ' processed - so ignore for another cardid
+                        If CrtItemSub > 0 Then
+                            GetItemDetails(sXItemCode,
+                                           sXItemName,
+                                           CrtItemSub)
+                            ' Quantity 1, marked selected, and the sale's tax basis from the item's price.
+                            ItemInvoiceQty(CrtItemSub) = 1 : AryTBItemSelected(CrtItemSub) = -1 : InvoiceInclusive = AryItemPriceInclusive(CrtItemSub)
+                            ItemsFound += 1
+                            AddToSortArray(TotSortSub,
+                                           MaxSortSub,
+                                           CrtCardRecUID,
+                                           InvoiceCustSub,
+                                           sCrtLineCust,
+                                           CrtItemSub,
+                                           sXItemCode,
+                                           sXItemName,
+                                           XTaxCodeRate,
+                                           XTaxCode)
+                            ' Zeroing the card marks this renewal as used, so no later pass matches it
+                            ' again.
+                            RenCardUID(RenSub) = 0 ' processed - so ignore for another cardid
+                        End If
                     End If
                     sLastDate = sCrtDate
                 End If
@@ -191,6 +193,7 @@ Partial Module ReportINV
             GetItemDetails(sXItemCode,
                            sXItemName,
                            CrtItemSub)
+            Okay = False
             If sItemMemberType <> "" Then
                 If sItemMemberType = sListSetting Then
                     Okay = True
