@@ -152,19 +152,22 @@ Partial Module ReportINV
 
             If NeedHdg Or NewPageFlag Then
                 ReportHeading(ShowPrtDialog, NeedHdg, NewPageFlag, HdgText, HdgTabs, XLWS, MergeCols, NoDateStamp, TotLines, XLRow, PrnCopies, PrtCancelled)
-                XLWS.Range(XLWS.Cells(XLRow, "A"), XLWS.Cells(XLRow, "E")).Borders(Excel.XlBordersIndex.xlEdgeBottom).LineStyle = Excel.XlLineStyle.xlContinuous
-                XLWS.Cells(XLRow, "A").Value = "Customer " & sX2 & "s"
-                XLWS.Cells(XLRow, "C").Value = "Exclusive"
-                XLWS.Cells(XLRow, "D").Value = "GST"
-                XLWS.Cells(XLRow, "E").Value = "Total"
+                If PrintToPrinter Then
+                Else
+                    XLWS.Range(XLWS.Cells(XLRow, "A"), XLWS.Cells(XLRow, "E")).Borders(Excel.XlBordersIndex.xlEdgeBottom).LineStyle = Excel.XlLineStyle.xlContinuous
+                    XLWS.Cells(XLRow, "A").Value = "Customer " & sX2 & "s"
+                    XLWS.Cells(XLRow, "C").Value = "Exclusive"
+                    XLWS.Cells(XLRow, "D").Value = "GST"
+                    XLWS.Cells(XLRow, "E").Value = "Total"
 
-                XLWS.Columns("B:B").ColumnWidth = 20
-                XLWS.Columns("C:E").ColumnWidth = 10
-                XLWS.Columns("C:E").Numberformat = "###,##0.00"
-                XLWS.Columns("C:E").HorizontalAlignment = Excel.Constants.xlRight
-                XLRow = XLRow + 1
-                TotLines = TotLines + 1
-                TotLines = TotLines + 1
+                    XLWS.Columns("B:B").ColumnWidth = 20
+                    XLWS.Columns("C:E").ColumnWidth = 10
+                    XLWS.Columns("C:E").Numberformat = "###,##0.00"
+                    XLWS.Columns("C:E").HorizontalAlignment = Excel.Constants.xlRight
+                    XLRow = XLRow + 1
+                    TotLines = TotLines + 1
+                    TotLines = TotLines + 1
+                End If
             End If
 
         Next SortSub
@@ -183,6 +186,7 @@ Partial Module ReportINV
             TotLines = TotLines + 2
         End If
 
+        ReDim SortArray(TotItemSub)
         SortSub = 0
         ' SortArray and SortSub are reused for items, and items with a zero total are left out.
         For CrtItemSub = 1 To TotItemSub
@@ -198,17 +202,20 @@ Partial Module ReportINV
         TotSortSub = SortSub
         QSort(SortArray, 1, TotSortSub, sSortOrder)
 
-        XLWS.Cells(XLRow, "A").Value = "Items " & sX3
-        XLWS.Cells(XLRow, "C").Value = "Exclusive"
-        XLWS.Cells(XLRow, "D").Value = "GST"
-        XLWS.Cells(XLRow, "E").Value = "Total"
+        If PrintToPrinter Then
+        Else
+            XLWS.Cells(XLRow, "A").Value = "Items " & sX3
+            XLWS.Cells(XLRow, "C").Value = "Exclusive"
+            XLWS.Cells(XLRow, "D").Value = "GST"
+            XLWS.Cells(XLRow, "E").Value = "Total"
 
-        XLWS.Columns("B:B").ColumnWidth = 20
-        XLWS.Columns("C:E").ColumnWidth = 10
-        XLWS.Columns("C:E").Numberformat = "###,##0.00"
-        XLWS.Columns("C:E").HorizontalAlignment = Excel.Constants.xlRight
-        XLRow = XLRow + 1
-        TotLines = TotLines + 1
+            XLWS.Columns("B:B").ColumnWidth = 20
+            XLWS.Columns("C:E").ColumnWidth = 10
+            XLWS.Columns("C:E").Numberformat = "###,##0.00"
+            XLWS.Columns("C:E").HorizontalAlignment = Excel.Constants.xlRight
+            XLRow = XLRow + 1
+            TotLines = TotLines + 1
+        End If
 
         For SortSub = 1 To TotSortSub
             CrtItemSub = Val(Right(SortArray(SortSub), 5))
@@ -221,13 +228,16 @@ Partial Module ReportINV
                 TrnInclAmt = AryItemTotal(CrtItemSub) + AryItemGST(CrtItemSub)
             End If
 
-            TotV = AryItemTotal(CrtItemSub) - AryItemGST(CrtItemSub)
-            XLWS.Cells(XLRow, "B").Value = AryItemName(CrtItemSub)
-            XLWS.Cells(XLRow, "C").Value = CStr(TrnExclAmt)
-            XLWS.Cells(XLRow, "D").Value = CStr(AryItemGST(CrtItemSub))
-            XLWS.Cells(XLRow, "E").Value = CStr(TrnInclAmt)
-            XLRow = XLRow + 1
-            TotLines = TotLines + 1
+            If PrintToPrinter Then
+            Else
+                TotV = AryItemTotal(CrtItemSub) - AryItemGST(CrtItemSub)
+                XLWS.Cells(XLRow, "B").Value = AryItemName(CrtItemSub)
+                XLWS.Cells(XLRow, "C").Value = CStr(TrnExclAmt)
+                XLWS.Cells(XLRow, "D").Value = CStr(AryItemGST(CrtItemSub))
+                XLWS.Cells(XLRow, "E").Value = CStr(TrnInclAmt)
+                XLRow = XLRow + 1
+                TotLines = TotLines + 1
+            End If
 
             If TotLines >= RptLines Then
                 NewPageFlag = True
@@ -236,27 +246,33 @@ Partial Module ReportINV
 
             If NeedHdg Or NewPageFlag Then
                 ReportHeading(ShowPrtDialog, NeedHdg, NewPageFlag, HdgText, HdgTabs, XLWS, MergeCols, NoDateStamp, TotLines, XLRow, PrnCopies, PrtCancelled)
-                XLWS.Range(XLWS.Cells(XLRow, "A"), XLWS.Cells(XLRow, "E")).Borders(Excel.XlBordersIndex.xlEdgeBottom).LineStyle = Excel.XlLineStyle.xlContinuous
-                XLWS.Cells(XLRow, "A").Value = "Items " & sX3
-                XLWS.Cells(XLRow, "C").Value = "Exclusive"
-                XLWS.Cells(XLRow, "D").Value = "GST"
-                XLWS.Cells(XLRow, "E").Value = "Total"
+                If PrintToPrinter Then
+                Else
+                    XLWS.Range(XLWS.Cells(XLRow, "A"), XLWS.Cells(XLRow, "E")).Borders(Excel.XlBordersIndex.xlEdgeBottom).LineStyle = Excel.XlLineStyle.xlContinuous
+                    XLWS.Cells(XLRow, "A").Value = "Items " & sX3
+                    XLWS.Cells(XLRow, "C").Value = "Exclusive"
+                    XLWS.Cells(XLRow, "D").Value = "GST"
+                    XLWS.Cells(XLRow, "E").Value = "Total"
 
-                XLWS.Columns("B:B").ColumnWidth = 20
-                XLWS.Columns("C:E").ColumnWidth = 10
-                XLWS.Columns("C:E").HorizontalAlignment = Excel.Constants.xlRight
-                XLRow = XLRow + 1
-                TotLines = TotLines + 1
+                    XLWS.Columns("B:B").ColumnWidth = 20
+                    XLWS.Columns("C:E").ColumnWidth = 10
+                    XLWS.Columns("C:E").HorizontalAlignment = Excel.Constants.xlRight
+                    XLRow = XLRow + 1
+                    TotLines = TotLines + 1
+                End If
             End If
         Next SortSub
 
-        XLWS.Range(XLWS.Cells(XLRow - 1, "C"), XLWS.Cells(XLRow - 1, "E")).Borders(Excel.XlBordersIndex.xlEdgeBottom).LineStyle = Excel.XlLineStyle.xlContinuous
-        XLWS.Cells(XLRow, "B").Value = "Totals"
-        XLWS.Cells(XLRow, "C").Value = CStr(SumExclVal)
-        XLWS.Cells(XLRow, "D").Value = CStr(SumGSTVal)
-        XLWS.Cells(XLRow, "E").Value = CStr(SumExclVal + SumGSTVal)
-        XLRow = XLRow + 2
-        TotLines = TotLines + 2
+        If PrintToPrinter Then
+        Else
+            XLWS.Range(XLWS.Cells(XLRow - 1, "C"), XLWS.Cells(XLRow - 1, "E")).Borders(Excel.XlBordersIndex.xlEdgeBottom).LineStyle = Excel.XlLineStyle.xlContinuous
+            XLWS.Cells(XLRow, "B").Value = "Totals"
+            XLWS.Cells(XLRow, "C").Value = CStr(SumExclVal)
+            XLWS.Cells(XLRow, "D").Value = CStr(SumGSTVal)
+            XLWS.Cells(XLRow, "E").Value = CStr(SumExclVal + SumGSTVal)
+            XLRow = XLRow + 2
+            TotLines = TotLines + 2
+        End If
         SomethingPrinted = True
     End Sub
 
