@@ -176,7 +176,7 @@ Module ReportLabels
                 Else
                     ' For a primary card whose salutation contains both "Mr" and "Mrs", only the
                     ' surname follows the salutation.
-                    If CrdIsPrimary(CardSub) And sX.Contains("Mr") And sX.Contains("Mrs") Then
+                    If CrdIsPrimary(CardSub) And sX.Replace("Mrs", "").Contains("Mr") And sX.Contains("Mrs") Then
                         sCrtName = sX & CrdLastName(CardSub)
                     Else
                         sCrtName = sX & CrdFirstName(CardSub) & " " & CrdLastName(CardSub)
@@ -184,11 +184,11 @@ Module ReportLabels
                 End If
 
                 sCrtDisplayID = CrdIdent(CardSub) & " "
-                sCrtAddr1 = CrdAddr1(CardSub) & " "
-                sCrtAddr2 = CrdAddr2(CardSub) & " "
-                sCrtAddr3 = CrdAddr3(CardSub) & " "
-                sCrtAddr4 = CrdAddr4(CardSub) & " "
-                sCrtAddr5 = CrdAddr5(CardSub) & " "
+                sCrtAddr1 = RTrim(CrdAddr1(CardSub))
+                sCrtAddr2 = RTrim(CrdAddr2(CardSub))
+                sCrtAddr3 = RTrim(CrdAddr3(CardSub))
+                sCrtAddr4 = RTrim(CrdAddr4(CardSub))
+                sCrtAddr5 = RTrim(CrdAddr5(CardSub))
                 sCrtField1 = CrdField1(CardSub) & " "
                 sCrtField2 = CrdField2(CardSub) & " "
                 sCrtField3 = CrdField3(CardSub) & " "
@@ -239,6 +239,7 @@ Module ReportLabels
 
                 ' AddRow is the line offset inside the current label. When the name is printed, it
                 ' takes the label's top line.
+                AddRow = 0
                 If LblPrintName Then
                     XLWS.Cells(XLRow, sX).Value = sCrtName
                     AddRow = 1

@@ -234,7 +234,7 @@ Public Class ListReportTests
         Assert.Equal("Mr Smith John Smith||Thanh Nguyen||Margaret Smith", rows(0))
         Assert.Equal("14 Wattle Road||Unit 4||14 Wattle Road", rows(1))
         Assert.StartsWith("Linh Nguyen||Minh Nguyen", rows(5))
-        Assert.Equal(11, rows.Count)
+        Assert.Equal(8, rows.Count)
     End Sub
 
     ''' <summary>Member Quick Check opened from the menu: its rows, the cells of each joined by "|", then OK.</summary>
