@@ -305,7 +305,7 @@ Module ReportMTP
 
 
         If IncludeList1 Then
-            List1Col = Mid("ABCDEFGHJKLMN", MaxCol, 1)
+            List1Col = Mid("ABCDEFGHIJKLMN", MaxCol, 1)
             MaxCol = MaxCol + 1
             ' sRightCol always ends on the rightmost column in use. DoNewPage uses it to bold the
             ' heading row and set the column widths.
@@ -313,29 +313,29 @@ Module ReportMTP
         End If
 
         If IncludeList2 Then
-            List2Col = Mid("ABCDEFGHJKLMN", MaxCol, 1)
+            List2Col = Mid("ABCDEFGHIJKLMN", MaxCol, 1)
             MaxCol = MaxCol + 1
             sRightCol = List2Col
         End If
 
         If IncludeList3 Then
-            List3Col = Mid("ABCDEFGHJKLMN", MaxCol, 1)
+            List3Col = Mid("ABCDEFGHIJKLMN", MaxCol, 1)
             MaxCol = MaxCol + 1
             sRightCol = List3Col
         End If
 
         If IncludeFld1 Then
-            Field1Col = Mid("ABCDEFGHJKLMN", MaxCol, 1)
+            Field1Col = Mid("ABCDEFGHIJKLMN", MaxCol, 1)
             MaxCol = MaxCol + 1
             sRightCol = Field1Col
         End If
         If IncludeFld2 Then
-            Field2Col = Mid("ABCDEFGHJKLMN", MaxCol, 1)
+            Field2Col = Mid("ABCDEFGHIJKLMN", MaxCol, 1)
             MaxCol = MaxCol + 1
             sRightCol = Field2Col
         End If
         If IncludeFld3 Then
-            Field3Col = Mid("ABCDEFGHJKLMN", MaxCol, 1)
+            Field3Col = Mid("ABCDEFGHIJKLMN", MaxCol, 1)
             MaxCol = MaxCol + 1
             sRightCol = Field3Col
         End If
@@ -940,6 +940,11 @@ GetNextPage:
             If EscapeKeyPressed Then
                 ReadingDBase.Close()
                 Okay = False
+                If ProgressShowing Then
+                    Progress.Hide()
+                    Progress.Close()
+                    ProgressShowing = False
+                End If
                 Exit Sub
             End If
             ' After a timeout the user chose to continue. The read restarts from the first page,
@@ -1009,6 +1014,7 @@ EndofInvoiceFile:
             If Okay Then
                 InvoiceLineDetails = New MYOB.AccountRight.SDK.Contracts.Version2.Sale.ItemInvoiceLine
                 For Each InvoiceLineDetails In Xinvoice.Lines
+                    If InvoiceLineDetails.Item Is Nothing Then Continue For
                     sItemUID = InvoiceLineDetails.Item.UID.ToString
                     For iNbr = 1 To TotItemSub
                         If SubscrCodeUID(iNbr) = sItemUID Then
@@ -1034,7 +1040,7 @@ EndofInvoiceFile:
                             If Xinvoice.IsTaxInclusive Then
                                 TrnInclAmt = TrnTotal
                                 TrnExclAmt = TrnTotal / (100 + XTaxRate) * 100
-                                TotV = TotV / (100 + XTaxRate) * 1000
+                                TotV = TotV / (100 + XTaxRate) * 100
                             Else
                                 TrnInclAmt = TrnTotal * (100 + XTaxRate) / 100
                                 TrnExclAmt = TrnTotal
