@@ -127,7 +127,10 @@ SkipDateSet:
         If ExcelNotePath = "" Or ExcelNoteFile = "" Then Okay = False
 SkipFileAvailCheck:
         If My.Computer.FileSystem.FileExists(ExcelNotePath & "\" & ExcelNoteFile) = False Then Okay = False
-        If Okay = False Then Exit Sub
+        If Okay = False Then
+            MainWrapup()
+            Exit Sub
+        End If
 
         ReadExcelNotes()
         ' If the file is missing, has no heading, or has no matching members, nothing was read and
@@ -472,89 +475,93 @@ ERR_RTN:
             Exit Sub
         End If
 
-        XLAPP = New Microsoft.Office.Interop.Excel.Application
-        XLWB = XLAPP.Workbooks.Open(ExcelNotePath & "\" & ExcelNoteFile)
-
-        ReadingDBase.LblAction.Text = "Reading Excel Note file ..."
-        ReadingDBase.Show()
-        RecCount = 0
-        ' Only the first worksheet of the notes file is read.
-        Dim WSIDX As Short = 0
-        Dim NDX As String
-        Dim HdgRowNo As Short
-        Dim BadFormat As Short
-        BadFormat = 0
-
-        WSIDX += 1
-        XLWS = XLWB.Worksheets(WSIDX)
-        ' Reads up to the last used cell, so blank rows inside the data are still visited.
-        MaxRows = XLWS.Cells.SpecialCells(Microsoft.Office.Interop.Excel.XlCellType.xlCellTypeLastCell).Row
-        HdgRowNo = 0
-        BadFormat = 0
-        NDX = XLWB.Worksheets(WSIDX).Name
-        For R = 1 To MaxRows
-            For C = 1 To MaxCols
-                KRow(C) = XLWS.Cells(R, C).Value
-                KRow(C) = RTrim(KRow(C))
-            Next C
-
-            ' BadFormat is a "heading found" flag. It becomes -1 only once the heading row
-            ' matches, so every row above the heading is ignored.
-            If BadFormat Then
-                'Process data
-                sX = KRow(2)
-                sCrtName = ""
-                ' The search does not stop at a match, so if an ID appears twice the last card
-                ' wins. Notes whose ID matches no card are dropped.
-                For CardSub = 1 To TotCardSub
-                    If CrdIdent(CardSub) = sX Then
-                        sCrtName = CrdLastName(CardSub) & ", " & CrdFirstName(CardSub)
-                    End If
-                Next CardSub
-                If sCrtName <> "" Then
-                    TotNoteSub += 1
-                    ' The arrays start at size 0, so the first note grows them to 200, then 400,
-                    ' and so on. NoteCardSub is not grown here; it is sized after reading ends.
-                    If TotNoteSub > MaxNoteSub Then
-                        MaxNoteSub += 200
-                        ReDim Preserve NoteDate(MaxNoteSub)
-                        ReDim Preserve NoteID(MaxNoteSub)
-                        ReDim Preserve NoteName(MaxNoteSub)
-                        ReDim Preserve NoteType(MaxNoteSub)
-                        ReDim Preserve NoteText(MaxNoteSub)
-                    End If
-                    NoteDate(TotNoteSub) = KRow(1)
-                    NoteID(TotNoteSub) = KRow(2)
-                    NoteName(TotNoteSub) = sCrtName
-                    NoteType(TotNoteSub) = KRow(4)
-                    NoteText(TotNoteSub) = KRow(5)
-                End If
-            Else
-                'Looking for Heading row
-                If KRow(1) = "Date" And KRow(2) = "Member ID" And KRow(3) = "Member Name" And
-                    KRow(4) = "Note Type" And KRow(5) = "Note" Then
-                    BadFormat = -1
-                End If
-            End If
-        Next R
-        sTxt = ""
-        ' Tells apart a file with a valid heading but no known members from a file with no heading
-        ' at all.
-        If BadFormat And TotNoteSub = 0 Then
-            sTxt = "No matching Members found in Notes file" & vbCrLf
-            sX = "No matching Members"
-        ElseIf Not BadFormat Then
-            sTxt = "Invalid format for Excel Note file." & vbCrLf
-            sTxt = sTxt & vbCrLf & "Column headings required: "
-            sTxt = sTxt & vbCrLf & "   'Date'   'MemberID'   'Member Name'   'Note Type'   'Note'"
-            sTxt = sTxt & " " & vbCrLf
-        End If
-        If sTxt <> "" Then iMsgR = MsgBox(sTxt, , "Member Note file")
-        ReadingDBase.Close()
-        XLWB.Close()
         XLWB = Nothing
-        XLAPP.Quit()
-        XLAPP = Nothing
+        Try
+            XLAPP = New Microsoft.Office.Interop.Excel.Application
+            XLWB = XLAPP.Workbooks.Open(ExcelNotePath & "\" & ExcelNoteFile)
+
+            ReadingDBase.LblAction.Text = "Reading Excel Note file ..."
+            ReadingDBase.Show()
+            RecCount = 0
+            ' Only the first worksheet of the notes file is read.
+            Dim WSIDX As Short = 0
+            Dim NDX As String
+            Dim HdgRowNo As Short
+            Dim BadFormat As Short
+            BadFormat = 0
+
+            WSIDX += 1
+            XLWS = XLWB.Worksheets(WSIDX)
+            ' Reads up to the last used cell, so blank rows inside the data are still visited.
+            MaxRows = XLWS.Cells.SpecialCells(Microsoft.Office.Interop.Excel.XlCellType.xlCellTypeLastCell).Row
+            HdgRowNo = 0
+            BadFormat = 0
+            NDX = XLWB.Worksheets(WSIDX).Name
+            For R = 1 To MaxRows
+                For C = 1 To MaxCols
+                    KRow(C) = XLWS.Cells(R, C).Value
+                    KRow(C) = RTrim(KRow(C))
+                Next C
+
+                ' BadFormat is a "heading found" flag. It becomes -1 only once the heading row
+                ' matches, so every row above the heading is ignored.
+                If BadFormat Then
+                    'Process data
+                    sX = KRow(2)
+                    sCrtName = ""
+                    ' The search does not stop at a match, so if an ID appears twice the last card
+                    ' wins. Notes whose ID matches no card are dropped.
+                    For CardSub = 1 To TotCardSub
+                        If CrdIdent(CardSub) = sX Then
+                            sCrtName = CrdLastName(CardSub) & ", " & CrdFirstName(CardSub)
+                        End If
+                    Next CardSub
+                    If sCrtName <> "" Then
+                        TotNoteSub += 1
+                        ' The arrays start at size 0, so the first note grows them to 200, then 400,
+                        ' and so on. NoteCardSub is not grown here; it is sized after reading ends.
+                        If TotNoteSub > MaxNoteSub Then
+                            MaxNoteSub += 200
+                            ReDim Preserve NoteDate(MaxNoteSub)
+                            ReDim Preserve NoteID(MaxNoteSub)
+                            ReDim Preserve NoteName(MaxNoteSub)
+                            ReDim Preserve NoteType(MaxNoteSub)
+                            ReDim Preserve NoteText(MaxNoteSub)
+                        End If
+                        NoteDate(TotNoteSub) = KRow(1)
+                        NoteID(TotNoteSub) = KRow(2)
+                        NoteName(TotNoteSub) = sCrtName
+                        NoteType(TotNoteSub) = KRow(4)
+                        NoteText(TotNoteSub) = KRow(5)
+                    End If
+                Else
+                    'Looking for Heading row
+                    If KRow(1) = "Date" And KRow(2) = "Member ID" And KRow(3) = "Member Name" And
+                        KRow(4) = "Note Type" And KRow(5) = "Note" Then
+                        BadFormat = -1
+                    End If
+                End If
+            Next R
+            sTxt = ""
+            ' Tells apart a file with a valid heading but no known members from a file with no heading
+            ' at all.
+            If BadFormat And TotNoteSub = 0 Then
+                sTxt = "No matching Members found in Notes file" & vbCrLf
+                sX = "No matching Members"
+            ElseIf Not BadFormat Then
+                sTxt = "Invalid format for Excel Note file." & vbCrLf
+                sTxt = sTxt & vbCrLf & "Column headings required: "
+                sTxt = sTxt & vbCrLf & "   'Date'   'MemberID'   'Member Name'   'Note Type'   'Note'"
+                sTxt = sTxt & " " & vbCrLf
+            End If
+            If sTxt <> "" Then iMsgR = MsgBox(sTxt, , "Member Note file")
+        Finally
+            ReadingDBase.Close()
+            If XLWB IsNot Nothing Then XLWB.Close()
+            XLWB = Nothing
+            If XLAPP IsNot Nothing Then XLAPP.Quit()
+            XLAPP = Nothing
+        End Try
 
     End Sub
 
