@@ -255,6 +255,10 @@ Module ReportRECORD
             End If
             If DebugMode = "ON" Then N = MsgBox("In MB Record about to read Renewal Invoices", 0 + 0)
             sLastInvDate = ""
+            sLastPaidDate = ""
+            LastFrequency = 0
+            LastBalance = 0
+            LastTotal = 0
             For RNSub = 1 To TotRNSub
                 If AryRNCardUID(RNSub) = CardUID Then
                     sItemUID = AryRNItemUID(RNSub)
@@ -275,11 +279,11 @@ Module ReportRECORD
                     Else
                         If Not sInvDate = "" Then
                             sTxt1 = sInvDate : FlipDateNZ(sTxt1)
-                            sTxt2 = sLastPaidDate : FlipDateNZ(sTxt2)
+                            sTxt2 = sLastInvDate : FlipDateNZ(sTxt2)
                             ' This compares strings, not dates, so FlipDateNZ must produce text
                             ' whose sort order matches date order. A renewal replaces the stored
                             ' one only when its invoice date is non-blank and later than the
-                            ' stored paid date.
+                            ' stored invoice date.
                             If sTxt1 > sTxt2 Then
                                 sLastInvDate = sInvDate
                                 sLastPaidDate = sPaidDate
@@ -340,7 +344,7 @@ Module ReportRECORD
                 XLWS.Cells(XLRow, LeftDetailCol).Value = "'" & CrdPhone3(CrtSub)
                 XLWS.Cells(XLRow, RightHdgCol).Value = "Phone 3"
                 XLWS.Cells(XLRow, RightDetailCol).Value = "'" & CrdPhone32(CrtSub)
-                TotLines = TotLines + 1
+                XLRow = XLRow + 1 : TotLines = TotLines + 1
             End If
             XLWS.Cells(XLRow, LeftHdgCol).Value = "Address"
             XLWS.Cells(XLRow, LeftDetailCol).Value = CrdAddr1(CrtSub)
@@ -423,9 +427,9 @@ Module ReportRECORD
                 XLWS.Cells(XLRow, RightDetailCol).Value = sX
                 XLRow = XLRow + 1 : TotLines = TotLines + 1
                 XLWS.Cells(XLRow, LeftHdgCol).Value = "Effective Date Joined"
-                XLWS.Cells(XLRow, LeftDetailCol).Value = sCrtList2
+                XLWS.Cells(XLRow, LeftDetailCol).Value = sEffectDateJoined
                 XLWS.Cells(XLRow, RightHdgCol).Value = "Original Date Joined"
-                XLWS.Cells(XLRow, RightDetailCol).Value = sCrtList3
+                XLWS.Cells(XLRow, RightDetailCol).Value = sDateJoined
                 XLRow = XLRow + 1 : TotLines = TotLines + 1
                 XLRow = XLRow + 1 : TotLines = TotLines + 1
                 XLWS.Cells(XLRow, LeftHdgCol).Value = "Gender"
@@ -466,6 +470,7 @@ Module ReportRECORD
                 XLWS.Cells(XLRow, LeftDetailCol).Value = sDateJoined
                 XLRow = XLRow + 1 : TotLines = TotLines + 1
                 sX = ""
+                sX2 = ""
                 ' The configured subscription date is used only when the latest invoice has
                 ' frequency 0 and the term is 1 to 12 months. Otherwise the period runs from the
                 ' last invoice date.
