@@ -279,6 +279,10 @@ Module ReportRENEW
         ' The invoice list is read once and reused while InvoiceListHasBeenRead stays True.
         If (RenewalMethod = "LISTS") And (InvoiceListHasBeenRead = False) Then
             GetListofInvoices()
+            If InvoiceListHasBeenRead = False Then
+                MainWrapup()
+                Exit Sub
+            End If
         End If
 
         If (RenewalMethod = "LISTS") And (ReportOption = "B") Then
@@ -359,11 +363,10 @@ Module ReportRENEW
                                     ' two years later count. Both values are six-digit YYYYMM
                                     ' strings, so the text comparison orders them correctly.
                                     If (sX > sToYM) And (sX < sEndYM) Then
-                                        ' N counts only this invoice's qualifying months. Its
-                                        ' first qualifying month therefore always adds into slot
-                                        ' 1, the second into slot 2, and so on, whichever calendar
-                                        ' month they fall in.
-                                        N += 1
+                                        ' N is the number of months from the to month to this
+                                        ' month, so each share adds into the slot for its own
+                                        ' calendar month.
+                                        N = (YY - Val(Left(sToYMD, 4))) * 12 + MM - Val(Mid(sToYMD, 5, 2))
                                         BalancesInv(N) += P
                                         BalancesPaid(N) += Q
                                     End If
@@ -499,7 +502,7 @@ Module ReportRENEW
                     ' Incomplete mode keeps only members with a bad start date or no renewal
                     ' items. Normal mode needs a valid date and at least one item.
                     If InComplete Then
-                        If BadDate = False Or ItemCount > 0 Then Okay = False 'need bad date or no items
+                        If BadDate = False And ItemCount > 0 Then Okay = False 'need bad date or no items
                     Else
                         If BadDate Or ItemCount = 0 Then Okay = False 'need good date and items
                     End If
@@ -809,6 +812,7 @@ Module ReportRENEW
                     XLWS.Cells(XLRow, "A").Value = Mths(MM)
                     XLWS.Cells(XLRow, LastNameCol).Value = CStr(YY)     'bold
                     XLWS.Cells(XLRow, FirstNameCol).Value = sX1
+                    XLWS.Cells(XLRow, "D").Value = sX2
 
                     XLRow += 1
                 End If
@@ -907,6 +911,7 @@ Module ReportRENEW
                     FmtStr = CStr(TotBanked) : PrepareFigs(FmtStr, True, False, NbrWdth, -1, Currsn, FmtBrktFound) : sX2 = FmtStr
                     XLWS.Cells(XLRow, "A").Value = "Total Accrued"      'bold
                     XLWS.Cells(XLRow, FirstNameCol).Value = sX1
+                    XLWS.Cells(XLRow, "D").Value = sX2
 
                     XLRow += 1
 
@@ -977,6 +982,7 @@ L0:
 
         Catch ex As Exception
             Okay = False
+            iMsgR = MsgBox("Invoices could not be read - " & ex.Message, MsgBoxStyle.OkOnly, "Error Message")
             Exit Sub
         End Try
 
@@ -1001,6 +1007,7 @@ L0:
 
             ' A paid date is captured only for fully paid invoices. A missing LastPaymentDate is
             ' ignored.
+            sPaidDate = ""
             If MBInv.BalanceDueAmount = 0 Then
                 Try
                     sPaidDate = Left(MBInv.LastPaymentDate, 10)

@@ -468,7 +468,7 @@ Public Class InvoiceTests
     ''' </summary>
     <Theory>
     <InlineData("OptDetail", "SMI-01|SMITH|John|01/07/2026|$120|'01/07/2026|Full Membership|Annual|'01/07/2025")>
-    <InlineData("OptBalances", "Jan|2027|$27")>
+    <InlineData("OptBalances", "Jan|2027|$27|$19")>
     Public Sub MemberRenewalsFromTheItemLists(reportOption As String, expectedRow As String)
         Fresh.StartLinked()
         AllocateFullMembership()
