@@ -30,6 +30,7 @@ Module ReportSTG
         Dim sDate As String = ""
         Call InitialisePublicVariables()
         DataGap = 20
+        sLastGroup = ""
         MaxFirstNameLen = 30
         FirstNameLen = 0
         Length = 35
@@ -233,7 +234,7 @@ Module ReportSTG
         End If
         For SortSub = 1 To TotSortSub
             ' The progress bar is set up once, on the first row, with one step per sorted entry.
-            If PrintToFile And SortSub = 1 Then
+            If SortSub = 1 Then
                 Progress.PBar.Minimum = 0
                 Progress.PBar.Maximum = TotSortSub
                 Progress.Text = "Writing to Excel ..."
