@@ -63,7 +63,12 @@ Public Class SelectPrinter
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        SelectedPrinterName = lstPrinters.SelectedItem.ToString
+        If lstPrinters.SelectedItem Is Nothing Then
+            SelectedPrinterName = ""
+            Cancelled = True
+        Else
+            SelectedPrinterName = lstPrinters.SelectedItem.ToString
+        End If
         Copies = 1
         Me.Close()
         Exit Sub
