@@ -915,10 +915,11 @@ EventExitSub:
 		End If
 		sX = sX
 		AnyYearOkay = True
+		BadDate = False
 		If WinDateFormat = "DMY" Then FixdateNZ(sX, BadDate)
 		If Not BadDate Then If Not CheckDate(sX) Then BadDate = True
 		If BadDate Then
-			TxtToDate.Text = InputBox("Please enter a valid date", "Date error", "", -1, -1)
+			sX = InputBox("Please enter a valid date", "Date error", "", -1, -1)
 		Else : TxtToDate.Text = sX
 		End If
 		TxtToDate.Text = sX
