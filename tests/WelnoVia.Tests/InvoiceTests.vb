@@ -522,7 +522,7 @@ Public Class InvoiceTests
         Assert.True(Ui.Said("1 invoices created"), String.Join(" | ", Ui.Messages))
         Dim sale = Company()("ItemInvoices").Cast(Of JObject).Last()
         Assert.Equal(Uid("Customers", "DisplayID", "SMI-01"), sale.SelectToken("Customer.UID").ToString())
-        Assert.Equal(New Date(2026, 12, 15), CDate(sale("Date")))
+        Assert.Equal(Date.Today, CDate(sale("Date")))
         Dim line = sale("Lines").Single()
         Assert.Equal("SUB-FULL", ItemNumber(line))
         ' The item's price is tax inclusive, so the member is charged 120 with 10.91 GST in it.
