@@ -77,8 +77,7 @@ Partial Module CommonRoutines
                 If TimeOutError <> 0 Then
                     sX = sX & "  Do you wish to continue? "
                     iMsgR = CType(MsgBox(sX, MsgBoxStyle.YesNo, "An Error has occured"), Short)
-                    ' 7 is the value MsgBox returns for No.
-                    If iMsgR = 7 Then
+                    If iMsgR = vbNo Then
                         EscapeKeyPressed = True   'They pressed No
                     End If
                 Else

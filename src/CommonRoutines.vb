@@ -184,9 +184,8 @@ Partial Module CommonRoutines
                 If TimeOutError <> 0 Then
                     sX &= "  Do you wish to continue? "
                     iMsgR = MsgBox(sX, MsgBoxStyle.YesNo, "An Error has occured")
-                    ' A result of 7 is the No button, which ends the read; Yes falls through and
-                    ' starts again.
-                    If iMsgR = 7 Then
+                    ' No ends the read; Yes falls through and starts again.
+                    If iMsgR = vbNo Then
                         EscapeKeyPressed = True
                     End If
                 Else

@@ -319,9 +319,8 @@ Partial Friend Class DataSource
             sX = "You have not selected a company file." + vbNewLine + vbNewLine
             sX = sX + "Do you want to exit this screen?"
             N = MsgBox(sX, MsgBoxStyle.YesNo, "MYOB Connection")
-            ' 6 is the Yes answer of a Yes/No message box. On No the form stays open, but the
-            ' chosen file and user are still cleared.
-            If N = 6 Then
+            ' On No the form stays open, but the chosen file and user are still cleared.
+            If N = vbYes Then
                 Me.Close()
             End If
             APIDataFile = Nothing
@@ -390,7 +389,7 @@ Partial Friend Class DataSource
             sX = sX + "Do you want to exit this screen without connecting?"
             N = MsgBox(sX, MsgBoxStyle.YesNo, "MYOB Connection")
             APIFileUID = Nothing
-            If N = 6 Then
+            If N = vbYes Then
                 Me.Close()
             End If
             Okay = False

@@ -44,8 +44,8 @@ Friend Class FilterCRSTAT
             sX = "As changes have been made they will be lost if you cancel" & vbCrLf & vbCrLf
             sX = sX & "Do you really want to cancel?"
             N = MsgBox(sX, MsgBoxStyle.YesNo, "Warning")
-            ' 7 is the No result of a Yes/No message box, so answering No keeps the dialog open.
-            If N = 7 Then Exit Sub
+            ' Answering No keeps the dialog open.
+            If N = vbNo Then Exit Sub
         End If
 
         ' The moves have changed the credential types in memory; the saved ones are read back.

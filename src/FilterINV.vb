@@ -315,8 +315,7 @@ Friend Class FilterINV
                 sX = "You have not selected a Renewal Month" & vbNewLine
                 sX = sX & "   Do you wish to continue?"
                 N = MsgBox(sX, MsgBoxStyle.YesNo)
-                ' 7 is MsgBoxResult.No.
-                If N = 7 Then Exit Sub
+                If N = vbNo Then Exit Sub
             End If
         End If
         
