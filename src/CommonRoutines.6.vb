@@ -277,8 +277,8 @@ Partial Module CommonRoutines
                     .BSI = "" : If ItemEntity.IsBought Then .BSI += "B"
                     If ItemEntity.IsSold Then .BSI += "S"
                     If ItemEntity.IsInventoried Then .BSI += "I"
-                    ' With ActiveItemsOnly = -1 only active items are
-                    ' passed to DT_UpdateItems.
+                    ' With ActiveItemsOnly = -1 only active items are passed to DT_UpdateItems, and
+                    ' with 0 every item is.
                     If ActiveItemsOnly = 0 Or ItemEntity.IsActive Then
                         'Put current Item into array used to select items to include in spreadsheet
                         DT_UpdateItems(TotItemSub, MaxItemSub)

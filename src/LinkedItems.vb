@@ -101,8 +101,7 @@ Friend Class LinkedItems
         End If
 
         ' These test the names as typed in the text boxes for this click. Field 3 wins over 1 and
-        ' 2, and with no match HandicapFldNbr
-        ' keeps its old value.
+        ' 2, and with no match HandicapFldNbr keeps its old value.
         If UCase(TxtDefinedFld1.Text) = "HANDICAP" Then HandicapFldNbr = 1
         If UCase(TxtDefinedFld2.Text) = "HANDICAP" Then HandicapFldNbr = 2
         If UCase(TxtDefinedFld3.Text) = "HANDICAP" Then HandicapFldNbr = 3
