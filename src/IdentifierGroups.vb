@@ -29,10 +29,11 @@ Friend Class IdentifierGroups
 	Private Sub IdentifierGroups_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 		' When no data file is connected, Load stops here and the form still opens with empty
-		' boxes. OK is disabled so those blanks are not stored.
+		' boxes. OK is disabled so those blanks are not stored, and enabled again once a file is
+		' connected.
+		CmdOkay.Enabled = APIFileUID <> ""
 		If APIFileUID = "" Then
 			N = MsgBox("Please connect to a data file using Setup / MYOB Data Source",MsgBoxStyle.OkOnly)
-			CmdOkay.Enabled = False
 			Exit Sub
 		End If
 
