@@ -100,7 +100,6 @@ Friend Class EventsAllocation
         Dim AryEventNotes(MaxEventSub) As String
         Dim AryShortEventNote(MaxEventSub) As String
         Dim AryEventType(MaxEventSub) As Short
-        Dim AryWrittenSub(MaxEventSub) As Short
 
         MaxMBSub = 0
 
@@ -162,7 +161,6 @@ Friend Class EventsAllocation
                                 ReDim Preserve AryEventNotes(MaxEventSub)
                                 ReDim Preserve AryShortEventNote(MaxEventSub)
                                 ReDim Preserve AryEventType(MaxEventSub)
-                                ReDim Preserve AryWrittenSub(MaxEventSub)
                             End If
                             EventSub = TotEventSub
                         End If
@@ -259,31 +257,6 @@ Friend Class EventsAllocation
                 CardSub = BinarySearch(CrdCardStrUID, sCardUID, TotCardSub)
                 If CardSub > 0 Then
                     sX = CrdName(CardSub)
-                    ' Header and sequence lines are produced here for a group that still has at
-                    ' least one member row; groups with no surviving members get theirs after
-                    ' this loop.
-                    If AryWrittenSub(EventSub) = 0 Then
-                        'Write the Event name on the in-memory file (Note the Group note is not stored)
-                        AddSortSub(TotSortSub, MaxSortSub, SortArray)
-                        ' Sort key layout in 50 characters: 1-40 group name, 41-42 record kind,
-                        ' 43-50 index. For group "Choir" with EventSub 12 the key is "Choir"
-                        ' padded to 40, then "AH", then "12" padded to 8. Names longer than 40
-                        ' characters are cut, so two groups sharing their first 40 characters
-                        ' would sort together.
-                        SortArray(TotSortSub) = Space(SortLen)
-                        Mid(SortArray(TotSortSub), 1, 40) = sEventName
-                        ' "AH", "BS" and "CM" rise in text order, so within one group the header
-                        ' comes before the sequence line and both come before the members.
-                        Mid(SortArray(TotSortSub), 41, 2) = "AH"
-                        Mid(SortArray(TotSortSub), 43, 8) = EventSub
-                        'Write the Group sequence
-                        AddSortSub(TotSortSub, MaxSortSub, SortArray)
-                        SortArray(TotSortSub) = Space(SortLen)
-                        Mid(SortArray(TotSortSub), 1, 40) = sEventName
-                        Mid(SortArray(TotSortSub), 41, 2) = "BS"
-                        Mid(SortArray(TotSortSub), 43, 8) = EventSub
-                        AryWrittenSub(EventSub) = True
-                    End If
                     'Write the Member name on the in-memory file
                     AddSortSub(TotSortSub, MaxSortSub, SortArray)
                     SortArray(TotSortSub) = Space(SortLen)
@@ -294,21 +267,27 @@ Friend Class EventsAllocation
                 End If ' End of "If Cardsub"
             End If ' End of "If the member has not been zapped from this group"
         Next MBSub
+        ' Every group gets its header and sequence lines, whether or not a member row is left.
         For EventSub = 1 To TotEventSub
-            If AryWrittenSub(EventSub) = 0 Then
-                sEventName = EventName(EventSub)
-                AddSortSub(TotSortSub, MaxSortSub, SortArray)
-                SortArray(TotSortSub) = Space(SortLen)
-                Mid(SortArray(TotSortSub), 1, 40) = sEventName
-                Mid(SortArray(TotSortSub), 41, 2) = "AH"
-                Mid(SortArray(TotSortSub), 43, 8) = EventSub
-                AddSortSub(TotSortSub, MaxSortSub, SortArray)
-                SortArray(TotSortSub) = Space(SortLen)
-                Mid(SortArray(TotSortSub), 1, 40) = sEventName
-                Mid(SortArray(TotSortSub), 41, 2) = "BS"
-                Mid(SortArray(TotSortSub), 43, 8) = EventSub
-                AryWrittenSub(EventSub) = True
-            End If
+            sEventName = EventName(EventSub)
+            'Write the Event name on the in-memory file (Note the Group note is not stored)
+            AddSortSub(TotSortSub, MaxSortSub, SortArray)
+            ' Sort key layout in 50 characters: 1-40 group name, 41-42 record kind, 43-50 index.
+            ' For group "Choir" with EventSub 12 the key is "Choir" padded to 40, then "AH", then
+            ' "12" padded to 8. Names longer than 40 characters are cut, so two groups sharing
+            ' their first 40 characters would sort together.
+            SortArray(TotSortSub) = Space(SortLen)
+            Mid(SortArray(TotSortSub), 1, 40) = sEventName
+            ' "AH", "BS" and "CM" rise in text order, so within one group the header comes before
+            ' the sequence line and both come before the members.
+            Mid(SortArray(TotSortSub), 41, 2) = "AH"
+            Mid(SortArray(TotSortSub), 43, 8) = EventSub
+            'Write the Group sequence
+            AddSortSub(TotSortSub, MaxSortSub, SortArray)
+            SortArray(TotSortSub) = Space(SortLen)
+            Mid(SortArray(TotSortSub), 1, 40) = sEventName
+            Mid(SortArray(TotSortSub), 41, 2) = "BS"
+            Mid(SortArray(TotSortSub), 43, 8) = EventSub
         Next EventSub
         ' If QSort compares plain text, members inside a group follow their MBSub text rather than
         ' their names, so "10" comes before "9".
