@@ -199,7 +199,7 @@ Class DataValues
             sX = CrdName(CardSub)
             If CardSub > 0 Then
                 With DG
-                    Dim sMaxRow = .Rows.Count - 1
+                    Dim sMaxRow = .Rows.Count
                     For I = 1 To sMaxRow
                         If .Rows(I - 1).Cells(TotDataFieldSub + 1).Value = sCrtUID Then
                             ' fill in table cell with the current member data

@@ -91,13 +91,23 @@ Public Class DataBaseTests
         Assert.Equal({"DD=1~Colour~T", "DD=2~Locker~N~1-100", "DV=" & uids(0) & "~2~5", "DV=" & uids(1) & "~1~Red"},
                      File.ReadAllLines(Fresh.DataFile(data, "MBDataBase")))
         Dim shown As New List(Of String)
+        Dim uid As String = Nothing
         Fresh.Menu("MnuDBValues", Ui.OnForm("DataValues", Sub(f)
                                                               Dim grid = Ui.Find(Of DataGridView)(f, "DG")
                                                               shown.Add(CStr(grid.Rows(0).Cells(2).Value))
                                                               shown.Add(CStr(grid.Rows(1).Cells(1).Value))
-                                                              Ui.Press(f, "Command1")
+                                                              grid.Rows(grid.Rows.Count - 1).Cells(1).Value = "Blue"
+                                                              uid = CStr(grid.Rows(grid.Rows.Count - 1).Cells("UID").Value)
+                                                              Ui.Press(f, "Exit_Renamed")
                                                           End Sub))
-        Assert.Equal({"5", "Red"}, shown)
+        ' The last member's stored value is shown, and kept when OK is pressed again.
+        Fresh.Menu("MnuDBValues", Ui.OnForm("DataValues", Sub(f)
+                                                              Dim grid = Ui.Find(Of DataGridView)(f, "DG")
+                                                              shown.Add(CStr(grid.Rows(grid.Rows.Count - 1).Cells(1).Value))
+                                                              Ui.Press(f, "Exit_Renamed")
+                                                          End Sub))
+        Assert.Equal({"5", "Red", "Blue"}, shown)
+        Assert.Contains("DV=" & uid & "~1~Blue", File.ReadAllLines(Fresh.DataFile(data, "MBDataBase")))
         Fresh.Quit()
     End Sub
 
