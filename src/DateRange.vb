@@ -113,10 +113,10 @@ Friend Class DateRange
             sYear = Microsoft.VisualBasic.Right(CStr(X), 2)
             sXX = sYear & sMonth
             T = Microsoft.VisualBasic.Left(sTODATEX, 4)
-            ' X stays at CurrentYear whenever the to date lies between Tn and that year's end; X
-            ' only rises when the to date is later, and a to date before Tn steps down until the
-            ' 11-try limit fails it.
-            If T >= Tn And T <= sXX Then
+            ' X is the financial year whose end is the first at or after the to date: it rises
+            ' from CurrentYear when the to date is later and steps down when it is earlier; a to
+            ' date before Tn fails at the 11-try limit.
+            If T >= Tn And T <= sXX And T > Microsoft.VisualBasic.Right(CStr(X - 1), 2) & sMonth Then
                 Exit Do
             Else
                 If T > sXX Then X = X + 1 Else X = X - 1
