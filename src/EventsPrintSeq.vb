@@ -126,7 +126,8 @@ Friend Class EventsPrintSeq
         ExitOkay = True
     End Sub
 
-    Private Sub CmbOptions_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbOptions.SelectedIndexChanged
+    ' Only a title the user picks is added; GetTitles showing the first title commits nothing.
+    Private Sub CmbOptions_SelectionChangeCommitted(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbOptions.SelectionChangeCommitted
         sx = CmbOptions.Items(CmbOptions.SelectedIndex).ToString
         sTxt = TxtEventSequence.Text
         ' InStr looks for a substring, so a title inside one already listed, such as "Chair" after

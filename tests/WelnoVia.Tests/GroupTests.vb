@@ -182,11 +182,18 @@ Public Class GroupTests
     <Fact>
     Public Sub PrintSequenceIsSavedWithoutLosingTheGroupsDetails()
         Dim data = StartWithGroups()
+        Dim shown As String = Nothing, picked As String = Nothing
         Fresh.Menu("MnuEventSeq", Ui.OnForm("EventsPrintSeq", Sub(f)
                                                                   Ui.Find(Of ComboBox)(f, "CmbEvent").Text = "Choir"
+                                                                  shown = Ui.Find(Of TextBox)(f, "TxtEventSequence").Text
+                                                                  ' A title picked from the list is added.
+                                                                  GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ui.Find(Of ComboBox)(f, "CmbOptions"), {EventArgs.Empty})
+                                                                  picked = Ui.Find(Of TextBox)(f, "TxtEventSequence").Text
                                                                   Ui.Find(Of TextBox)(f, "TxtEventSequence").Text = "Conductor,Secretary"
                                                                   Ui.Press(f, "Exit_Renamed")
                                                               End Sub))
+        Assert.Equal("", shown)
+        Assert.Equal("Conductor", picked)
         Assert.Equal({"Choir" & vbTab & "S" & vbTab & vbTab & vbTab & "Conductor,Secretary"}, Lines(data, "Choir", "S"))
         Assert.Equal({"Choir" & vbTab & "H" & vbTab & "14/03/2026" & vbTab & "0" & vbTab & "Sunday choir" & vbTab & "Q" & vbTab & "0" & vbTab & "Dont Show"}, Lines(data, "Choir", "H"))
         Assert.Equal({"Working Bee" & vbTab & "H" & vbTab & "01/05/2026" & vbTab & "0" & vbTab & "Garden" & vbTab & vbTab & "0" & vbTab & "Dont Show"}, Lines(data, "Working Bee", "H"))
