@@ -381,12 +381,14 @@ Friend Class EventsSetup
                 If CmbDayMonths.Text <> "Once" Then
                     N = MsgBox("Please indicate the Calendar frequency", MsgBoxStyle.Information, "Confirm Frequency")
                     Okay = False
+                    ExitOkay = False
                     Exit Sub
                 End If
             Else
                 If (CmbDayMonths.Text = "Once" And Frequency <> 1) Or (CmbDayMonths.Text = "Dont Show") Then
                     N = MsgBox("Please indicate the Calendar frequency time period", MsgBoxStyle.Information, "Confirm Frequency")
                     Okay = False
+                    ExitOkay = False
                     Exit Sub
                 End If
             End If
@@ -400,6 +402,7 @@ Friend Class EventsSetup
             Else
                 N = MsgBox("Do you want this Group shown in the Calendar", MsgBoxStyle.Information, "Confirm Settings")
                 Okay = False
+                ExitOkay = False
                 Exit Sub
             End If
             CalendarFrequency = 0

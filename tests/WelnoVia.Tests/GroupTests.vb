@@ -84,6 +84,7 @@ Public Class GroupTests
     <Fact>
     Public Sub SaveGroupThenOkKeepsAMembersNote()
         Dim data = StartWithGroups()
+        Dim kept As String() = Nothing
         Fresh.Menu("EventMaint", Ui.OnForm("EventsSetup", Sub(f)
                                                               Dim members = Ui.Find(Of CheckedListBox)(f, "List2")
                                                               Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Smith, John")
@@ -92,8 +93,15 @@ Public Class GroupTests
                                                               Ui.Find(Of TextBox)(f, "TxtMemNote").Text = "Stroke"
                                                               members.SelectedIndex = members.FindStringExact("Smith, John")
                                                               Ui.Press(f, "CmdSave")
+                                                              ' A calendar with no frequency refuses the save, so picking Choir keeps Working Bee on screen.
+                                                              Ui.Find(Of CheckBox)(f, "ChkCalendar").Checked = True
+                                                              Ui.Find(Of ComboBox)(f, "CmbEvent").Text = "Choir"
+                                                              kept = members.Items.Cast(Of Object)().Select(Function(x) x.ToString()).ToArray()
+                                                              Ui.Find(Of CheckBox)(f, "ChkCalendar").Checked = False
                                                               Ui.Press(f, "Exit_Renamed")
                                                           End Sub))
+        Assert.True(Ui.Said("Please indicate the Calendar frequency"), String.Join(" | ", Ui.Messages))
+        Assert.Equal({"Patel, Priya", "Smith, John"}, kept)
         Assert.Contains("Working Bee" & vbTab & "M" & vbTab & Priya & vbTab & "Patel, Priya" & vbTab & "Stroke", Lines(data, "Working Bee", "M"))
         Fresh.Quit()
     End Sub
