@@ -236,6 +236,14 @@ Friend Class EventsSetup
         End If
         '@ Get the new event name
         Call ReadGroups(TotGroups, MaxGroups)
+        ' The save writes the shown group first, so its place is found again for a later save.
+        EventSub = 0
+        For I = 1 To TotGroups
+            If EventName(I) = CurrentGroup Then
+                EventSub = I
+                Exit For
+            End If
+        Next I
         sX = InputBox("Please enter a Group name", "Group Name")
         '@ Return if cancelled
         If sX = "" Then
@@ -486,8 +494,8 @@ Friend Class EventsSetup
                 sGrpTypeName = ""
                 sGrpMemberUID = ""
                 sGrpMemberName = ""
-                ' The sequence text comes from EventSub, the group found at the last selection or
-                ' at load.
+                ' The sequence text comes from EventSub, the group found at the last selection, at
+                ' load or when New reads the groups again.
                 sGrpNotes = EventSequence(EventSub)
                 sQualify = ""
                 Call WriteGroupLine(sGrpRecName, sGrpRecType, sGrpTypeID, sGrpTypeName, sGrpMemberUID, sGrpMemberName, sGrpDate, sGrpNotes, sQualify)

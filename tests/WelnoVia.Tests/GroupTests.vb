@@ -107,6 +107,25 @@ Public Class GroupTests
     End Sub
 
     <Fact>
+    Public Sub MaintainGroupsKeepsAGroupsSequenceWhenANewGroupIsCancelled()
+        Dim data = StartWithGroups()
+        Dim groups = Fresh.DataFile(data, "MBGroups")
+        ' Each group's sequence is its initial: "W" for Working Bee, "C" for Choir.
+        File.WriteAllLines(groups, File.ReadAllLines(groups).Select(Function(l) If(l.EndsWith(vbTab & "S" & vbTab & vbTab & vbTab), l & l.Substring(0, 1), l)))
+        Fresh.Menu("EventMaint", Ui.OnForm("EventsSetup", Sub(f)
+                                                              Ui.Find(Of ComboBox)(f, "CmbEvent").Text = "Choir"
+                                                              Tick(Ui.Find(Of CheckedListBox)(f, "List1"), "Kelly, Siobhan")
+                                                              Ui.Press(f, "CmdRight")
+                                                              Ui.Press(f, "CmdNew")
+                                                              Ui.Press(f, "Exit_Renamed")
+                                                          End Sub), Typed(""))
+        Assert.True(Ui.Said("New Group cancelled"), String.Join(" | ", Ui.Messages))
+        Assert.Equal({"Choir" & vbTab & "S" & vbTab & vbTab & vbTab & "C"}, Lines(data, "Choir", "S"))
+        Assert.Equal({"Working Bee" & vbTab & "S" & vbTab & vbTab & vbTab & "W"}, Lines(data, "Working Bee", "S"))
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
     Public Sub GroupOptionsWithNoGroupsSayThereAreNone()
         Fresh.StartLinked()
         For Each menuName In {"MnuEditGroups", "MnuEventAlloc", "MnuEventSeq", "MnuEventCopy", "MnuEventRename", "MnuEventDelete"}
