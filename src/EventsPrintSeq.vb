@@ -58,10 +58,15 @@ Friend Class EventsPrintSeq
         TotEventMembers = 0
         'First we read all existing groups then copy them over until
         'we come to the group we are working with
+        ' Without a groups file there is no group to write the sequence to, and nothing is changed.
         If GroupsFileName <> "" Then
             If FileExist(SystemFilePath & "\" & GroupsFileName, GotError) Then
                 FileOpen(1, SystemFilePath & "\" & GroupsFileName, OpenMode.Input)
+            Else
+                Exit Sub
             End If
+        Else
+            Exit Sub
         End If
         FileOpen(2, SystemFilePath & "\MBGroups1.Txt", OpenMode.Output)
 

@@ -225,6 +225,14 @@ Public Class GroupTests
         Assert.Equal({"Choir" & vbTab & "H" & vbTab & "14/03/2026" & vbTab & "0" & vbTab & "Sunday choir" & vbTab & "Q" & vbTab & "0" & vbTab & "Dont Show"}, Lines(data, "Choir", "H"))
         Assert.Equal({"Working Bee" & vbTab & "H" & vbTab & "01/05/2026" & vbTab & "0" & vbTab & "Garden" & vbTab & vbTab & "0" & vbTab & "Dont Show"}, Lines(data, "Working Bee", "H"))
         Assert.False(File.Exists(Path.Combine(data, "GroupsInUse.Txt")))
+        ' With the groups file gone while the screen is open, Exit still closes it.
+        Dim groups = Fresh.DataFile(data, "MBGroups")
+        Fresh.Menu("MnuEventSeq", Ui.OnForm("EventsPrintSeq", Sub(f)
+                                                                  File.Delete(groups)
+                                                                  Ui.Press(f, "Exit_Renamed")
+                                                              End Sub))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("failed"))
+        Assert.False(File.Exists(Path.Combine(data, "GroupsInUse.Txt")))
         Fresh.Quit()
     End Sub
 
