@@ -620,6 +620,8 @@ Partial Module ReportINV
             Else
 
                 iMsgR = MsgBox("No Members found matching chosen criteria", MsgBoxStyle.OkOnly, "Member Selection")
+                MainWrapup()
+                Exit Sub
             End If
 
             ' The zero-price question is asked at most once per run. A Yes sets AllowZeroInvoices
@@ -1528,7 +1530,7 @@ NextMember:
                                 End If
                                 AddItemToSort(CrtItemSub, TotSortLines)
 
-                                CrdInvoiceDone(InvoiceCustSub) = True
+                                CrdInvoiceDone(CrtSub2) = True
 
                             End If
 

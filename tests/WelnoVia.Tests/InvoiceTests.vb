@@ -207,6 +207,38 @@ Public Class InvoiceTests
         Fresh.Quit()
     End Sub
 
+    <Fact>
+    Public Sub AGroupIsInvoicedOnceForEachMemberWithTheAssociatesOnThePrimarysSale()
+        Dim data = Fresh.StartLinked()
+        Dim card = Function(id As String) Uid("Customers", "DisplayID", id)
+        File.WriteAllText(Path.Combine(data, AModule1.AssociatesFileName), card("SMI-01") & "~" & card("SMI-02") & vbCrLf)
+        File.WriteAllLines(Path.Combine(data, AModule1.GroupsFileName), {
+            "Empty" & vbTab & "H" & vbTab & "01/05/2026" & vbTab & "0" & vbTab & "" & vbTab & "" & vbTab & "0" & vbTab & "Dont Show",
+            "Empty" & vbTab & "S" & vbTab & vbTab & vbTab,
+            "Smiths" & vbTab & "H" & vbTab & "01/05/2026" & vbTab & "0" & vbTab & "" & vbTab & "" & vbTab & "0" & vbTab & "Dont Show",
+            "Smiths" & vbTab & "S" & vbTab & vbTab & vbTab,
+            "Smiths" & vbTab & "M" & vbTab & card("SMI-01") & vbTab & "Smith, John" & vbTab,
+            "Smiths" & vbTab & "M" & vbTab & card("SMI-02") & vbTab & "Smith, Margaret" & vbTab})
+        Dim byGroup = Function(group As String) Options(False, "OptItem", {}, New Dictionary(Of String, String) From {{"DON", "1"}},
+                                                        Sub(f)
+                                                            Ui.Find(Of RadioButton)(f, "OptSelectGroup").Checked = True
+                                                            Ui.Find(Of RadioButton)(f, "OptMemAss").Checked = True
+                                                            Dim groups = Ui.Find(Of ComboBox)(f, "CmbGroups")
+                                                            groups.SelectedIndex = Enumerable.Range(0, groups.Items.Count).First(Function(i) groups.Items(i).ToString() = group)
+                                                        End Sub)
+        Dim rest = {AllMembers(), Ui.OnForm("FilterINV2", Sub(f) Ui.Press(f, "Exit_Renamed")), InvoiceDate(), Ui.OnForm("FormFileOpen", Sub(f) Ui.Press(f, "Exit_Renamed"))}
+        ' A group with no members ends the run with the program's message.
+        CreateInvoices({byGroup("Empty")}.Concat(rest).ToArray())
+        Assert.True(Ui.Said("No Members found matching chosen criteria"), String.Join(" | ", Ui.Messages))
+        Assert.Empty(Posted("ItemInvoices"))
+        ' Margaret Smith, John Smith's associate, is ticked too: her line goes on his sale, and she gets none of her own.
+        CreateInvoices({byGroup("Smiths")}.Concat(rest).ToArray())
+        Dim sales = Posted("ItemInvoices")
+        Assert.True({"SMI-01"}.SequenceEqual(sales.Keys), String.Join(" | ", Ui.Messages))
+        Assert.Equal(2, sales("SMI-01")("Lines").Count())
+        Fresh.Quit()
+    End Sub
+
     ''' <summary>FilterTickBoxes answered with only the members named ticked.</summary>
     Private Shared Function OnlyMembers(ParamArray names() As String) As Ui.Answer
         Return Ui.OnForm("FilterTickBoxes", Sub(f)
