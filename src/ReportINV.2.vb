@@ -1059,7 +1059,7 @@ Part5:
                 ' A card can produce several renewal sales, one per due date, for each frequency 1
                 ' to 12 found in its renewal rows.
                 If Okay Then    'Multiple invoices can be created for each Renewal need; based on frequency
-                    AModule1.iNbr = 0
+                    AModule1.iNbr = 0 : sRenewDate = ""
                     ' The field is normalised only when CheckDate accepts it. BadDate then decides
                     ' whether it can serve as a start date.
                     If AModule1.CheckDate(sCrtField) Then

@@ -584,6 +584,8 @@ Public Class InvoiceTests
         Dim data = Fresh.StartLinked(Sub(c) c.SelectToken("ItemInvoices[?(@.Date == '2026-07-01T00:00:00' && @.Customer.UID == '" &
                                                            c.SelectToken("Customers[?(@.DisplayID == 'SMI-01')].UID").ToString() & "')]").Remove())
         JohnSmithsRenewal(data)
+        ' Siobhan Kelly's Full Membership, invoiced on 01/07/2026, is not due again by June 2027, nor is the Donation that goes with it.
+        File.AppendAllLines(Fresh.DataFile(data, "MBRenewals"), {"SUB-FULL", "DON"}.Select(Function(i) String.Join(vbTab, Uid("Customers", "DisplayID", "KEL-01"), "12", Uid("Items", "Number", i), "01/07/2025")))
         Dim invoices = Company()("ItemInvoices").Count()
         Dim toJune = Fresh.Months("Year ending June 2027", "July", "June")
         CreateRenewalInvoices(toJune, Fresh.SaveAs(Path.Combine(Fresh.Root, "Summary.xlsx")))
