@@ -402,10 +402,9 @@ Friend Class Preferences
 				Dim ReturnValue As Boolean = N = CInt(MsgBoxResult.Yes)
 				If ReturnValue And FileExist(SystemFilePath & "\GroupsInUse.Txt", GotError) Then Kill(SystemFilePath & "\GroupsInUse.Txt")
 			End If
-			' The raw text is stored before the date is checked.
-			SubscriptionDate = TxtSubDate.Text
-			If SubscriptionDate <> "" Then
-				sX = SubscriptionDate
+			' The raw text is stored once the date is checked.
+			sX = TxtSubDate.Text
+			If sX <> "" Then
 				FixdateNZ(sX, BadDate)
 				If BadDate Then
 					sX = "Please enter a valid date" & vbCrLf
@@ -413,6 +412,7 @@ Friend Class Preferences
 					Exit Sub
 				End If
 			End If
+			SubscriptionDate = TxtSubDate.Text
 			SubscriptionTerm = CShort(Val(TxtSubTerm.Text))
 			If TxtSplit.Text <> "" Then
 				SplitGroup = TxtSplit.Text

@@ -204,6 +204,14 @@ Public Class SetupTests
     <Fact>
     Public Sub PreferencesAndLabelDetailsAreSavedAtExitAndReadBackAtTheNextStart()
         Dim data = Fresh.StartConnected()
+        ' A subscription date written in words is refused at OK, and is not kept when the dialog is then cancelled.
+        Fresh.Menu("MnuPrefs", Ui.OnForm("Preferences", Sub(f)
+                                                            Ui.Find(Of TextBox)(f, "TxtSubDate").Text = "1 July 2026"
+                                                            Ui.Press(f, "Exit_Renamed")
+                                                            Ui.Press(f, "Command1")
+                                                        End Sub))
+        Assert.True(Ui.Said("Please enter a valid date"), String.Join(" | ", Ui.Messages))
+        Assert.Equal("", AModule1.SubscriptionDate)
         Fresh.Menu("MnuPrefs", Ui.OnForm("Preferences", Sub(f)
                                                             Ui.Find(Of CheckBox)(f, "ChkBackup").Checked = True
                                                             Ui.Find(Of TextBox)(f, "TxtLblsRow").Text = "4"
