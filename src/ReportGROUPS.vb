@@ -356,9 +356,8 @@ Module ReportGROUPS
             NextCol = "A"
             If SelectedCol1 > 0 Then
                 MbrCol1Col = NextCol
-                ' Columns are single letters only. Asc gives A as 1, so "C" becomes 67-64+1 = 4,
-                ' which is "D". Everything laid out this way must end by column Z (26), which
-                ' limits how many groups the grid can hold.
+                ' These columns are single letters. Asc gives A as 1, so "C" becomes 67-64+1 = 4,
+                ' which is "D". The group columns after them go on past Z as AA, AB and so on.
                 N = Asc(NextCol) - 64
                 N = N + 1
                 NextCol = Chr(64 + N)
@@ -400,9 +399,9 @@ Module ReportGROUPS
             ReDim MbrGroupCol(SelectedGroups)
             For I = 1 To SelectedGroups
                 MbrGroupCol(I) = NextCol
-                N = Asc(NextCol) - 64
+                N = Asc(MbrTotCol) - 64 + I
                 N = N + 1
-                NextCol = Chr(64 + N)
+                NextCol = If(N > 26, Chr(64 + (N - 1) \ 26), "") & Chr(65 + (N - 1) Mod 26)
             Next
         End If
 
@@ -869,17 +868,17 @@ Module ReportGROUPS
                 sCrtFirstName = CrdFirstName(CardSub)
                 HdgText2 = sCrtFirstName & " " & sCrtLastName
                 If MemberBoxNbr = 1 Then
-                    XListID = CrdList1(CrtSub)
+                    XListID = CrdList1(CardSub)
                     FindListText(XListID, 1, sX)
                     sMemberType = sX
                 End If
                 If MemberBoxNbr = 2 Then
-                    XListID = CrdList2(CrtSub)
+                    XListID = CrdList2(CardSub)
                     FindListText(XListID, 2, sX)
                     sMemberType = sX
                 End If
                 If MemberBoxNbr = 3 Then
-                    XListID = CrdList3(CrtSub)
+                    XListID = CrdList3(CardSub)
                     FindListText(XListID, 3, sX)
                     sMemberType = sX
                 End If
@@ -1044,7 +1043,7 @@ Module ReportGROUPS
             If RptNo = "RPTMGP" Then
                 CrtSub = Val(Right(SortGroupDate(SortSub), 5))
                 CardSub = Val(Mid(SortGroupDate(SortSub), 67, 6))
-                sCrtDisplayID = CrdIdent(CrtSub)
+                sCrtDisplayID = CrdIdent(CardSub)
                 sCrtLastName = Left(CrdLastName(CardSub), 25)
                 sCrtFirstName = Left(CrdFirstName(CardSub), 25)
                 A = MBEventSub(CrtSub)

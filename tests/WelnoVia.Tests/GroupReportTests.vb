@@ -90,7 +90,7 @@ Public Class GroupReportTests
 
     <Fact>
     Public Sub MemberGroupsGivesEachMembersGroupsInAPdfFile()
-        StartWithGroups()
+        Dim data = StartWithGroups()
         Ui.Run(Sub() AModule1.LeaveExcelClosed = True) ' Preferences' "leave Excel closed": no PDF viewer here (see report)
         Dim target = Path.Combine(Fresh.Root, "groups.pdf")
         Fresh.Menu("RptMBEvents", Ui.OnForm("FilterMBEvents", Sub(f) Ui.Press(f, "Exit_Renamed")), Fresh.Output("OptPDF"), Fresh.SaveAs(target),
@@ -103,6 +103,13 @@ Public Class GroupReportTests
                       "O'Brien,  Patrick" & vbTab & "'20/12/2026" & vbTab & "Working Bee" & vbTab & "Working Bee note",
                       "Smith,  John" & vbTab & "'20/12/2026" & vbTab & "Working Bee" & vbTab & "Working Bee note",
                       vbTab & "'05/01/2027" & vbTab & "Choir" & vbTab & "Choir note"}, body)
+        ' More membership records than cards: 200 more for Smith, then one for Banksia Bakery, printed first.
+        Dim groups = Fresh.DataFile(data, "MBGroups")
+        File.AppendAllLines(groups, Enumerable.Repeat("Choir" & vbTab & "M" & vbTab & "71440f9a-7249-505f-8d0a-86d390eacc3b" & vbTab & "Smith, John" & vbTab, 200).
+                                    Concat({"Choir" & vbTab & "M" & vbTab & "89b6e8b0-ffa7-5cf3-ab8b-6995e434424f" & vbTab & "Banksia Bakery Pty Ltd" & vbTab}))
+        Fresh.Menu("RptMBEvents", Ui.OnForm("FilterMBEvents", Sub(f) Ui.Press(f, "Exit_Renamed")), Fresh.Output("OptPrinter"),
+                   Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")), Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")))
+        Assert.Contains("Banksia Bakery Pty Ltd,  " & vbTab & "'05/01/2027" & vbTab & "Choir" & vbTab & "Choir note", Printed())
         Fresh.Quit()
     End Sub
 
@@ -135,24 +142,43 @@ Public Class GroupReportTests
 
     <Fact>
     Public Sub MemberParticipationCountsEachMembersGroupsInTheMonthsChosen()
-        StartWithGroups()
+        Dim data = StartWithGroups()
         AddGroup("AGM", "10/03/2027", {"Kelly, Siobhan"}, "1", "Months")
         ' Behind the licence check, as the menu runs it once the check has passed: December to January.
-        Ui.Run(Sub()
-                   AModule1.RptNo = "RPTMPT"
-                   ReportGROUPS.PrintGroupsReport(AModule1.RptNo)
-               End Sub,
-               formAnswers:={Fresh.Months("Year ending June 2027", "December", "January"),
-                             Fresh.Pick("FilterMBGroups", "OptSummary"),
-                             Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
-                             Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
-                             Fresh.Output("OptPreview")})
-        Dim rows = Printed().SkipWhile(Function(r) Not r.StartsWith("Member ID")).Select(Function(r) String.Join("|", r.Split(vbTab(0)).Select(Function(c) c.Trim())))
+        Dim run = Sub(format As String)
+                      Ui.Run(Sub()
+                                 AModule1.RptNo = "RPTMPT"
+                                 ReportGROUPS.PrintGroupsReport(AModule1.RptNo)
+                             End Sub,
+                             formAnswers:={Fresh.Months("Year ending June 2027", "December", "January"),
+                                           Fresh.Pick("FilterMBGroups", format),
+                                           Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
+                                           Ui.OnForm("FilterTickBoxes", Sub(f) Ui.Press(f, "Exit_Renamed")),
+                                           Fresh.Output("OptPreview")})
+                  End Sub
+        run("OptSummary")
+        Dim rows = Printed().SkipWhile(Function(r) Not r.StartsWith("Member ID")).Select(Function(r) String.Join("|", r.Split(vbTab(0)).Select(Function(c) c.Trim()))).ToList()
         Assert.Empty(Ui.Messages)
+        ' Twenty more groups in the months: the last of the 22 group columns goes past Z, to AA.
+        Directory.Delete(Path.Combine(Fresh.Root, "Print"), True)
+        File.AppendAllLines(Fresh.DataFile(data, "MBGroups"), Enumerable.Range(1, 20).SelectMany(Function(n) {
+            "G" & n.ToString("00") & vbTab & "H" & vbTab & "15/12/2026" & vbTab & "0" & vbTab & "" & vbTab & "" & vbTab & "0" & vbTab & "Dont Show",
+            "G" & n.ToString("00") & vbTab & "S" & vbTab & vbTab & vbTab,
+            "G" & n.ToString("00") & vbTab & "M" & vbTab & GroupTests.Siobhan & vbTab & "Kelly, Siobhan" & vbTab}).
+            Concat({"G20" & vbTab & "M" & vbTab & "82df840d-fc26-5044-977b-744cfcef3e6d" & vbTab & "Williams, Grace" & vbTab}))
+        run("OptSummary")
+        Dim wide = Printed().SkipWhile(Function(r) Not r.StartsWith("Member ID")).Take(2).Select(Function(r) String.Join("|", r.Split(vbTab(0)).Select(Function(c) c.Trim()))).ToList()
+        ' The detailed sheets, with the last group's last member an inactive card (Williams).
+        Directory.Delete(Path.Combine(Fresh.Root, "Print"), True)
+        run("OptDetail")
+        Dim detail = Printed()
         Fresh.Quit()
         ' The AGM in March is out of the range; each member's count and a mark under each group attended.
         Assert.Equal({"Member ID|Last Name|First Name|Identifiers|Total Groups|Working Bee|Choir",
                       "KEL-01|Kelly|Siobhan|C|1||P", "NGU-01|Nguyen|Thanh|BD|1||P",
                       "OBR-01|O'Brien|Patrick|AC|1|P", "SMI-01|Smith|John|AB|2|P|P"}, rows)
+        Assert.Contains(detail, Function(r) r.Contains("Siobhan Kelly"))
+        Assert.EndsWith("|Total Groups|Working Bee|G20|G19|G18|G17|G16|G15|G14|G13|G12|G11|G10|G09|G08|G07|G06|G05|G04|G03|G02|G01|Choir", wide(0))
+        Assert.Equal("KEL-01|Kelly|Siobhan|C|21||" & String.Join("|", Enumerable.Repeat("P", 21)), wide(1))
     End Sub
 End Class
