@@ -332,7 +332,7 @@ SkipIDs:
                         Mid$(SortArray(SortSub), 7, LongestLastNameLen) = sXLastName
 
                         'put the position number (0 to n) at the end so we can get it later to find the entry
-                        Mid$(SortArray(SortSub), 7 + LongestLastNameLen + 1, 5) = CardNbr
+                        Mid$(SortArray(SortSub), 7 + LongestLastNameLen, 5) = CardNbr
                         TotSortSub = SortSub
                     End If
                 Next CardSub
@@ -386,6 +386,7 @@ SkipIDs:
                     For I = 1 To TotMemberTypes
                         If NewSequence(I) = ListID Then
                             sSeqNbr = I
+                            If Len(sSeqNbr) = 1 Then sSeqNbr = "0" & sSeqNbr
                             Exit For
                         End If
                     Next I
@@ -519,6 +520,8 @@ GotoNextCard:
                         sLastID = sCrtID
                         ' Clearing sLastAlpha stops a letter-gap row straight under a new heading.
                         sLastAlpha = ""
+                        ' Clearing sLast2ndLevel repeats a second-level heading in each new group.
+                        sLast2ndLevel = ""
                     End If
                 End If
 

@@ -85,35 +85,59 @@ Public Class ListReportTests
     Public Sub MemberListByIdentifierListsItsHolders()
         Fresh.StartLinked()
         Dim folder = PrintFolder()
-        Fresh.Menu("RptMBList",
-                   Fresh.Pick("FilterCSL1", "OptIdent"),
-                   Ui.OnForm("FilterCSLIdent", Sub(f)
-                                                   Ui.Find(Of TextBox)(f, "TxtIdents").Text = "A"
-                                                   Ui.Press(f, "Exit_Renamed")
-                                               End Sub),
-                   Fresh.Output("OptPreview"))
+        Dim idents = Function(primary As String, need2nd As String, second As String) _
+                         Ui.OnForm("FilterCSLIdent", Sub(f)
+                                                         Ui.Find(Of TextBox)(f, "TxtIdents").Text = primary
+                                                         Ui.Find(Of TextBox)(f, "TxtForThese").Text = need2nd
+                                                         Ui.Find(Of TextBox)(f, "TxtSecond").Text = second
+                                                         Ui.Press(f, "Exit_Renamed")
+                                                     End Sub)
+        Fresh.Menu("RptMBList", Fresh.Pick("FilterCSL1", "OptIdent"), idents("A", "", ""), Fresh.Output("OptPreview"))
         Dim rows = Printed(folder)
+        Directory.Delete(folder, True)
+        ' Identifiers A and D, each with B as its second level: B's heading stands in both groups.
+        Fresh.Menu("RptMBList", Fresh.Pick("FilterCSL1", "OptIdent"), idents("AD", "AD", "B"), Fresh.Output("OptPreview"))
+        Dim twoLevels = Printed(folder).SkipWhile(Function(r) Not r.StartsWith("|Member List")).Skip(5).ToList()
         Fresh.Quit()
         Dim body = rows.SkipWhile(Function(r) Not r.StartsWith("|Member List")).ToList()
         Assert.Equal("IDENTIFIER A", body(5))
         Assert.Equal({"O'BRIEN, Paddy Patrick, 7 Cabramatta Avenue, Liverpool, NSW, 2170",
                       "SMITH, John John, 14 Wattle Road, Wattle Grove, NSW, 2173", "", "2 Members printed"}, body.Skip(7))
+        Assert.Equal({"IDENTIFIER A", "", "O'BRIEN, Paddy Patrick, 7 Cabramatta Avenue, Liverpool, NSW, 2170", "IDENTIFIER B", "",
+                      "SMITH, John John, 14 Wattle Road, Wattle Grove, NSW, 2173", "", "IDENTIFIER D", "", "IDENTIFIER B", ""}, twoLevels.Take(11))
     End Sub
 
     ''' <summary>Job 40 and FilterCSLList: Member List grouped by the Branch list (list 3), each member under its branch.</summary>
     <Fact>
     Public Sub MemberListByBranchPutsEachMemberUnderItsBranch()
-        Fresh.StartLinked()
+        ' Ten member types; Kelly is of the tenth.
+        Fresh.StartLinked(Sub(c)
+                              For Each t In {"Honorary", "Family", "Student", "Senior"}
+                                  CType(c("CustomLists")(0)("Values"), Newtonsoft.Json.Linq.JArray).Add(New Newtonsoft.Json.Linq.JObject(New Newtonsoft.Json.Linq.JProperty("Value", t)))
+                              Next
+                              c("Customers")(7)("CustomList1")("Value") = "Senior"
+                          End Sub)
         Dim folder = PrintFolder()
         Fresh.Menu("RptMBList",
                    Fresh.Pick("FilterCSL1", "OptList"),
                    Fresh.ListLevel("Branch"),
                    Fresh.Output("OptPreview"))
         Dim rows = Printed(folder)
+        ' The member print sequence in list order: the types come out 1, 2, 3 ... 10, not 1, 10, 2.
+        Directory.Delete(folder, True)
+        Ui.Run(Sub()
+                   WelnoVia.My.MyProject.Forms.MainF.MnuMBSeq.PerformClick()
+                   Dim f = Application.OpenForms("FilterSeq")
+                   Ui.Find(Of CheckBox)(f, "ChkUseSeq").Checked = True
+                   Ui.Press(f, "CmdOkay")
+               End Sub)
+        Fresh.Menu("RptMBList", Fresh.Pick("FilterCSL1", "OptList"), Fresh.ListLevel("Member Type"), Fresh.Output("OptPreview"))
+        Dim types = Printed(folder).Where(Function(r) {"Full Member", "Associate", "Life Member", "Senior"}.Contains(r)).ToList()
         Fresh.Quit()
         Dim body = rows.SkipWhile(Function(r) r <> "Last Name|First Name").Skip(2).Take(9).ToList()
         Assert.Equal({"Central", "BANKSIA BAKERY PTY LTD", "O'BRIEN|Paddy Patrick", "PATEL|Priya Priya", "",
                       "North", "HARBOUR REAL ESTATE PTY LTD", "KELLY|Siobhan Siobhan", "SMITH|John John"}, body)
+        Assert.Equal({"Full Member", "Associate", "Life Member"}, types.Take(3))
     End Sub
 
     ''' <summary>Job 45: the chosen custom list and field values of each member.</summary>
