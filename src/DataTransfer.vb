@@ -464,6 +464,7 @@ Module DataTransfer
             CrdEmail(CardSub) = Cust.Email
             CrdPhone1(CardSub) = Cust.Phone1
             CrdPhone2(CardSub) = Cust.Phone2
+            CrdPhone3(CardSub) = Cust.Phone3
 
             CrdContact(CardSub) = Cust.Contact
             CrdSalutation1(CardSub) = Cust.Saluation1
@@ -478,6 +479,8 @@ Module DataTransfer
             CrdPostCode2(CardSub) = Cust.PostCode2
             CrdPhone12(CardSub) = Cust.Phone12
             CrdPhone22(CardSub) = Cust.Phone22
+            CrdPhone32(CardSub) = Cust.Phone32
+            CrdEmail2(CardSub) = Cust.Email2
 
             CrdSalutation2(CardSub) = Cust.Saluation2
         Catch

@@ -4,10 +4,10 @@ Imports System.Runtime.InteropServices
 Imports VB = Microsoft.VisualBasic
 Module ReportRECORD
 
-    Private CrdPhone3() As String, CrdPhone32() As String, CrdCountry() As String, CrdCountry2() As String
+    Private CrdCountry() As String, CrdCountry2() As String
     Private Balance As Decimal, DataGap As Short, LastBalance As Decimal, LastFrequency As Short, LastTotal As Decimal, NbrBadDates As Short, sCustMemberType As String, sGroup As String, sInvDate As String, sLastInvDate As String
     Private sLastPaidDate As String, sLastGroup As String, sNotes As String, sTotal As String, SalesRecsRead As Short, HeadingTab As Short, LeftHdgTab As Short, LeftDetailTab As Short, RightHdgTab As Short, RightDetailTab As Short
-    Private ToDateTab As Short, NextTab As Short, HeadingCol As String, LeftHdgCol As String, LeftDetailCol As String, CrdEmail2() As String, RightHdgCol As String, RightDetailCol As String, NextCol As String
+    Private ToDateTab As Short, NextTab As Short, HeadingCol As String, LeftHdgCol As String, LeftDetailCol As String, RightHdgCol As String, RightDetailCol As String, NextCol As String
     ''' <summary>
     ''' MemberRecord loads members, items, renewals and invoices, then asks which members to
     ''' include. It writes one sheet section per member, sorted by last name, with personal,

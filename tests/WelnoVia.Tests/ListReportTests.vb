@@ -185,11 +185,23 @@ Public Class ListReportTests
     ''' <summary>Job 43: the full record of the chosen member: card details, custom lists and fields, groups.</summary>
     <Fact>
     Public Sub MemberRecordShowsTheChosenMembersDetails()
-        Fresh.StartLinked()
+        Fresh.StartLinked(Sub(c)
+                              c("Customers")(0)("Addresses")(0)("Phone3") = "02 9601 0003"
+                              c("Customers")(0)("Addresses")(1)("Phone3") = "02 9601 0032"
+                          End Sub)
         Dim folder = PrintFolder()
         Fresh.Menu("MnuRptRec", Fresh.Output("OptPreview"), Tick("Smith, John"))
         Dim rows = Printed(folder)
+        ' The layout with both addresses side by side also shows Phone 3 and the second email.
+        Directory.Delete(folder, True)
+        Ui.Run(Sub() AModule1.UserIsAlp = True)
+        Fresh.Menu("MnuRptRec", Fresh.Output("OptPreview"), Tick("Smith, John"))
+        Dim messages = Ui.Messages.ToList()
+        Dim both = Printed(folder)
         Fresh.Quit()
+        Assert.Empty(messages)
+        Assert.Contains("Phone 3|'02 9601 0003|Phone 3|'02 9601 0032", both)
+        Assert.Contains("Email|john.smith@example.com.au|john.smith@example.com.au", both)
         Assert.Contains("|Member Record: Smith, John", rows)
         Assert.Contains("Card ID|'SMI-01", rows)
         Assert.Contains("Email|john.smith@example.com.au", rows)
