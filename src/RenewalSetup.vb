@@ -272,6 +272,10 @@ Friend Class RenewalSetup
     ''' row selected in LstMembers and at least one renewal item in List2.
     ''' </summary>
     Private Sub CmdSetType_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles CmdSetType.Click
+        If LstMembers.SelectedIndex < 0 Then
+            N = MsgBox("Please select a Member Type", MsgBoxStyle.OkOnly, "No Member selected")
+            Return
+        End If
         sItem = LstMembers.Items.Item(LstMembers.SelectedIndex)
         N = sItem.ItemID
         MemberTypeUID = AryRNTypeUID(N) : MemberTypeID = CShort(MemberTypeUID)
@@ -691,7 +695,7 @@ EventExitSub:
 
         If sMemberSetting = "M" Then
             MemberListIndex = LstMembers.SelectedIndex
-            If LstMembers.GetItemChecked(MemberListIndex) Then
+            If MemberListIndex >= 0 AndAlso LstMembers.GetItemChecked(MemberListIndex) Then
                 sItem = LstMembers.Items.Item(MemberListIndex)
                 CardSub = sItem.ItemID
                 sCardUID = CrdCardStrUID(CardSub)
@@ -727,7 +731,7 @@ EventExitSub:
         
         If sMemberSetting = "T" Then
             MemberListIndex = LstMembers.SelectedIndex
-            If LstMembers.GetItemChecked(MemberListIndex) Then
+            If MemberListIndex >= 0 AndAlso LstMembers.GetItemChecked(MemberListIndex) Then
                 sItem = LstMembers.Items.Item(MemberListIndex)
                 CardSub = sItem.ItemID
                 sCardUID = AryRNTypeUID(CardSub)

@@ -1126,20 +1126,23 @@ Part5:
                                 If RTrim(AModule1.sStartDate) <> "" Then
                                     Do
                                         If Y <> 0 Then
-                                            AModule1.DD = Mid(AModule1.sX, 5, 2)
+                                            AModule1.DD = Mid(AModule1.sStartDate, 5, 2)
                                             AModule1.MM = Mid(AModule1.sX, 3, 2)
                                             AModule1.YY = Mid(AModule1.sX, 1, 2)
                                             ' Steps the due date forward by the frequency in
                                             ' months, with day and year kept as numbers. For
                                             ' example, MM 11 with frequency 3 gives 14, which
                                             ' wraps to 02 and adds one to YY. Frequency 12 only
-                                            ' adds a year. The day is never changed.
+                                            ' adds a year. The day is the start date's, or the new
+                                            ' month's last day when that is earlier, so 31/08 with
+                                            ' frequency 6 gives 28/02 and then 31/08 again.
                                             If FrequencyMonths < 12 Then
                                                 AModule1.MM = AModule1.MM + FrequencyMonths
                                                 If AModule1.MM > 12 Then AModule1.MM = AModule1.MM - 12 : AModule1.YY = AModule1.YY + 1
                                             Else
                                                 AModule1.YY = AModule1.YY + 1
                                             End If
+                                            AModule1.DD = Math.Min(AModule1.DD, Date.DaysInMonth(2000 + AModule1.YY, AModule1.MM))
 
                                             sDD = CStr(AModule1.DD)
                                             If Len(sDD) = 1 Then sDD = "0" & sDD
@@ -1199,6 +1202,9 @@ Part5:
 
                         If FrequencyMonths > 12 Then Exit Do
                     Loop
+                    ' Left set, the next reading of the invoice list would not work out the
+                    ' amounts of the renewal lines.
+                    AModule1.FrequencyRequired = 0
 
                     ' Counts every due date generated for this card; the posting loop skips cards
                     ' whose count is zero.

@@ -1073,12 +1073,11 @@ L0:
                             DataTransfer.AryInvCustUID(TotAryInvSub) = MBInv.Customer.UID.ToString
                             DataTransfer.AryInvItemUID(TotAryInvSub) = MBInv1.Item.UID.ToString
                             DataTransfer.AryInvDate(TotAryInvSub) = sXDate
-                            ' These are the whole invoice's total, tax and balance, not the
-                            ' line's. An invoice with two renewal lines therefore stores the same
-                            ' amounts twice.
-                            DataTransfer.AryInvTotAmount(TotAryInvSub) = MBInv.TotalAmount
-                            DataTransfer.AryInvTaxAmount(TotAryInvSub) = MBInv.TotalTax
-                            DataTransfer.AryInvBalDue(TotAryInvSub) = MBInv.BalanceDueAmount
+                            ' These are the line's total and tax, and the share of the invoice's
+                            ' balance that the line's total is of the invoice's.
+                            DataTransfer.AryInvTotAmount(TotAryInvSub) = TrnInclAmt
+                            DataTransfer.AryInvTaxAmount(TotAryInvSub) = TrnInclAmt - TrnExclAmt
+                            DataTransfer.AryInvBalDue(TotAryInvSub) = MBInv.BalanceDueAmount * TrnInclAmt / MBInv.TotalAmount
                             DataTransfer.AryInvPaidDate(TotAryInvSub) = sPaidDate
                         End If      'need a renewal
                     End If
@@ -1183,15 +1182,16 @@ L0:
         End If
         ItemInclAmt = TrnInclAmt
 
-        ' The start date is read as dd/mm/yyyy. The day is carried over unchanged and the month is
+        ' The start date is read as dd/mm/yyyy. The day is carried over and the month is
         ' advanced by the frequency, wrapping once into the next year, e.g. 15/11 of year Y plus 3
-        ' months gives 15/02 of Y+1.
+        ' months gives 15/02 of Y+1. A day past that month's end becomes its last day.
         If (RenewalFrequency > 0) And (sStartDate <> "") Then     'frequency is FROM the list but startdate data is separate
             YY = Val(Mid(sStartDate, 7, 4))            'get details from cardfile label
             MM = Val(Mid(sStartDate, 4, 2))
             DD = Val(Left(sStartDate, 2))
             MM = MM + RenewalFrequency
             If MM > 12 Then MM = MM - 12 : YY = YY + 1          'get expiry date
+            DD = Math.Min(DD, Date.DaysInMonth(YY, MM))
             sX1 = CStr(DD) : If Len(sX1) = 1 Then sX1 = "0" & sX1
             sX2 = CStr(MM) : If Len(sX2) = 1 Then sX2 = "0" & sX2
             sX3 = CStr(YY)

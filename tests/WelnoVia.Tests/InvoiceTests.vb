@@ -493,6 +493,23 @@ Public Class InvoiceTests
         Fresh.Quit()
     End Sub
 
+    <Fact>
+    Public Sub SwitchingListsWithAnEntryTickedAndSetTypeWithNoTypeTickedAreAnswered()
+        Fresh.StartLinked()
+        Menu("MnuRenLst", DialogResult.OK,
+             WhenLoaded("RenewalSetup", Sub(f)
+                                            Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Smith, John")
+                                            Ui.Find(Of RadioButton)(f, "OptTypes").Checked = True
+                                            Ui.Press(f, "CmdSetType")
+                                            Tick(Ui.Find(Of CheckedListBox)(f, "LstMembers"), "Junior")
+                                            Ui.Find(Of RadioButton)(f, "OptMembers").Checked = True
+                                            Ui.Press(f, "Exit_Renamed")
+                                        End Sub))
+        Assert.Contains("No Member selected: Please select a Member Type", Ui.Messages)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("answer failed"))
+        Fresh.Quit()
+    End Sub
+
     ''' <summary>
     ''' Job 44 with "Use Allocated Item Lists", both reports: the member details from MBRenewals and the
     ''' invoices, and the accrued balances, each month after the range holding a twelfth of the last
@@ -520,6 +537,31 @@ Public Class InvoiceTests
         Assert.Contains(expectedRow, rows)
     End Sub
 
+    <Fact>
+    Public Sub MemberRenewalsAfterARenewalRunShowTheRenewalLineOfAnInvoiceAndAnExpiryInFebruary()
+        Dim data = StartWithJohnSmithsRenewalDue()
+        ' Harbour Real Estate's Corporate Membership was invoiced on 01/09/2026 with Polo Shirts ($530 in all);
+        ' Linh Nguyen's half-year membership from 31/08/2025 expires on the last day of February.
+        File.AppendAllLines(Fresh.DataFile(data, "MBRenewals"), {String.Join(vbTab, Uid("Customers", "DisplayID", "HRE-01"), "12", Uid("Items", "Number", "SUB-CORP"), "01/09/2025"),
+                                                                String.Join(vbTab, Uid("Customers", "DisplayID", "NGU-02"), "6", Uid("Items", "Number", "SUB-HALF"), "31/08/2025")})
+        ' The renewal run posts John Smith's invoice, so the report reads the invoices again.
+        CreateRenewalInvoices(Fresh.Months("Year ending June 2027", "July", "December"), Fresh.SaveAs(Path.Combine(Fresh.Root, "Summary.xlsx")))
+        Dim folder = Path.Combine(Fresh.Root, "Print")
+        Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
+        Menu("MnuRptRen", DialogResult.OK,
+             Ui.OnForm("FilterRENEW", Sub(f)
+                                          Ui.Find(Of RadioButton)(f, "OptList").Checked = True
+                                          Ui.Find(Of RadioButton)(f, "OptDetail").Checked = True
+                                          Ui.Press(f, "Exit_Renamed")
+                                      End Sub),
+             Fresh.Months("Year ending June 2027", "July", "December"),
+             Fresh.Output("OptPreview"))
+        Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single()).Select(Function(r) String.Join("|", r.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
+        Fresh.Quit()
+        Assert.Contains("HRE-01|HARBOUR REAL ESTATE PTY LTD||01/09/2026|$350|'01/09/2026|Corporate Membership|Annual|'01/09/2025", rows)
+        Assert.Contains("NGU-02|NGUYEN|Linh||$65|'28/02/2026|Full Membership Half-year|6 Monthly|'31/08/2025", rows)
+    End Sub
+
     ''' <summary>
     ''' As Renewal Item Lists leaves them: John Smith's annual Full Membership from 01/07/2025, the
     ''' date field "Renewal Date" and the item list 3. Returns his MBRenewals row.
@@ -532,6 +574,17 @@ Public Class InvoiceTests
                    AModule1.RenewalItemListNbr = 3
                End Sub)
         Return row
+    End Function
+
+    ''' <summary>
+    ''' Starts as a user would leave AccountRight: John Smith's Full Membership due 01/07/2026 is not yet
+    ''' invoiced. His renewal is set as JohnSmithsRenewal sets it. Returns the data folder.
+    ''' </summary>
+    Private Shared Function StartWithJohnSmithsRenewalDue() As String
+        Dim data = Fresh.StartLinked(Sub(c) c.SelectToken("ItemInvoices[?(@.Date == '2026-07-01T00:00:00' && @.Customer.UID == '" &
+                                                           c.SelectToken("Customers[?(@.DisplayID == 'SMI-01')].UID").ToString() & "')]").Remove())
+        JohnSmithsRenewal(data)
+        Return data
     End Function
 
     ''' <summary>Runs Invoices › Create Renewal Invoices for the Full Members to the dates answered; message boxes are answered Yes.</summary>
@@ -580,10 +633,7 @@ Public Class InvoiceTests
 
     <Fact>
     Public Sub ASecondRenewalRunInTheSameSessionInvoicesNothingAgain()
-        ' As a user would in AccountRight: John Smith's Full Membership due 01/07/2026 is not yet invoiced.
-        Dim data = Fresh.StartLinked(Sub(c) c.SelectToken("ItemInvoices[?(@.Date == '2026-07-01T00:00:00' && @.Customer.UID == '" &
-                                                           c.SelectToken("Customers[?(@.DisplayID == 'SMI-01')].UID").ToString() & "')]").Remove())
-        JohnSmithsRenewal(data)
+        Dim data = StartWithJohnSmithsRenewalDue()
         ' Siobhan Kelly's Full Membership, invoiced on 01/07/2026, is not due again by June 2027, nor is the Donation that goes with it.
         File.AppendAllLines(Fresh.DataFile(data, "MBRenewals"), {"SUB-FULL", "DON"}.Select(Function(i) String.Join(vbTab, Uid("Customers", "DisplayID", "KEL-01"), "12", Uid("Items", "Number", i), "01/07/2025")))
         Dim invoices = Company()("ItemInvoices").Count()
@@ -593,6 +643,18 @@ Public Class InvoiceTests
         CreateRenewalInvoices(toJune)
         Assert.True(Ui.Said("No new Renewal invoices required"), String.Join(" | ", Ui.Messages))
         Assert.Equal(invoices + 1, Company()("ItemInvoices").Count())
+        Fresh.Quit()
+    End Sub
+
+    <Fact>
+    Public Sub AHalfYearRenewalLastInvoicedOnThe31stFallsDueOnTheLastDayOfFebruary()
+        ' As a user would in AccountRight: John Smith's half-year membership invoice is dated 31/08/2026.
+        Dim data = Fresh.StartLinked(Sub(c) c.SelectToken("ItemInvoices[?(@.Date == '2026-01-12T00:00:00')]")("Date") = "2026-08-31T00:00:00")
+        JohnSmithsRenewal(data)
+        File.AppendAllLines(Fresh.DataFile(data, "MBRenewals"), {String.Join(vbTab, Uid("Customers", "DisplayID", "SMI-01"), "6", Uid("Items", "Number", "SUB-HALF"), "31/08/2025")})
+        CreateRenewalInvoices(Fresh.Months("Year ending June 2027", "July", "February"), Fresh.SaveAs(Path.Combine(Fresh.Root, "Summary.xlsx")))
+        Assert.True(Ui.Said("1 invoices created"), String.Join(" | ", Ui.Messages))
+        Assert.Equal("SUB-HALF", ItemNumber(Company()("ItemInvoices").Last()("Lines").Single()))
         Fresh.Quit()
     End Sub
 
