@@ -511,16 +511,10 @@ Public Class InvoiceTests
     End Sub
 
     ''' <summary>
-    ''' Job 44 with "Use Allocated Item Lists", both reports: the member details from MBRenewals and the
-    ''' invoices, and the accrued balances, each month after the range holding a twelfth of the last
-    ''' invoices of the renewal item (three Full Memberships at 109.09 without GST: $27 a month).
+    ''' Reports › Member Renewals from the allocated item lists, July to December 2026, previewed to a
+    ''' file; returns its rows with the cells joined by "|".
     ''' </summary>
-    <Theory>
-    <InlineData("OptDetail", "SMI-01|SMITH|John|01/07/2026|$120|'01/07/2026|Full Membership|Annual|'01/07/2025")>
-    <InlineData("OptBalances", "Jan|2027|$27|$19")>
-    Public Sub MemberRenewalsFromTheItemLists(reportOption As String, expectedRow As String)
-        Fresh.StartLinked()
-        AllocateFullMembership()
+    Private Shared Function MemberRenewalRows(reportOption As String) As List(Of String)
         Dim folder = Path.Combine(Fresh.Root, "Print")
         Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
         Menu("MnuRptRen", DialogResult.OK,
@@ -531,8 +525,22 @@ Public Class InvoiceTests
                                       End Sub),
              Fresh.Months("Year ending June 2027", "July", "December"),
              Fresh.Output("OptPreview"))
+        Return File.ReadAllLines(Directory.GetFiles(folder).Single()).Select(Function(r) String.Join("|", r.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Job 44 with "Use Allocated Item Lists", both reports: the member details from MBRenewals and the
+    ''' invoices, and the accrued balances, each month after the range holding a twelfth of the last
+    ''' invoices of the renewal item (three Full Memberships at 109.09 without GST: $27 a month).
+    ''' </summary>
+    <Theory>
+    <InlineData("OptDetail", "SMI-01|SMITH|John|01/07/2026|$120|'01/07/2026|Full Membership|Annual|'01/07/2025")>
+    <InlineData("OptBalances", "Jan|2027|$27|$19")>
+    Public Sub MemberRenewalsFromTheItemLists(reportOption As String, expectedRow As String)
+        Fresh.StartLinked()
+        AllocateFullMembership()
+        Dim rows = MemberRenewalRows(reportOption)
         Assert.Empty(Ui.Messages)
-        Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single()).Select(Function(r) String.Join("|", r.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
         Fresh.Quit()
         Assert.Contains(expectedRow, rows)
     End Sub
@@ -546,17 +554,7 @@ Public Class InvoiceTests
                                                                 String.Join(vbTab, Uid("Customers", "DisplayID", "NGU-02"), "6", Uid("Items", "Number", "SUB-HALF"), "31/08/2025")})
         ' The renewal run posts John Smith's invoice, so the report reads the invoices again.
         CreateRenewalInvoices(Fresh.Months("Year ending June 2027", "July", "December"), Fresh.SaveAs(Path.Combine(Fresh.Root, "Summary.xlsx")))
-        Dim folder = Path.Combine(Fresh.Root, "Print")
-        Environment.SetEnvironmentVariable("WELNOVIA_PRINT_FOLDER", folder)
-        Menu("MnuRptRen", DialogResult.OK,
-             Ui.OnForm("FilterRENEW", Sub(f)
-                                          Ui.Find(Of RadioButton)(f, "OptList").Checked = True
-                                          Ui.Find(Of RadioButton)(f, "OptDetail").Checked = True
-                                          Ui.Press(f, "Exit_Renamed")
-                                      End Sub),
-             Fresh.Months("Year ending June 2027", "July", "December"),
-             Fresh.Output("OptPreview"))
-        Dim rows = File.ReadAllLines(Directory.GetFiles(folder).Single()).Select(Function(r) String.Join("|", r.Split(ControlChars.Tab).Select(Function(c) c.Trim()))).ToList()
+        Dim rows = MemberRenewalRows("OptDetail")
         Fresh.Quit()
         Assert.Contains("HRE-01|HARBOUR REAL ESTATE PTY LTD||01/09/2026|$350|'01/09/2026|Corporate Membership|Annual|'01/09/2025", rows)
         Assert.Contains("NGU-02|NGUYEN|Linh||$65|'28/02/2026|Full Membership Half-year|6 Monthly|'31/08/2025", rows)
